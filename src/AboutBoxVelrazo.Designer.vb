@@ -1,0 +1,88 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial NotInheritable Class AboutBoxVelrazo
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AboutBoxVelrazo))
+        Me.OKButton = New System.Windows.Forms.Button()
+        Me.Label = New System.Windows.Forms.Label()
+        Me.Logo = New System.Windows.Forms.PictureBox()
+        CType(Me.Logo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'OKButton
+        '
+        Me.OKButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.OKButton.Location = New System.Drawing.Point(156, 137)
+        Me.OKButton.Name = "OKButton"
+        Me.OKButton.Size = New System.Drawing.Size(75, 24)
+        Me.OKButton.TabIndex = 0
+        Me.OKButton.Text = "&OK"
+        '
+        'Label
+        '
+        Me.Label.Location = New System.Drawing.Point(11, 70)
+        Me.Label.Name = "Label"
+        Me.Label.Size = New System.Drawing.Size(220, 64)
+        Me.Label.TabIndex = 1
+        Me.Label.Text = "Label1"
+        '
+        'Logo
+        '
+        Me.Logo.Image = My.Resources.Resources.promaxlogo
+        Me.Logo.Location = New System.Drawing.Point(12, 14)
+        Me.Logo.Name = "Logo"
+        Me.Logo.Size = New System.Drawing.Size(210, 36)
+        Me.Logo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Logo.TabIndex = 2
+        Me.Logo.TabStop = False
+        '
+        'AboutBoxVelrazo
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
+        Me.ClientSize = New System.Drawing.Size(230, 165)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Logo)
+        Me.Controls.Add(Me.Label)
+        Me.Controls.Add(Me.OKButton)
+        Me.DoubleBuffered = True
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "AboutBoxVelrazo"
+        Me.Padding = New System.Windows.Forms.Padding(9)
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        CType(Me.Logo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents OKButton As System.Windows.Forms.Button
+    Friend WithEvents Label As System.Windows.Forms.Label
+    Friend WithEvents Logo As System.Windows.Forms.PictureBox
+
+End Class

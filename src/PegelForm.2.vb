@@ -259,7 +259,7 @@ Partial Public Class PegelForm
     ''' Loaded stays False until the end, so SendPegel does nothing while the controls are being
     ''' filled.
     ''' </summary>
-    Private Sub PegelForm_Load(sender As Object, e As EventArgs)
+    Private Sub PegelForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Loaded = False
         InitLevels(a1, L1a)
         InitLevels(b1, L1b)

@@ -85,10 +85,10 @@ Partial Public Class PegelForm
             Summe.Text = 0
         End If
     End Sub
-    Private Sub Summe_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Summe_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Summe.MouseClick
         sender.DroppedDown = True
     End Sub
-    Private Sub Summe_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Summe_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Summe.SelectedIndexChanged
         Dim Diff
         ' IForm is True while the per-card loop runs, so reentering this handler during that time
         ' does nothing.
@@ -181,7 +181,7 @@ Partial Public Class PegelForm
         End If
     End Sub
 
-    Private Sub AutoLevelBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutoLevelBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoLevelBut.Click
         Me.Enabled = False
         Dim Level
 

@@ -79,7 +79,7 @@ Public Class hauptform
     Public GV As GVClass
     Public DUCCorr As Integer = 3
     Public NoPegelCorr, NoMSG, SendError, ScanModus As Boolean
-    Public WorkDir As String = My.Application.Info.DirectoryPath & "\"
+    Public WorkDir As String = IO.Path.GetDirectoryName(GetType(hauptform).Assembly.Location) & "\"
 
     ''' <summary>Output channels as "name;MHz": VHF K05-K12, special channels S11-S41, UHF K21-K69.</summary>
     Public arrD() As String = MakeChannelTable()
@@ -738,8 +738,9 @@ Public Class hauptform
             GV.RemotePort = Val(Split(hp, ":")(1))
             ComPortBut.Text = hp
         Else
-            GV.ComPort = sel
-            ComPortBut.Text = sel
+            ' ComPortForm lists port names in capitals; a Linux device name is found again in any case.
+            GV.ComPort = If(IO.Ports.SerialPort.GetPortNames.FirstOrDefault(Function(p) p.ToUpper = sel.ToUpper), sel)
+            ComPortBut.Text = GV.ComPort
         End If
         ReadHeadend()
     End Sub

@@ -449,6 +449,10 @@ Public Class HeadendState
         out.Add("u: " & tu.NetworkId)
         out.Add("SAT: " & If(card.InputType = "S2" AndAlso tu.Satellite <> "", tu.Satellite, "-"))
         out.Add("POL: " & If(r.Transponder IsNot Nothing, r.Transponder.Pol, "-"))
+        out.Add("EBENE: " & If(r.Transponder IsNot Nothing, r.Transponder.Pol & If(r.Transponder.FreqMHz > 11700, "H", "L"), "-"))
+        out.Add("R: " & card.OutSymbolRate)
+        Dim enc = card.Encoders(t)
+        If enc IsNot Nothing Then out.Add("SID: " & Hex4(enc.Sid)) : out.Add("NAME: " & enc.Name)
     End Sub
 
     Private Sub FrontEndLines(card As CardState, t As Integer, out As List(Of String))

@@ -1,0 +1,129 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs test bodies on one long-lived UI thread (the forms' default instances live there), starts
+''' the stand-in headend and answers the program's message and input boxes.
+''' </summary>
+Public Module Harness
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private Server As Headend.HeadendServer
+    ''' <summary>Texts of the message boxes the program showed, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers for the program's InputBox calls, taken in order.</summary>
+    Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>What a test does with the program's own modal dialogs (each dialog is handed in once).</summary>
+    Public OnModal As Action(Of Form)
+    Private ReadOnly Handled As New HashSet(Of Form)
+
+    Public ReadOnly Property Main As hauptform
+        Get
+            Return DH8TwinProgrammer.My.MyProject.Forms.hauptform
+        End Get
+    End Property
+
+    Public ReadOnly Property Stand As Headend.HeadendServer
+        Get
+            Return Server
+        End Get
+    End Property
+
+    ''' <summary>Runs Body on the UI thread with a fresh stand-in and main window; rethrows its failure.</summary>
+    Public Sub Run(ByVal Body As Action, Optional ByVal Connect As Boolean = True)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(AddressOf Loop_) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Prepare(Connect)
+                         Body()
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         Cleanup()
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(4)) Then Throw New TimeoutException("test body did not finish")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Sub Loop_()
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, AddressOf AnswerDialogs
+        t.Start()
+        For Each a In Work.GetConsumingEnumerable
+            a()
+        Next
+    End Sub
+
+    Private Sub Prepare(ByVal Connect As Boolean)
+        Dim temp = Path.Combine(Path.GetTempPath, "dh8tests")
+        If Directory.Exists(temp) Then Directory.Delete(temp, True)
+        Directory.CreateDirectory(temp)
+        Environment.SetEnvironmentVariable("Temp", temp)
+        Messages.Clear()
+        Answers.Clear()
+        OnModal = Nothing
+        Handled.Clear()
+        For Each k In {"RemoteIP", "SearchIP", "ServerIPName"}
+            My.Computer.Registry.SetValue(hauptform.RegKey, k, "127.0.0.1")
+        Next
+        Server = Headend.HeadendServer.Start(Path.GetDirectoryName(GetType(Headend.HeadendServer).Assembly.Location))
+        Main.Show()
+        If Connect Then
+            Main.GV.ComPort = "127.0.0.1"
+            Main.GV.RemotePort = 11221
+            Main.ReadHeadend()
+        End If
+    End Sub
+
+    Private Sub Cleanup()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        DH8TwinProgrammer.My.MyProject.Forms.hauptform = Nothing
+        If Server IsNot Nothing Then Server.Stop()
+        Server = Nothing
+    End Sub
+
+    ''' <summary>Closes each message box (keeping its text) and answers each input box.</summary>
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            If Not f.Modal Then Continue For
+            Dim n = f.GetType.Name
+            If n.Contains("MessageBox") Then
+                Dim fld = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text))
+                f.DialogResult = DialogResult.Yes
+                f.Close()
+            ElseIf n.Contains("InputBox") Or n.Contains("VBInput") Then
+                Dim box = f.Controls.OfType(Of TextBox).FirstOrDefault
+                If box IsNot Nothing And Answers.Count > 0 Then box.Text = Answers.Dequeue
+                f.DialogResult = DialogResult.OK
+            ElseIf OnModal IsNot Nothing AndAlso Handled.Add(f) Then
+                OnModal(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Calls a form's private method, e.g. an event handler.</summary>
+    Public Function CallPrivate(ByVal Target As Object, ByVal Name As String, ParamArray Args() As Object) As Object
+        Dim m = Target.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+        Try
+            Return m.Invoke(Target, Args)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>The stand-in's first headend.</summary>
+    Public Function Head(Optional ByVal n As Integer = 1) As Headend.HeadendState
+        Return Server.Headends(n)
+    End Function
+End Module

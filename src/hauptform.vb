@@ -261,11 +261,13 @@ Public Class hauptform
             GV.DH8TWINSoft = Val(GetValueLine(r, "SOFT:"))
             GV.DHxHeadend = Val(GetValueLine(r, "SLOTS:", True, "8"))
             GV.AttenuatorValue = Val(GetValueLine(r, "ATT:", True, "-1"))
+            Dim act = GV.ActiveSlot
             For n = 1 To 8
                 displayInfo("Reading slot " & n)
                 LoadSlotData(n)
             Next
             SetActiveSlot(0, False, False, False)
+            GV.ActiveSlot = act
             displayInfo("Headend " & GetValueLine(r, "HEADEND:") & " read")
         Else
             displayInfo("Headend not found")
@@ -440,7 +442,7 @@ Public Class hauptform
         SetActiveSlot(s, False, True, False)
         SendComdataS2Qam("SSTAT", r, False, 1.6D, False, True, False, False)
         GV.SlotData(s).SSTAT = r
-        For t = 0 To GV.SlotData(s).Channels - 1
+        For t = 0 To 3
             Dim cd = Tuner(s, t)
             r = ""
             SendComdataS2Qam(t & "J", r, False, 1.6D, False, True, False, False)

@@ -94,6 +94,7 @@ Public Module Harness
 
     ''' <summary>Closes each message box (keeping its text) and answers each input box.</summary>
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        Handled.RemoveWhere(Function(f) Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form).ToList
             If Not f.Modal Then Continue For
             Dim n = f.GetType.Name

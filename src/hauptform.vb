@@ -105,7 +105,11 @@ Public Class hauptform
         HeadendCombo.SelectedIndex = 0
         SlotCombo.SelectedIndex = 0
         HeadendTypeCombo.SelectedIndex = 0
-        ProtocolBut.Visible = Not My.Computer.Registry.GetValue(RegKey, "Protocol", "False") = "True"
+    End Sub
+
+    ''' <summary>The protocol window opens again when it was open at the last close.</summary>
+    Private Sub hauptform_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        If My.Computer.Registry.GetValue(RegKey, "Protocol", "False") = "True" Then ProtocolBut.PerformClick()
     End Sub
 
     Private Shared Function MakeChannelTable() As String()

@@ -74,6 +74,7 @@ Public Module Harness
         For Each k In {"RemoteIP", "SearchIP", "ServerIPName"}
             My.Computer.Registry.SetValue(hauptform.RegKey, k, "127.0.0.1")
         Next
+        My.Computer.Registry.SetValue(hauptform.RegKey, "Protocol", "False")
         Server = Headend.HeadendServer.Start(Path.GetDirectoryName(GetType(Headend.HeadendServer).Assembly.Location))
         Main.Show()
         If Connect Then

@@ -23,6 +23,31 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub SerialPortReadsTheHeadend()
+        Harness.Run(Sub()
+                        Dim link = Process.Start("socat", "pty,link=/dev/ttyUSB9,raw,echo=0 tcp:127.0.0.1:11221")
+                        Try
+                            Dim t = Main.NowTimer
+                            Do Until File.Exists("/dev/ttyUSB9") Or Main.NowTimer - t > 5
+                                Main.sleep(50)
+                            Loop
+                            OnModal = Sub(f)
+                                          Dim c = CType(f, ComPortForm)
+                                          c.ComList.SelectedItem = "/DEV/TTYUSB9"
+                                          c.OKBut.PerformClick()
+                                      End Sub
+                            Main.ComPortBut.PerformClick()
+                            Assert.Equal("/dev/ttyUSB9", Main.GV.ComPort)
+                            Assert.True(Main.SP1.IsOpen)
+                            Assert.Equal("S2->Twin CI", Main.GV.SlotData(2).CardType)
+                        Finally
+                            Main.ClosePort()
+                            link.Kill()
+                        End Try
+                    End Sub, False)
+    End Sub
+
+    <Fact>
     Public Sub SwitchingHeadendsKeepsEachOnesData()
         Harness.Run(Sub()
                         Main.HeadendCombo.SelectedIndex = 1

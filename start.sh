@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 dotnet build src/DH8TwinProgrammer.vbproj -nologo -v q
 dotnet build stubs/Headend/Headend.vbproj -nologo -v q
 export Temp="${Temp:-/tmp/dh8twin}" MONO_IOMAP=all LANG=de_DE.UTF-8 PATH="$PWD/stubs:$PATH"
-mkdir -p "$Temp" /fileserver.example/DH8TWINQAM
+mkdir -p "$Temp" /fileserver.example/DH8TWINQAM/DH8TWINQAM/bin/Release
 # Settings: the Wifi adapter's address, the adapter search address and the server point here.
 for k in RemoteIP SearchIP ServerIPName; do
   python3 - "$k" <<'PY'

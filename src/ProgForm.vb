@@ -148,6 +148,6 @@ Public Class ProgForm
     End Sub
 
     Private Sub Satellite_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Satellite.SelectedIndexChanged
-        FillProg()
+        If Loaded Then FillProg()
     End Sub
 End Class

@@ -83,7 +83,7 @@ Public Class transponderform
                     If UCase(splitFile(0)) = UCase(Satellite.Text) Then
                         ' Tp number is left-padded to three digits, "7" gives "007". Field 8 holds
                         ' the programs separated by "%%".
-                        datagrid.Rows.Add(Microsoft.VisualBasic.Right("00" + splitFile(1), 3), splitFile(2), splitFile(3), splitFile(4), splitFile(5), splitFile(8).Replace("%%", "; "), splitFile(6), splitFile(0), splitFile(9), splitFile(10), splitFile(11), splitFile(12), splitFile(13))
+                        datagrid.Rows.Add(Microsoft.VisualBasic.Right("00" + splitFile(1), 3), splitFile(2), splitFile(3), splitFile(4), splitFile(5), splitFile(8).Replace("%%", "; "), splitFile(6), splitFile(0), splitFile(9), splitFile(10), splitFile(11), splitFile(12))
                     End If
                 End If
             Next
@@ -397,7 +397,7 @@ ScanEnd:
             TPS = Split(data, vbCrLf)
             ' Sorted by whole line, so records group by satellite name.
             Array.Sort(TPS)    ' alphabetisch sortieren
-            For n As Integer = 0 To UBound(TPS) - 1
+            For n As Integer = 0 To UBound(TPS)
                 Dim datafile As Object = Split(TPS(n), Chr(9))    ' löscht alle Datensätze in der die Variable Trennzeichen missing
                 If UBound(datafile) > 5 Then
                     ' Records with seven or more fields are kept if field 6 has more than two

@@ -13,6 +13,8 @@ Public Module Harness
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the program's InputBox calls, taken in order.</summary>
     Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>How the program's message boxes are closed, taken in order (Yes when none is left).</summary>
+    Public ReadOnly Replies As New Queue(Of DialogResult)
     ''' <summary>What a test does with the program's own modal dialogs (each dialog is handed in once).</summary>
     Public OnModal As Action(Of Form)
     Private ReadOnly Handled As New HashSet(Of Form)
@@ -69,6 +71,7 @@ Public Module Harness
         Environment.SetEnvironmentVariable("Temp", temp)
         Messages.Clear()
         Answers.Clear()
+        Replies.Clear()
         OnModal = Nothing
         Handled.Clear()
         For Each k In {"RemoteIP", "SearchIP", "ServerIPName"}
@@ -88,7 +91,10 @@ Public Module Harness
         For Each f In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
-        DH8TwinProgrammer.My.MyProject.Forms.hauptform = Nothing
+        Dim forms = DH8TwinProgrammer.My.MyProject.Forms
+        For Each p In forms.GetType.GetProperties.Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
+            p.SetValue(forms, Nothing)
+        Next
         If Server IsNot Nothing Then Server.Stop()
         Server = Nothing
     End Sub
@@ -102,9 +108,9 @@ Public Module Harness
             If n.Contains("MessageBox") Then
                 Dim fld = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(fld IsNot Nothing, CStr(fld.GetValue(f)), f.Text))
-                f.DialogResult = DialogResult.Yes
+                f.DialogResult = If(Replies.Count > 0, Replies.Dequeue, DialogResult.Yes)
                 f.Close()
-            ElseIf n.Contains("InputBox") Or n.Contains("VBInput") Then
+            ElseIf n.Contains("InputBox") Or n.Contains("VBInput") Or f.GetType Is GetType(Form) Then
                 Dim box = f.Controls.OfType(Of TextBox).FirstOrDefault
                 If box IsNot Nothing And Answers.Count > 0 Then box.Text = Answers.Dequeue
                 f.DialogResult = DialogResult.OK

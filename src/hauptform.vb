@@ -337,7 +337,7 @@ Public Class hauptform
             cd.CIModule = GetValueLine(r, "CI:")
             cd.Satellite = GetValueLine(r, "SAT:")
             cd.Ebene = GetValueLine(r, "EBENE:")
-            cd.ServiceID = GetValueLine(r, "SID:").Replace("0x", "")
+            cd.ServiceID = GetValueLine(r, vbLf & "SID:").Replace("0x", "")
             cd.ProgramName = GetValueLine(r, "NAME:")
             cd.Errortxt = ""
         End If

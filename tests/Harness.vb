@@ -15,7 +15,7 @@ Public Module Harness
     Public ReadOnly Answers As New Queue(Of String)
     ''' <summary>How the program's message boxes are closed, taken in order (Yes when none is left).</summary>
     Public ReadOnly Replies As New Queue(Of DialogResult)
-    ''' <summary>What a test does with the program's own modal dialogs (each dialog is handed in once).</summary>
+    ''' <summary>What a test does with the program's own modal dialogs (each dialog is handed in once per opening).</summary>
     Public OnModal As Action(Of Form)
     Private ReadOnly Handled As New HashSet(Of Form)
 
@@ -115,6 +115,8 @@ Public Module Harness
                 If box IsNot Nothing And Answers.Count > 0 Then box.Text = Answers.Dequeue
                 f.DialogResult = DialogResult.OK
             ElseIf OnModal IsNot Nothing AndAlso Handled.Add(f) Then
+                ' Forgotten as soon as it closes, so a dialog the program reopens before the next tick is handed in again.
+                AddHandler f.VisibleChanged, Sub(s, ev) If Not CType(s, Form).Visible Then Handled.Remove(CType(s, Form))
                 OnModal(f)
             End If
         Next

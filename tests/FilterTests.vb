@@ -1,0 +1,286 @@
+''' <summary>
+''' Jobs 7-9: program filter (PIDFORM), CI filter (CIFilterform) and PID remap (PIDRemapForm), each
+''' opened the way the main window opens it, against the stand-in headend 1.
+''' </summary>
+Public Class FilterTests
+    ''' <summary>Clicks a main window button whose dialog opens modally, drives it, closes it; rethrows a failed check.</summary>
+    Private Shared Sub Open(ByVal But As Button, ByVal Drive As Action(Of Form))
+        Dim failure As Exception = Nothing
+        OnModal = Sub(f)
+                      Try
+                          Drive(f)
+                      Catch ex As Exception
+                          failure = ex
+                      End Try
+                      If f.Visible Then f.Close()
+                  End Sub
+        But.PerformClick()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Shared Function Items(ByVal Box As ListBox) As String()
+        Return Box.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray
+    End Function
+
+    Private Shared Function Ticked(ByVal Box As CheckedListBox) As String()
+        Return Box.CheckedItems.Cast(Of Object).Select(Function(x) CStr(x)).ToArray
+    End Function
+
+    ''' <summary>The commands the stand-in received from index From on.</summary>
+    Private Shared Function Sent(ByVal From As Integer) As List(Of String)
+        SyncLock Head.SyncRoot
+            Return Head.Received.Skip(From).ToList
+        End SyncLock
+    End Function
+
+    Private Shared Function Mark() As Integer
+        SyncLock Head.SyncRoot
+            Return Head.Received.Count
+        End SyncLock
+    End Function
+
+    ''' <summary>Runs the data-rate loop of the program filter; it ends when the focus moves on.</summary>
+    Private Shared Sub MeasureDataRate(ByVal p As PIDFORM)
+        Dim t As New Timer With {.Interval = 800}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               p.OKBut.Focus()
+                           End Sub
+        t.Start()
+        p.DatenRateBut.Focus()
+        p.DatenRateBut.PerformClick()
+        t.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ProgramFilterSetsTheCardsFilterAndShowsTheOverflow()
+        Harness.Run(Sub()
+                        Main.SlotCombo.SelectedIndex = 1
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal({"0x0081: 0x19Sky Cinema HD", "0x0082: 0x19Sky Atlantic HD", "0x0085: 0x01Sky Sport News"}, Items(p.FilterBoxA))
+                                              Assert.Equal(3, p.FilterBoxA.CheckedItems.Count)
+                                              Assert.Equal(4, p.FilterBoxB.CheckedItems.Count)
+                                              MeasureDataRate(p)
+                                              Assert.StartsWith("62.     30." & vbCrLf, p.DataRateText.Text)
+                                              Assert.True(p.Overflowlabel.Visible)
+                                              p.FilterBoxA.SetItemChecked(0, False)
+                                              Dim m = Mark()
+                                              p.SetFilterbutA.PerformClick()
+                                              Assert.Equal({"0R", "0O0", "0P0x0082", "0P0x0085", "SSAVE"}, Sent(m).Where(Function(c) c Like "0[ROP]*" Or c = "SSAVE"))
+                                              MeasureDataRate(p)
+                                              Assert.StartsWith("19.     30." & vbCrLf, p.DataRateText.Text)
+                                              Assert.False(p.Overflowlabel.Visible)
+                                          End Sub)
+                        Dim tu = Head.Slots(2).Tuners(0)
+                        Assert.False(tu.FilterAll)
+                        Assert.Equal({&H82, &H85}, tu.Filter)
+                        Assert.Equal(1, Head.Slots(2).SaveCount)
+                        With Main.GV.SlotData(2).A
+                            Assert.Equal("0x0082 0x0085 ", .Filter)
+                            Assert.Matches("^[^,]*Sky A[^,]*,[^,]*Sky S[^,]*,$", .PalPrg)
+                            Assert.Contains("O: 0", .Stat)
+                        End With
+                        Assert.Empty(Messages)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CiFilterDescramblesTheTickedProgramsAndTicksThemAgain()
+        Harness.Run(Sub()
+                        Main.SlotCombo.SelectedIndex = 0
+                        Dim m = Mark()
+                        Open(Main.CIFilterBut, Sub(f)
+                                                   Dim c = CType(f, CIFilterform)
+                                                   Assert.False(c.GroupBoxA.Enabled Or c.GroupBoxB.Enabled)
+                                               End Sub)
+                        Assert.DoesNotContain(Sent(m), Function(x) x.EndsWith("L"))
+                        Main.SlotCombo.SelectedIndex = 1
+                        m = Mark()
+                        Open(Main.CIFilterBut, Sub(f)
+                                                   Dim c = CType(f, CIFilterform)
+                                                   Assert.True(c.GroupBoxA.Enabled And c.GroupBoxB.Enabled)
+                                                   Assert.Equal(3, c.FilterBoxA.Items.Count)
+                                                   Assert.Empty(Ticked(c.FilterBoxA))
+                                                   c.FilterBoxA.SetItemChecked(0, True)
+                                                   c.SetFilterbutA.PerformClick()
+                                                   c.SetPrgFilterCheck.Checked = True
+                                                   c.FilterBoxB.SetItemChecked(3, True)
+                                                   c.SetFilterbutB.PerformClick()
+                                               End Sub)
+                        Dim s = Sent(m)
+                        Assert.Equal({"0K", "0V0x0081", "SSAVE", "1K", "1R", "1O0", "1P0x6F41", "1V0x6F41", "SSAVE"}, s.Where(Function(c) c Like "[01][KROPV]*" Or c = "SSAVE"))
+                        Dim a = Head.Slots(2).Tuners(0), b = Head.Slots(2).Tuners(1)
+                        Assert.Equal({&H81}, a.CiFilter)
+                        Assert.True(a.FilterAll)
+                        Assert.Equal({&H6F41}, b.CiFilter)
+                        Assert.Equal({&H6F41}, b.Filter)
+                        Assert.False(b.FilterAll)
+                        Assert.Equal("0x0081 ", Main.GV.SlotData(2).A.CIFilter)
+                        Open(Main.CIFilterBut, Sub(f)
+                                                   Dim c = CType(f, CIFilterform)
+                                                   Assert.Equal({"0x0081: 0x19Sky Cinema HD"}, Ticked(c.FilterBoxA))
+                                                   Assert.Equal({"0x6F41: 0x01BR Fernsehen"}, Ticked(c.FilterBoxB))
+                                               End Sub)
+                        Assert.Empty(Messages)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PidRemapSortsDeletesResetsAndRemapsTheTsid()
+        Harness.Run(Sub()
+                        Main.SlotCombo.SelectedIndex = 0
+                        Dim tu = Head.Slots(1).Tuners(0)
+                        Open(Main.PIDRemapBut, Sub(f)
+                                                   Dim r = CType(f, PIDRemapForm)
+                                                   Assert.Equal(4, r.FilterBoxA.Items.Count)
+                                                   Assert.Equal("0x2B66: 0x19ZDF HD", r.FilterBoxA.Text)
+                                                   Assert.Equal({"0x1A2A Video (6698)", "0x1A2B Audio (6699)", "0x1A2E VT/AC3 (6702)", "0x1A30 VT/AC3 (6704)"}, Items(r.PIDBOX))
+                                                   r.PIDBOX.SelectedIndex = 1 : r.SortBut.PerformClick()
+                                                   r.PIDBOX.SelectedIndex = 0 : r.SortBut.PerformClick()
+                                                   r.PIDBOX.SelectedIndex = 3 : r.DELBut.PerformClick()
+                                                   r.SetSortBut.PerformClick()
+                                                   Assert.Equal({&H1A2B, &H1A2A}, tu.PidSort.Single(Function(p) p.Key = &H2B66).Value)
+                                                   Assert.Equal({&H1A30}, tu.PidDelete)
+                                                   Assert.Equal(1, Head.Slots(1).PidSaveCount)
+                                                   CallPrivate(r, "FilterBoxA_MouseUp", Nothing, Nothing)
+                                                   Assert.Equal({"0x1A2B", "0x1A2A"}, Items(r.PIDSortOrderBox))
+                                                   Assert.Equal({"0x1A30"}, Items(r.PIDDeleteBox))
+                                                   r.ResetStreamBut.PerformClick()
+                                                   Assert.Empty(tu.PidSort)
+                                                   Assert.Empty(r.PIDSortOrderBox.Items)
+                                                   Assert.Equal({&H1A30}, tu.PidDelete)
+                                                   r.ResetCardBut.PerformClick()
+                                                   Assert.Empty(tu.PidDelete)
+                                                   Assert.Equal(3, Head.Slots(1).PidSaveCount)
+                                                   r.TSIDTextbox.Text = "1000"
+                                                   r.ChangeTSIDBut.PerformClick()
+                                               End Sub)
+                        Assert.Contains("0z0x3E8", Sent(0))
+                        Assert.Equal(1000, tu.RemapTsid)
+                        Assert.Equal(1, Head.Slots(1).SaveCount)
+                        Assert.Equal("1000", Main.GV.SlotData(1).A.RemapTSID)
+                        Open(Main.PIDRemapBut, Sub(f)
+                                                   Dim r = CType(f, PIDRemapForm)
+                                                   Assert.Equal("1000", r.TSIDTextbox.Text)
+                                                   r.ResetTSIDBut.PerformClick()
+                                                   Assert.Equal("12020", r.TSIDTextbox.Text)
+                                               End Sub)
+                        Assert.Equal(0, tu.RemapTsid)
+                        Assert.Equal("", Main.GV.SlotData(1).A.RemapTSID)
+                        Assert.Empty(Messages)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoPatOrAnEmptyReplyListsOnlyNoPat()
+        Harness.Run(Sub()
+                        Main.SlotCombo.SelectedIndex = 4
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal(4, p.FilterBoxA.Items.Count)
+                                              Assert.Equal({"No PAT"}, Items(p.FilterBoxB))
+                                          End Sub)
+                        Main.GVArr.UseTCP = True
+                        Main.GV.RemotePort = 11229
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal({"No PAT"}, Items(p.FilterBoxA))
+                                              Assert.Equal({"No PAT"}, Items(p.FilterBoxB))
+                                          End Sub)
+                        Main.GVArr.UseTCP = False
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CofdmOutputNeverSendsO1()
+        Harness.Run(Sub()
+                        Main.SlotCombo.SelectedIndex = 4
+                        Dim m = Mark()
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal(4, p.FilterBoxA.CheckedItems.Count)
+                                              p.SetFilterbutA.PerformClick()
+                                          End Sub)
+                        Assert.Contains("0O0", Sent(m))
+                        Assert.DoesNotContain("0O1", Sent(m))
+                        Dim tu = Head.Slots(5).Tuners(0)
+                        Assert.False(tu.FilterAll)
+                        Assert.Equal({&H2B66, &H2B7A, &H2B7C, &H2B84}, tu.Filter)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheListKeepsTheSidInItsFirstSixCharacters()
+        Harness.Run(Sub()
+                        Dim tu = Head.Slots(1).Tuners(1)
+                        SyncLock Head.SyncRoot
+                            tu.FilterAll = False
+                            tu.Filter.AddRange({&H2848, &H284A})
+                        End SyncLock
+                        Main.SlotCombo.SelectedIndex = 0
+                        Dim m = 0
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal({"0x2846", "0x2848", "0x2849", "0x284A"}, Items(p.FilterBoxB).Select(Function(x) Left(x, 6)))
+                                              Assert.Equal({"0x2848: 0x19arte HD", "0x284A: 0x19ONE HD"}, Ticked(p.FilterBoxB))
+                                              m = Mark()
+                                              p.SetFilterbutB.PerformClick()
+                                          End Sub)
+                        Assert.Equal({"1P0x2848", "1P0x284A"}, Sent(m).Where(Function(c) c.StartsWith("1P")))
+                        Assert.Equal({&H2848, &H284A}, tu.Filter)
+                        Assert.Equal("0x2848 0x284A ", Main.GV.SlotData(1).B.Filter)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnAllTickedListIsAnEmptyFilterWithTheOutputFlagOn()
+        Harness.Run(Sub()
+                        Dim tu = Head.Slots(3).Tuners(2)
+                        SyncLock Head.SyncRoot
+                            tu.FilterAll = False
+                        End SyncLock
+                        Main.SlotCombo.SelectedIndex = 2
+                        Main.GOTOCDBut.PerformClick()
+                        Dim m = Mark()
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal("Tuner C", p.GroupBoxA.Text)
+                                              Assert.Equal(3, p.FilterBoxA.Items.Count)
+                                              Assert.Empty(Ticked(p.FilterBoxA))
+                                              p.SetAllA.PerformClick()
+                                              p.SetFilterbutA.PerformClick()
+                                          End Sub)
+                        Assert.Contains("2O1", Sent(m))
+                        Assert.DoesNotContain(Sent(m), Function(c) c.StartsWith("2P"))
+                        Assert.True(tu.FilterAll)
+                        Assert.Empty(tu.Filter)
+                        Assert.Equal("", Main.GV.SlotData(3).C.Filter)
+                        Assert.Contains("O: 1", Main.GV.SlotData(3).C.Stat)
+                        Open(Main.PIDBut, Sub(f)
+                                              Dim p = CType(f, PIDFORM)
+                                              Assert.Equal(3, p.FilterBoxA.CheckedItems.Count)
+                                          End Sub)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheTsidIsShownAsHex()
+        Harness.Run(Sub()
+                        SyncLock Head.SyncRoot
+                            Head.Slots(1).Tuners(1).RemapTsid = &H1234
+                        End SyncLock
+                        Main.ReadHeadend()
+                        Main.SlotCombo.SelectedIndex = 0
+                        Open(Main.PIDRemapBut, Sub(f)
+                                                   Dim r = CType(f, PIDRemapForm)
+                                                   Assert.Equal("12020", r.TSIDTextbox.Text)
+                                                   Assert.Equal("TS ID (0x2EF4 hex)", r.TSIDBOX.Text)
+                                                   r.RadioButtonB.Checked = True
+                                                   CallPrivate(r, "RadioButtonB_MouseClick", Nothing, Nothing)
+                                                   Assert.Equal("4660", r.TSIDTextbox.Text)
+                                                   Assert.Equal("TS ID (0x1234 hex)", r.TSIDBOX.Text)
+                                               End Sub)
+                    End Sub)
+    End Sub
+End Class

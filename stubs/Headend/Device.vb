@@ -484,7 +484,8 @@ Public Class HeadendState
             out.Add("NO PAT")
             Return
         End If
-        out.Add("PAT TSID " & Hex4(r.Tsid) & " ONID " & Hex4(r.Onid) & " services " & r.Services.Count)
+        ' header: the number of services, kept short because LCNForm.AddPat parses every line longer than 3 characters
+        out.Add(CStr(r.Services.Count))
         For Each s In r.Services
             out.Add(Hex4(s.Sid) & ": 0x" & s.ServiceType.ToString("X2") & s.Name)
         Next

@@ -222,19 +222,19 @@ Partial Public Class UberwachungsForm
                                             ' current value is above zero. If the INACC line is
                                             ' missing, the "-1" default keeps this check from
                                             ' firing.
-                                            If InAccArr((((s - 1) * 8) + fk), 1) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1")) > 0 Then
+                                            If InAccArr((((s - 1) * 8) + fk), 1) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 2) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1")) > 0 Then
+                                            If InAccArr((((s - 1) * 8) + fk), 2) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).B.Errortxt = "INACC Err b:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 3) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1")) > 0 Then
+                                            If InAccArr((((s - 1) * 8) + fk), 3) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).C.Errortxt = "INACC Err c:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 4) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1")) > 0 Then
+                                            If InAccArr((((s - 1) * 8) + fk), 4) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).D.Errortxt = "INACC Err d:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1")
                                             End If
                                         End If

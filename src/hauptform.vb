@@ -454,7 +454,7 @@ Public Class hauptform
             If GetValueLine(r, " - Status      : ") = "lock" Then
                 cd.LockInfo = "Lock / " & GetValueLine(r, " - Datarate    : ") & " Mbit/s"
                 cd.Errortxt = If(GetValueLine(r, " - Overflow    : ") = "1", "overflow", "")
-            Else
+            ElseIf t < GV.SlotData(s).Channels Then     ' a tuner the card lacks is no lock fault
                 cd.LockInfo = "nolock"
                 cd.Errortxt = "nolock"
             End If

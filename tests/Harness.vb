@@ -103,7 +103,7 @@ Public Module Harness
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         Handled.RemoveWhere(Function(f) Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Modal Then Continue For
+            If Not f.Modal Or Not f.Visible Then Continue For       ' a dialog closed by Hide stays Modal
             Dim n = f.GetType.Name
             If n.Contains("MessageBox") Then
                 Dim fld = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

@@ -471,7 +471,7 @@ Public Class HeadendState
         out.Add(" - Status      : " & If(r.Locked, "lock", "nolock"))
         out.Add(" - Power       : " & D1(r.Power) & " dBm")
         out.Add(" - C/N         : " & D1(If(r.Locked, r.CN, 0.0)) & " dB")
-        out.Add(" - BER         : " & D1(ber))
+        out.Add(" - BER         : " & D1(ber) & "E-7")
         out.Add(" - Error Count : " & tu.ErrorCount)
         If r.Modulation <> "" Then out.Add(r.Modulation)
         out.Add(" - Datarate    : " & D1(rate))

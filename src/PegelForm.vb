@@ -17,6 +17,9 @@ Partial Public Class PegelForm
             Case "a"
                 kanal_x = 1
                 Pegel = -(hauptform.GV.SlotData(Slot).A.Attenuator + hauptform.GV.SlotData(Slot).A.ZFAttenuator)
+                ' As for channel B, off DUC and four-channel cards A.Attenuator is the whole level;
+                ' the pad SendPegel splits off above 30 (kept in A.ZFAttenuator) is part of it.
+                If Not (hauptform.GV.SlotData(Slot).DucCard Or hauptform.GV.SlotData(Slot).Channels = 4) Then Pegel = -hauptform.GV.SlotData(Slot).A.Attenuator
                 ModKanal = hauptform.GV.SlotData(Slot).A.ModKanal
                 HD = IIf(hauptform.GV.SlotData(Slot).A.QAMConstellation = 256, " HD", "")
             Case "b"

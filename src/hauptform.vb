@@ -733,11 +733,11 @@ Public Class hauptform
 #Region "Dialogs"
     ''' <summary>Port choice: a COM port, "host:port" of a headend or "Wifi-IP" (the adapter search).</summary>
     Private Sub ComPortBut_Click(sender As Object, e As EventArgs) Handles ComPortBut.Click
-        ComPortForm.ShowDialog()
+        ShowModal(ComPortForm)
         Dim sel = ComPortForm.ComList.Text
         If sel = "" Then Exit Sub
         If sel = "Wifi-IP" Then
-            WifiForm.ShowDialog()
+            ShowModal(WifiForm)
         ElseIf sel.Contains(":") Then
             Dim hp = Split(sel, " - ")(UBound(Split(sel, " - ")))
             GV.ComPort = Split(hp, ":")(0)
@@ -759,7 +759,7 @@ Public Class hauptform
     End Sub
 
     Private Sub transponderA_DoubleClick(sender As Object, e As EventArgs) Handles transponderA.DoubleClick, TransponderB.DoubleClick, TransponderBut.Click
-        If transponderform.ShowDialog() <> DialogResult.OK Or transponderform.datagrid.RowCount = 0 Then Exit Sub
+        If ShowModal(transponderform) <> DialogResult.OK Or transponderform.datagrid.RowCount = 0 Then Exit Sub
         Dim row = transponderform.datagrid.Rows(transponderform.RowNr)
         Dim isB = sender Is TransponderB
         Dim f = If(isB, satfreqB, satfreqA), sr = If(isB, symbolrateB, symbolrateA), tp = If(isB, TransponderB, transponderA)
@@ -770,10 +770,10 @@ Public Class hauptform
 
     Private Sub AboutBut_Click(sender As Object, e As EventArgs) Handles AboutBut.Click
         Select Case My.Computer.Registry.GetValue(RegKey, "Brand", "Velrevia")
-            Case "Delta" : AboutBoxDelta.ShowDialog()
-            Case "Synorex" : AboutBoxSynorex.ShowDialog()
-            Case "Velrazo" : AboutBoxVelrazo.ShowDialog()
-            Case Else : AboutBoxVelrevia.ShowDialog()
+            Case "Delta" : ShowModal(AboutBoxDelta)
+            Case "Synorex" : ShowModal(AboutBoxSynorex)
+            Case "Velrazo" : ShowModal(AboutBoxVelrazo)
+            Case Else : ShowModal(AboutBoxVelrevia)
         End Select
     End Sub
 
@@ -792,9 +792,20 @@ Public Class hauptform
         If sender Is LCNBut Then f = LCNForm
         If sender Is OffsetBut Then f = OffSetForm
         If sender Is ProgBut Then f = ProgForm
-        f.ShowDialog()
+        ShowModal(f)
         ShowSlots()
     End Sub
+
+    ''' <summary>
+    ''' Shows a dialog; under Mono a dialog that ends itself with Hide leaves the other windows
+    ''' disabled, so they are enabled again.
+    ''' </summary>
+    Private Function ShowModal(ByVal f As Form) As DialogResult
+        ShowModal = f.ShowDialog()
+        For Each o As Form In Application.OpenForms
+            o.Enabled = True
+        Next
+    End Function
 #End Region
 
 End Class

@@ -132,6 +132,48 @@ Public Module Harness
         End Try
     End Function
 
+    ''' <summary>
+    ''' Clicks Opener and runs Body on the first dialog of type T it opens, from that dialog's own message
+    ''' loop, so the message and input boxes Body raises are answered; Nested gets every other dialog.
+    ''' Closes the dialog afterwards and rethrows a failed check.
+    ''' </summary>
+    Public Sub Drive(Of T As Form)(ByVal Opener As Button, ByVal Body As Action(Of T), Optional ByVal Nested As Action(Of Form) = Nothing)
+        Dim failure As Exception = Nothing
+        Dim dialog As T = Nothing
+        OnModal = Sub(f)
+                      If dialog IsNot Nothing OrElse Not TypeOf f Is T Then
+                          If Nested IsNot Nothing Then Nested(f)
+                          Exit Sub
+                      End If
+                      dialog = CType(f, T)
+                      f.BeginInvoke(New Action(Sub()
+                                                   Try
+                                                       Body(dialog)
+                                                   Catch ex As Exception
+                                                       failure = ex
+                                                   End Try
+                                                   If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                               End Sub))
+                  End Sub
+        Opener.PerformClick()
+        Assert.NotNull(dialog)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>How many commands headend 1 of the stand-in has received so far, for SentSince.</summary>
+    Public Function Mark() As Integer
+        SyncLock Head.SyncRoot
+            Return Head.Received.Count
+        End SyncLock
+    End Function
+
+    ''' <summary>The commands headend 1 received since Mark (a count).</summary>
+    Public Function SentSince(ByVal Mark As Integer) As List(Of String)
+        SyncLock Head.SyncRoot
+            Return Head.Received.Skip(Mark).ToList
+        End SyncLock
+    End Function
+
     ''' <summary>The stand-in's first headend.</summary>
     Public Function Head(Optional ByVal n As Integer = 1) As Headend.HeadendState
         Return Server.Headends(n)

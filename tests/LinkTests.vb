@@ -10,6 +10,7 @@ Public Class LinkTests
                                       c.OKBut.PerformClick()
                                   End Sub
                         Main.ComPortBut.PerformClick()
+                        Assert.True(Main.Enabled)
                         Assert.Equal("S2->Quad", Main.GV.SlotData(1).CardType)
                         Assert.Equal(4, Main.GV.SlotData(1).Channels)
                         Assert.Equal(Main.QamType, Main.GV.SlotData(1).OutputType)

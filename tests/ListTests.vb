@@ -8,24 +8,6 @@ Public Class ListTests
         Return Environment.GetEnvironmentVariable("Temp") & "\" & Name
     End Function
 
-    ''' <summary>Clicks Button of the main window and runs Drive on the dialog it opens, once that shows.</summary>
-    Private Shared Sub Through(Of T As Form)(ByVal Button As Button, ByVal Drive As Action(Of T))
-        DH8TwinProgrammer.My.MyProject.Forms.transponderform = Nothing
-        DH8TwinProgrammer.My.MyProject.Forms.ProgForm = Nothing
-        Dim failure As Exception = Nothing
-        ' Drive runs from the dialog's own message loop, so the message boxes it raises are answered.
-        OnModal = Sub(f) f.BeginInvoke(Sub()
-                                           Try
-                                               Drive(CType(f, T))
-                                           Catch ex As Exception
-                                               failure = ex
-                                           End Try
-                                           If f.Visible Then f.Close()
-                                       End Sub)
-        Button.PerformClick()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
     Private Shared Sub RightClick(ByVal Target As Form, ByVal Handler As String, ByVal Sender As Control)
         CallPrivate(Target, Handler, Sender, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
     End Sub
@@ -43,15 +25,15 @@ Public Class ListTests
         Harness.Run(Sub()
                         Main.SlotCombo.SelectedIndex = 2
                         Answers.Enqueue("Euronews")
-                        Through(Of transponderform)(Main.TransponderBut,
-                                                    Sub(t)
-                                                        t.Satellite.SelectedItem = "Hotbird 13.0E"
-                                                        Assert.Equal({"10992", "11034", "11727"}, Column(t.datagrid, 2))
-                                                        t.SearchBut.PerformClick()
-                                                        Assert.Equal({"11034"}, Column(t.datagrid, 2))
-                                                        t.datagrid.CurrentCell = t.datagrid.Rows(0).Cells(1)
-                                                        t.OK_Button.PerformClick()
-                                                    End Sub)
+                        Drive(Of transponderform)(Main.TransponderBut,
+                                                  Sub(t)
+                                                      t.Satellite.SelectedItem = "Hotbird 13.0E"
+                                                      Assert.Equal({"10992", "11034", "11727"}, Column(t.datagrid, 2))
+                                                      t.SearchBut.PerformClick()
+                                                      Assert.Equal({"11034"}, Column(t.datagrid, 2))
+                                                      t.datagrid.CurrentCell = t.datagrid.Rows(0).Cells(1)
+                                                      t.OK_Button.PerformClick()
+                                                  End Sub)
                         Assert.Equal("11034", Main.satfreqA.Text)
                         Main.sendalltunerdata1.PerformClick()
                         Assert.Equal(11034000L, Head.Slots(3).Tuners(0).T)
@@ -68,25 +50,25 @@ Public Class ListTests
         Dim shipped = File.ReadAllBytes(WorkDir & "Satfreq.txt")
         Try
             Harness.Run(Sub()
-                            Through(Of transponderform)(Main.TransponderBut,
-                                                        Sub(t)
-                                                            t.PrintBut.PerformClick()
-                                                            Assert.Contains(Line("0004", "12188", "27500", "3/4", "H/H", "1061", "0001", "", "RTL         ", "RTL Television  RTL Zwei  VOX  Super RTL  n-tv"), File.ReadAllText(TempFile("SatList.txt")))
-                                                            t.datagrid.CurrentCell = t.datagrid.Rows(3).Cells(1)
-                                                            RightClick(t, "datagrid_MouseUp", t.datagrid)
-                                                            Assert.Equal({"11362", "11494", "11914", "12266"}, Column(t.datagrid, 2))
-                                                            Assert.DoesNotContain(vbTab & "12188" & vbTab, File.ReadAllText(TempFile("SatfreqUpdated.txt")))
-                                                            t.Button1.PerformClick()
-                                                            Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
-                                                            Assert.Equal({"11362", "11494", "11914", "12188", "12266"}, Column(t.datagrid, 2))
-                                                            RightClick(t, "datagrid_MouseUp", t.datagrid)
-                                                            Dim updated = File.ReadAllText(TempFile("SatfreqUpdated.txt"))
-                                                            RightClick(t, "Label2_MouseClick", t.Label2)
-                                                            Assert.Equal(updated, File.ReadAllText(Share & "Satfreq.txt"))
-                                                            Assert.Equal(updated, File.ReadAllText(Share & "DH8TWINQAM\bin\Release\Satfreq.txt"))
-                                                            Assert.Equal(updated, File.ReadAllText(WorkDir & "Satfreq.txt"))
-                                                            Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
-                                                        End Sub)
+                            Drive(Of transponderform)(Main.TransponderBut,
+                                                      Sub(t)
+                                                          t.PrintBut.PerformClick()
+                                                          Assert.Contains(Line("0004", "12188", "27500", "3/4", "H/H", "1061", "0001", "", "RTL         ", "RTL Television  RTL Zwei  VOX  Super RTL  n-tv"), File.ReadAllText(TempFile("SatList.txt")))
+                                                          t.datagrid.CurrentCell = t.datagrid.Rows(3).Cells(1)
+                                                          RightClick(t, "datagrid_MouseUp", t.datagrid)
+                                                          Assert.Equal({"11362", "11494", "11914", "12266"}, Column(t.datagrid, 2))
+                                                          Assert.DoesNotContain(vbTab & "12188" & vbTab, File.ReadAllText(TempFile("SatfreqUpdated.txt")))
+                                                          t.Button1.PerformClick()
+                                                          Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
+                                                          Assert.Equal({"11362", "11494", "11914", "12188", "12266"}, Column(t.datagrid, 2))
+                                                          RightClick(t, "datagrid_MouseUp", t.datagrid)
+                                                          Dim updated = File.ReadAllText(TempFile("SatfreqUpdated.txt"))
+                                                          RightClick(t, "Label2_MouseClick", t.Label2)
+                                                          Assert.Equal(updated, File.ReadAllText(Share & "Satfreq.txt"))
+                                                          Assert.Equal(updated, File.ReadAllText(Share & "DH8TWINQAM\bin\Release\Satfreq.txt"))
+                                                          Assert.Equal(updated, File.ReadAllText(WorkDir & "Satfreq.txt"))
+                                                          Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
+                                                      End Sub)
                             Assert.Equal({"Show all programs " & vbCrLf & "Zeige alle Programme", "Delete Transponder", "Revert to original transponderlisting",
                                           "Delete Transponder", "Copy to original transponderlisting"}, Messages)
                         End Sub)
@@ -102,8 +84,8 @@ Public Class ListTests
         Harness.Run(Sub()
                         Main.GVArr.InHouse = True
                         Replies.Enqueue(DialogResult.No)    ' "delete empty transponders ?": keep the new one
-                        Through(Of transponderform)(Main.TransponderBut,
-                                                    Sub(t) CallPrivate(t, "ScanBut_MouseDown", t.ScanBut, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                        Drive(Of transponderform)(Main.TransponderBut,
+                                                  Sub(t) CallPrivate(t, "ScanBut_MouseDown", t.ScanBut, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
                         Assert.Equal({"delete empty transponders ?"}, Messages)
                         Dim updated = File.ReadAllText(TempFile("SatfreqUpdated.txt"))
                         Assert.Contains(Line("Astra 19.2E", "1111", "", "12603", "V", "22000", "", "", "", "", "", "", "5/6", ""), updated)
@@ -117,8 +99,8 @@ Public Class ListTests
     Public Sub AnUpdatedListOfFewerThanThreeLinesFallsBackToTheShippedList()
         Harness.Run(Sub()
                         File.WriteAllText(TempFile("SatfreqUpdated.txt"), Line("Astra 19.2E", "9", "Test", "12603", "V", "22000", "", "-", "X", "1", "1", "-", "5/6", "-"))
-                        Through(Of transponderform)(Main.TransponderBut,
-                                                    Sub(t) Assert.Equal({"11362", "11494", "11914", "12188", "12266"}, Column(t.datagrid, 2)))
+                        Drive(Of transponderform)(Main.TransponderBut,
+                                                  Sub(t) Assert.Equal({"11362", "11494", "11914", "12188", "12266"}, Column(t.datagrid, 2)))
                         Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
                     End Sub, False)
     End Sub
@@ -147,17 +129,17 @@ Public Class ListTests
         File.Delete(fav)
         Try
             Harness.Run(Sub()
-                            Through(Of ProgForm)(Main.ProgBut,
-                                                 Sub(p)
-                                                     Assert.Equal({"Fav Liste", "Astra 19.2E", "Hotbird 13.0E"}, p.Satellite.Items.Cast(Of String))
-                                                     p.Satellite.SelectedItem = "Hotbird 13.0E"
-                                                     Dim names = Column(p.datagrid, 1)
-                                                     Assert.Equal(10, names.Length)
-                                                     CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, Array.IndexOf(names, "Euronews")))
-                                                     p.Satellite.SelectedItem = "Fav Liste"
-                                                     Assert.Equal({"Euronews"}, Column(p.datagrid, 1))
-                                                     p.OK_Button.PerformClick()
-                                                 End Sub)
+                            Drive(Of ProgForm)(Main.ProgBut,
+                                               Sub(p)
+                                                   Assert.Equal({"Fav Liste", "Astra 19.2E", "Hotbird 13.0E"}, p.Satellite.Items.Cast(Of String))
+                                                   p.Satellite.SelectedItem = "Hotbird 13.0E"
+                                                   Dim names = Column(p.datagrid, 1)
+                                                   Assert.Equal(10, names.Length)
+                                                   CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, Array.IndexOf(names, "Euronews")))
+                                                   p.Satellite.SelectedItem = "Fav Liste"
+                                                   Assert.Equal({"Euronews"}, Column(p.datagrid, 1))
+                                                   p.OK_Button.PerformClick()
+                                               End Sub)
                             Assert.Equal(Line("Euronews", "002", "Various", "11034", "V", "27500", "Hotbird 13.0E", ""), File.ReadAllText(fav))
                             Assert.Equal({"Euronews copied to favorites"}, Messages)
                         End Sub, False)
@@ -177,8 +159,8 @@ Public Class ListTests
                                               Line("Astra 19.2E", "2", "ARD", "11034", "V", "22000", "03.03.2024", "-", "x", "1", "1", "-", "2/3", "-") &
                                               Line("Hotbird 13.0E", "2", "First", "11034", "V", "27500", "01.02.2024", "-", "Euronews", "3100", "318", "-", "3/4", "-") &
                                               Line("Hotbird 13.0E", "7", "Second", "11034", "V", "27500", "05.06.2024", "-", "Euronews", "3100", "318", "-", "3/4", "-"))
-                            Through(Of ProgForm)(Main.ProgBut,
-                                                 Sub(p) CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, 0)))
+                            Drive(Of ProgForm)(Main.ProgBut,
+                                               Sub(p) CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, 0)))
                             Assert.Equal(Line("Euronews", "2", "First", "11034", "V", "27500", "Hotbird 13.0E", "01.02.2024"), File.ReadAllText(fav))
                         End Sub, False)
         Finally
@@ -195,8 +177,8 @@ Public Class ListTests
         Try
             Harness.Run(Sub()
                             Replies.Enqueue(DialogResult.OK)    ' "Delete?" OK
-                            Through(Of ProgForm)(Main.ProgBut,
-                                                 Sub(p) CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, 0)))
+                            Drive(Of ProgForm)(Main.ProgBut,
+                                               Sub(p) CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, 0)))
                             Assert.Equal(kept, File.ReadAllText(fav))
                             Assert.Equal({"Rai 1 Delete?", "Rai 1 Deleted"}, Messages)
                         End Sub, False)

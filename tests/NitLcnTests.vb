@@ -11,27 +11,6 @@ Public Class NitLcnTests
         Main.LoadHeadend(1, False)
     End Sub
 
-    ''' <summary>
-    ''' Opens the dialog with the main window's button and runs Body in the dialog's own message loop
-    ''' (not inside the harness's timer tick), so the message and input boxes it shows are answered.
-    ''' </summary>
-    Private Shared Sub Drive(Of T As Form)(ByVal Opener As Button, ByVal Body As Action(Of T))
-        Dim failure As Exception = Nothing
-        OnModal = Sub(f)
-                      If Not TypeOf f Is T Then Exit Sub
-                      f.BeginInvoke(Sub()
-                                        Try
-                                            Body(CType(f, T))
-                                        Catch ex As Exception
-                                            failure = ex
-                                        End Try
-                                        If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                                    End Sub)
-                  End Sub
-        Opener.PerformClick()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
     ''' <summary>Answers the file dialog D with FileName as soon as it shows.</summary>
     Private Shared Sub AnswerFile(ByVal D As FileDialog, ByVal FileName As String, ByVal Owner As Control)
         Owner.BeginInvoke(Sub()

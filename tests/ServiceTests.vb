@@ -2,47 +2,6 @@
 Public Class ServiceTests
 
     ''' <summary>
-    ''' Clicks a main-window button that opens a dialog with ShowDialog and runs Body on that dialog.
-    ''' Body runs after the harness's check, so the message, input and file boxes it opens are
-    ''' answered too (Nested gets every other dialog); the dialog is closed afterwards.
-    ''' </summary>
-    Private Shared Sub Through(ByVal Opener As Button, ByVal Body As Action(Of Form), Optional ByVal Nested As Action(Of Form) = Nothing)
-        Dim failure As Exception = Nothing
-        Dim dialog As Form = Nothing
-        OnModal = Sub(f)
-                      If dialog IsNot Nothing Then
-                          If Nested IsNot Nothing Then Nested(f)
-                          Exit Sub
-                      End If
-                      dialog = f
-                      f.BeginInvoke(New Action(Sub()
-                                                   Try
-                                                       Body(f)
-                                                   Catch ex As Exception
-                                                       failure = ex
-                                                   End Try
-                                                   If f.Visible Then f.Close()
-                                               End Sub))
-                  End Sub
-        Opener.PerformClick()
-        Assert.NotNull(dialog)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    ''' <summary>The commands headend 1 received since Mark (a count), without the slot selections.</summary>
-    Private Shared Function SentSince(ByVal Mark As Integer) As List(Of String)
-        SyncLock Head.SyncRoot
-            Return Head.Received.Skip(Mark).Where(Function(c) Not c.StartsWith("HSLOT")).ToList
-        End SyncLock
-    End Function
-
-    Private Shared Function Mark() As Integer
-        SyncLock Head.SyncRoot
-            Return Head.Received.Count
-        End SyncLock
-    End Function
-
-    ''' <summary>
     ''' Puts the Explorer stand-in (stubs/explorer.exe) on PATH behind a small script that keeps
     ''' what it prints in Temp\explorer.log; returns a function that waits for and reads that log.
     ''' </summary>
@@ -81,37 +40,37 @@ Public Class ServiceTests
                         Dim batch = Path.Combine(Environment.GetEnvironmentVariable("Temp"), "service.txt")
                         File.WriteAllText(batch, "Service batch" & vbCrLf & "0?" & vbCrLf & "SINFO")
                         Dim m = 0
-                        Through(Main.OffsetBut,
-                                Sub(f)
-                                    Dim o = CType(f, OffSetForm)
-                                    o.Slot2.PerformClick()
-                                    Assert.Contains("S25", o.KanalLabel.Text)
-                                    Assert.Contains("ZF0:-20 - ZF1:0", o.KanalLabel.Text)
-                                    o.OffA4.Checked = True
-                                    o.OffB2.Checked = True
-                                    o.SaveBut.PerformClick()
-                                    o.Slot6.PerformClick()
-                                    Answers.Enqueue("2")
-                                    o.SetHDMIBut.PerformClick()
-                                    CallPrivate(o, "Load1But_MouseDown", o.Load1But, Mouse(MouseButtons.Right))
-                                    Assert.Equal(batch, Main.GVArr.Batch1)
-                                    o.Slot1.PerformClick()
-                                    m = Mark()
-                                    o.ListBox1.SelectedIndex = 0
-                                    o.VorBut.PerformClick()
-                                    o.StartBut.PerformClick()
-                                    Dim stopper As New Timer With {.Interval = 1500}
-                                    AddHandler stopper.Tick, Sub()
-                                                                 stopper.Stop()
-                                                                 o.ResetTestBut.PerformClick()
-                                                             End Sub
-                                    stopper.Start()
-                                    o.ResetTestBut.PerformClick()
-                                    Assert.Equal("Reset Test", o.ResetTestBut.Text)
-                                End Sub,
-                                Sub(d)
-                                    PickFile(DH8TwinProgrammer.My.MyProject.Forms.OffSetForm.OpenFileDialog, batch)
-                                End Sub)
+                        Drive(Of Form)(Main.OffsetBut,
+                                       Sub(f)
+                                           Dim o = CType(f, OffSetForm)
+                                           o.Slot2.PerformClick()
+                                           Assert.Contains("S25", o.KanalLabel.Text)
+                                           Assert.Contains("ZF0:-20 - ZF1:0", o.KanalLabel.Text)
+                                           o.OffA4.Checked = True
+                                           o.OffB2.Checked = True
+                                           o.SaveBut.PerformClick()
+                                           o.Slot6.PerformClick()
+                                           Answers.Enqueue("2")
+                                           o.SetHDMIBut.PerformClick()
+                                           CallPrivate(o, "Load1But_MouseDown", o.Load1But, Mouse(MouseButtons.Right))
+                                           Assert.Equal(batch, Main.GVArr.Batch1)
+                                           o.Slot1.PerformClick()
+                                           m = Mark()
+                                           o.ListBox1.SelectedIndex = 0
+                                           o.VorBut.PerformClick()
+                                           o.StartBut.PerformClick()
+                                           Dim stopper As New Timer With {.Interval = 1500}
+                                           AddHandler stopper.Tick, Sub()
+                                                                        stopper.Stop()
+                                                                        o.ResetTestBut.PerformClick()
+                                                                    End Sub
+                                           stopper.Start()
+                                           o.ResetTestBut.PerformClick()
+                                           Assert.Equal("Reset Test", o.ResetTestBut.Text)
+                                       End Sub,
+                                       Sub(d)
+                                           PickFile(DH8TwinProgrammer.My.MyProject.Forms.OffSetForm.OpenFileDialog, batch)
+                                       End Sub)
                         Assert.Equal(40, Head.Slots(2).ZfTrim0)
                         Assert.Equal(20, Head.Slots(2).ZfTrim2)
                         Assert.Equal(1, Head.Slots(2).SaveCount)
@@ -127,17 +86,17 @@ Public Class ServiceTests
     <Fact>
     Public Sub OffsetIsDigitPlusTenForAThenSignThenTimesTen()
         Harness.Run(Sub()
-                        Through(Main.OffsetBut,
-                                Sub(f)
-                                    Dim o = CType(f, OffSetForm)
-                                    o.Slot1.PerformClick()
-                                    o.OffA3.Checked = True
-                                    o.OffAA.Checked = True
-                                    o.AMin.Checked = True
-                                    o.OffB7.Checked = True
-                                    o.BMin.Checked = True
-                                    o.SaveBut.PerformClick()
-                                End Sub)
+                        Drive(Of Form)(Main.OffsetBut,
+                                       Sub(f)
+                                           Dim o = CType(f, OffSetForm)
+                                           o.Slot1.PerformClick()
+                                           o.OffA3.Checked = True
+                                           o.OffAA.Checked = True
+                                           o.AMin.Checked = True
+                                           o.OffB7.Checked = True
+                                           o.BMin.Checked = True
+                                           o.SaveBut.PerformClick()
+                                       End Sub)
                         Assert.Contains("0SETZT-130", Head.Received)
                         Assert.Equal(-130, Head.Slots(1).ZfTrim0)
                         Assert.Equal(-70, Head.Slots(1).ZfTrim2)
@@ -150,12 +109,12 @@ Public Class ServiceTests
                         Main.GVArr.Batch2 = Path.Combine(Environment.GetEnvironmentVariable("Temp"), "b2.txt")
                         File.WriteAllText(Main.GVArr.Batch2, "1?" & vbCrLf & "SSTAT" & vbCrLf & "0J")
                         Dim listed As String() = Nothing
-                        Through(Main.OffsetBut,
-                                Sub(f)
-                                    Dim o = CType(f, OffSetForm)
-                                    CallPrivate(o, "Load2But_MouseDown", o.Load2But, Mouse(MouseButtons.Left))
-                                    listed = o.ListBox1.Items.Cast(Of String).ToArray
-                                End Sub)
+                        Drive(Of Form)(Main.OffsetBut,
+                                       Sub(f)
+                                           Dim o = CType(f, OffSetForm)
+                                           CallPrivate(o, "Load2But_MouseDown", o.Load2But, Mouse(MouseButtons.Left))
+                                           listed = o.ListBox1.Items.Cast(Of String).ToArray
+                                       End Sub)
                         Assert.Equal({"SSTAT", "0J"}, listed)
                     End Sub)
     End Sub
@@ -175,7 +134,7 @@ Public Class ServiceTests
                         Dim m = Mark()
                         Answers.Enqueue("1?")
                         d.TerminalBut.PerformClick()
-                        Assert.Equal({"1?"}, SentSince(m))
+                        Assert.Equal({"1?"}, SentSince(m).Where(Function(c) Not c.StartsWith("HSLOT")))
                         Assert.Contains("T: 12266000", d.display.Text)
                         Answers.Enqueue("dump")
                         d.TerminalBut.PerformClick()
@@ -204,39 +163,39 @@ Public Class ServiceTests
                         Dim other = Headend.HeadendServer.Start(Path.GetDirectoryName(GetType(Headend.HeadendServer).Assembly.Location), 11222)
                         Try
                             Dim found As New List(Of String)
-                            Through(Main.WifiBut,
-                                    Sub(f)
-                                        Dim w = CType(f, WifiForm)
-                                        CallPrivate(w, "searchadapterBut_MouseUp", w.searchadapterBut, Mouse(MouseButtons.Right))
-                                        found.Add(w.IpComboList.Text & "|" & Main.GV.RemotePort)
-                                        CallPrivate(w, "searchadapterBut_MouseUp", w.searchadapterBut, Mouse(MouseButtons.Left))
-                                        found.Add(w.IpComboList.Text & "|" & Main.GV.RemotePort)
-                                        Assert.Equal("DH8-Adapter-1", Main.ComPortBut.Text)
-                                        Assert.Equal("127.0.0.1", Main.GV.ComPort)
-                                        Assert.Equal("Hotel-Technik", w.SSIDTextBox.Text)
-                                        w.ScanBut.PerformClick()
-                                        Assert.Equal(3, w.SSIDScannListBox.Items.Count)
-                                        w.SSIDTextBox.Text = "Hotel-Gast"
-                                        w.PasswortTextBox.Text = "gast2024"
-                                        w.ConnectBut.PerformClick()
-                                        w.APNameTextBox.Text = "Lobby-AP"
-                                        w.APPasswordTextBox.Text = "lobby123"
-                                        w.ChangeBut.PerformClick()
-                                        w.LedOnBut.PerformClick()
-                                        Assert.Equal(1, Head.Adapter.Led)
-                                        w.LEDOFFBUT.PerformClick()
-                                        CallPrivate(w, "GroupBox4_MouseDoubleClick", w.GroupBox4, Mouse(MouseButtons.Left))
-                                        CallPrivate(w, "GroupBox3_MouseDoubleClick", w.GroupBox3, Mouse(MouseButtons.Left))
-                                        w.PortCombo.Text = "11225"
-                                        w.ChangePortBut.PerformClick()
-                                        w.UseTCPCheckBox.Checked = True
-                                        w.UseInternetCheckBox.Checked = True
-                                        w.ServerAdressTextBox.Text = "server.example"
-                                        CallPrivate(w, "ServerAdressTextBox_LostFocus", w.ServerAdressTextBox, EventArgs.Empty)
-                                        w.ClientAdressTextBox.Text = "client.example"
-                                        CallPrivate(w, "ClientAdressTextBox_LostFocus", w.ClientAdressTextBox, EventArgs.Empty)
-                                        w.CloseBut.PerformClick()
-                                    End Sub)
+                            Drive(Of Form)(Main.WifiBut,
+                                           Sub(f)
+                                               Dim w = CType(f, WifiForm)
+                                               CallPrivate(w, "searchadapterBut_MouseUp", w.searchadapterBut, Mouse(MouseButtons.Right))
+                                               found.Add(w.IpComboList.Text & "|" & Main.GV.RemotePort)
+                                               CallPrivate(w, "searchadapterBut_MouseUp", w.searchadapterBut, Mouse(MouseButtons.Left))
+                                               found.Add(w.IpComboList.Text & "|" & Main.GV.RemotePort)
+                                               Assert.Equal("DH8-Adapter-1", Main.ComPortBut.Text)
+                                               Assert.Equal("127.0.0.1", Main.GV.ComPort)
+                                               Assert.Equal("Hotel-Technik", w.SSIDTextBox.Text)
+                                               w.ScanBut.PerformClick()
+                                               Assert.Equal(3, w.SSIDScannListBox.Items.Count)
+                                               w.SSIDTextBox.Text = "Hotel-Gast"
+                                               w.PasswortTextBox.Text = "gast2024"
+                                               w.ConnectBut.PerformClick()
+                                               w.APNameTextBox.Text = "Lobby-AP"
+                                               w.APPasswordTextBox.Text = "lobby123"
+                                               w.ChangeBut.PerformClick()
+                                               w.LedOnBut.PerformClick()
+                                               Assert.Equal(1, Head.Adapter.Led)
+                                               w.LEDOFFBUT.PerformClick()
+                                               CallPrivate(w, "GroupBox4_MouseDoubleClick", w.GroupBox4, Mouse(MouseButtons.Left))
+                                               CallPrivate(w, "GroupBox3_MouseDoubleClick", w.GroupBox3, Mouse(MouseButtons.Left))
+                                               w.PortCombo.Text = "11225"
+                                               w.ChangePortBut.PerformClick()
+                                               w.UseTCPCheckBox.Checked = True
+                                               w.UseInternetCheckBox.Checked = True
+                                               w.ServerAdressTextBox.Text = "server.example"
+                                               CallPrivate(w, "ServerAdressTextBox_LostFocus", w.ServerAdressTextBox, EventArgs.Empty)
+                                               w.ClientAdressTextBox.Text = "client.example"
+                                               CallPrivate(w, "ClientAdressTextBox_LostFocus", w.ClientAdressTextBox, EventArgs.Empty)
+                                               w.CloseBut.PerformClick()
+                                           End Sub)
                             Assert.Equal({"127.0.0.1:11224 - DH8-Adapter-2|11224", "127.0.0.1:11221 - DH8-Adapter-1|11221"}, found)
                             Assert.Equal({"Wifi adpter found:1", "Wifi adpter found:1"}, Messages)
                             Dim a = Head.Adapter
@@ -257,14 +216,14 @@ Public Class ServiceTests
     <Fact>
     Public Sub WifiWrongAnswerShowsNetworkError()
         Harness.Run(Sub()
-                        Through(Main.WifiBut,
-                                Sub(f)
-                                    Dim w = CType(f, WifiForm)
-                                    w.SSIDTextBox.Text = "Nachbar"
-                                    w.ConnectBut.PerformClick()
-                                    w.APNameTextBox.Text = ""
-                                    w.ChangeBut.PerformClick()
-                                End Sub)
+                        Drive(Of Form)(Main.WifiBut,
+                                       Sub(f)
+                                           Dim w = CType(f, WifiForm)
+                                           w.SSIDTextBox.Text = "Nachbar"
+                                           w.ConnectBut.PerformClick()
+                                           w.APNameTextBox.Text = ""
+                                           w.ChangeBut.PerformClick()
+                                       End Sub)
                         Assert.Equal({"Network error", "Network error"}, Messages)
                         Assert.Equal("Hotel-Technik", Head.Adapter.Ssid)
                         Assert.Equal("DH8-Adapter-1", Head.Adapter.ApName)
@@ -275,13 +234,13 @@ Public Class ServiceTests
     Public Sub ScanWithoutReplyListsNothingFound()
         Harness.Run(Sub()
                         Dim listed As String() = Nothing
-                        Through(Main.WifiBut,
-                                Sub(f)
-                                    Dim w = CType(f, WifiForm)
-                                    w.PortCombo.Text = "11229"
-                                    w.ScanBut.PerformClick()
-                                    listed = w.SSIDScannListBox.Items.Cast(Of String).ToArray
-                                End Sub)
+                        Drive(Of Form)(Main.WifiBut,
+                                       Sub(f)
+                                           Dim w = CType(f, WifiForm)
+                                           w.PortCombo.Text = "11229"
+                                           w.ScanBut.PerformClick()
+                                           listed = w.SSIDScannListBox.Items.Cast(Of String).ToArray
+                                       End Sub)
                         Assert.Equal({"nothing found"}, listed)
                     End Sub)
     End Sub
@@ -290,13 +249,13 @@ Public Class ServiceTests
     Public Sub ScannedNetworkGivesTheTextBeforeTheParenthesisAsSsid()
         Harness.Run(Sub()
                         Dim ssid = ""
-                        Through(Main.WifiBut,
-                                Sub(f)
-                                    Dim w = CType(f, WifiForm)
-                                    w.ScanBut.PerformClick()
-                                    w.SSIDScannListBox.SelectedIndex = 2
-                                    ssid = w.SSIDTextBox.Text
-                                End Sub)
+                        Drive(Of Form)(Main.WifiBut,
+                                       Sub(f)
+                                           Dim w = CType(f, WifiForm)
+                                           w.ScanBut.PerformClick()
+                                           w.SSIDScannListBox.SelectedIndex = 2
+                                           ssid = w.SSIDTextBox.Text
+                                       End Sub)
                         Assert.Equal("FRITZ!Box 7590 XQ", ssid)
                     End Sub)
     End Sub
@@ -310,12 +269,12 @@ Public Class ServiceTests
                         Try
                             For Each brand In {"Delta", "Synorex", "Velrazo", "Velrevia"}
                                 My.Computer.Registry.SetValue(hauptform.RegKey, "Brand", brand)
-                                Through(Main.AboutBut,
-                                        Sub(f)
-                                            Dim logo = CType(f.Controls("Logo"), PictureBox)
-                                            boxes.Add(f.GetType.Name & If(logo.Image Is Nothing, " without logo", ""))
-                                            CType(f.Controls("OKButton"), Button).PerformClick()
-                                        End Sub)
+                                Drive(Of Form)(Main.AboutBut,
+                                               Sub(f)
+                                                   Dim logo = CType(f.Controls("Logo"), PictureBox)
+                                                   boxes.Add(f.GetType.Name & If(logo.Image Is Nothing, " without logo", ""))
+                                                   CType(f.Controls("OKButton"), Button).PerformClick()
+                                               End Sub)
                             Next
                         Finally
                             My.Computer.Registry.SetValue(hauptform.RegKey, "Brand", before)

@@ -44,6 +44,7 @@ Public Class LinkTests
                         Finally
                             Main.ClosePort()
                             link.Kill()
+                            File.Delete("/dev/ttyUSB9")
                         End Try
                     End Sub, False)
     End Sub

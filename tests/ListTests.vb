@@ -135,7 +135,8 @@ Public Class ListTests
                                                    p.Satellite.SelectedItem = "Hotbird 13.0E"
                                                    Dim names = Column(p.datagrid, 1)
                                                    Assert.Equal(10, names.Length)
-                                                   CallPrivate(p, "datagrid_CellContentDoubleClick", p.datagrid, New DataGridViewCellEventArgs(1, Array.IndexOf(names, "Euronews")))
+                                                   ' a double-click as Mono's grid raises it: CellDoubleClick alone
+                                                   CallPrivate(p.datagrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, Array.IndexOf(names, "Euronews")))
                                                    p.Satellite.SelectedItem = "Fav Liste"
                                                    Assert.Equal({"Euronews"}, Column(p.datagrid, 1))
                                                    p.OK_Button.PerformClick()

@@ -174,7 +174,7 @@ Public Class ServiceTests
                                                Assert.Equal("127.0.0.1", Main.GV.ComPort)
                                                Assert.Equal("Hotel-Technik", w.SSIDTextBox.Text)
                                                w.ScanBut.PerformClick()
-                                               Assert.Equal(3, w.SSIDScannListBox.Items.Count)
+                                               Assert.Equal({"Hotel-Technik (-48 dBm)", "Hotel-Gast (-63 dBm)", "FRITZ!Box 7590 XQ (-81 dBm)"}, w.SSIDScannListBox.Items.Cast(Of String))
                                                w.SSIDTextBox.Text = "Hotel-Gast"
                                                w.PasswortTextBox.Text = "gast2024"
                                                w.ConnectBut.PerformClick()

@@ -32,9 +32,11 @@ Public Class HeadendState
                 ok = False              ' a malformed number or argument: refused
             End Try
             If Not ok Then data.Clear()
-            Dim sb As New StringBuilder(command & vbCrLf)
+            ' The adapter ends the echo and the network lines of its scan "s" with CR alone.
+            Dim eol = If(command = "s", vbCr, vbCrLf)
+            Dim sb As New StringBuilder(command & eol)
             For Each line In data
-                sb.Append(line & vbCrLf)
+                sb.Append(line & eol)
             Next
             sb.Append(If(ok, "*OK", "*ERR") & vbCrLf)
             Return sb.ToString()

@@ -793,7 +793,8 @@ Public Class hauptform
         If sender Is OffsetBut Then f = OffSetForm
         If sender Is ProgBut Then f = ProgForm
         ShowModal(f)
-        ShowSlots()
+        ' A dialog may leave another headend active (the surveillance loop walks them all).
+        LoadHeadend(GVArr.ActiveHeadendNr, False)
     End Sub
 
     ''' <summary>

@@ -63,6 +63,16 @@ Public Class LinkTests
                         Main.LoadHeadend(1, False)
                         Assert.Equal("S2->Twin CI", Main.GV.SlotData(2).CardType)
                         Assert.Equal(1, Main.GetHeadendnr())
+                        ' a dialog that leaves headend 2 active, as the surveillance loop does: the window names and shows it
+                        OnModal = Sub(f)
+                                      Main.GVArr.ActiveHeadendNr = 2
+                                      Main.GV = Main.GVArr.GV5(2)
+                                      f.Close()
+                                  End Sub
+                        Main.ProgBut.PerformClick()
+                        Assert.Equal(1, Main.HeadendCombo.SelectedIndex)
+                        Assert.Equal("127.0.0.1:11222", Main.ComPortBut.Text)
+                        Assert.StartsWith("Slot 2: QPSK->Qam typ 2", Main.SlotGroup.Controls.Cast(Of Control).First(Function(c) c.Text.StartsWith("Slot 2:")).Text)
                     End Sub)
     End Sub
 

@@ -16,14 +16,17 @@ Public Class CIFilterform
             ' Commands prefixed 0 go to tuner A and those prefixed 1 to tuner B, matching
             ' GetTPS(0) and GetTPS(1) in Load.
             hauptform.SendComdataS2Qam("0K", "", False, 1.6D, False, True, False, False)
-            ' These two commands are sent only when the program filter is set as well.
+            ' These two commands are sent only when the program filter is set as well; its keys
+            ' and names are then rebuilt from the ticked items too.
             If SetPrgFilterCheck.Checked Then
                 hauptform.SendComdataS2Qam("0R", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam("0O0", "", False, 1.6D, False, True, False, False)
+                hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.Filter = ""
+                hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.PalPrg = ""
             End If
             ' Cleared so the saved keys and names are rebuilt from the ticked items only.
             hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.CIFilter = ""
-            hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.PalPrg = ""
+            hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.CIPrg = ""
             For ii = 0 To FilterBoxA.Items.Count - 1
                 If FilterBoxA.GetItemChecked(ii) Then
                     ' The first six characters of an item are the key matched in Load against
@@ -176,9 +179,11 @@ Public Class CIFilterform
             If SetPrgFilterCheck.Checked Then
                 hauptform.SendComdataS2Qam("1R", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam("1O0", "", False, 1.6D, False, True, False, False)
+                hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.Filter = ""
+                hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.PalPrg = ""
             End If
             hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.CIFilter = ""
-            hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.PalPrg = ""
+            hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.CIPrg = ""
             For ii = 0 To FilterBoxB.Items.Count - 1
                 If FilterBoxB.GetItemChecked(ii) Then
                     If SetPrgFilterCheck.Checked Then

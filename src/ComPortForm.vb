@@ -60,7 +60,12 @@ Public Class ComPortForm
             ComList.Items.Add(hauptform.GVArr.ServerIPName + ":" + CStr(11221))
             ComList.Items.Add(hauptform.GVArr.ServerIPName + ":" + CStr(11222))
             ComList.Items.Add(hauptform.GVArr.ServerIPName + ":" + CStr(11223))
+            ComList.Items.Add(hauptform.GVArr.ServerIPName + ":" + CStr(11224))
         End If
+        ' The saved IP entries are listed again, as in Load.
+        For i = 0 To 8
+            If hauptform.GVArr.IPS(i).IP <> Nothing AndAlso hauptform.GVArr.IPS(i).IP.Length > 5 Then ComList.Items.Add(hauptform.GVArr.IPS(i).APSSIDP + " - " + hauptform.GVArr.IPS(i).IP + ":" + CStr(hauptform.GVArr.IPS(i).Port))
+        Next
         ComList.Sorted = True
         For i = 0 To ComList.Items.Count - 1
             ComList.SelectedIndex = i

@@ -74,7 +74,8 @@ Public Class DiagForm
                 hauptform.Doevents()
             Loop
         Catch ex As Exception
-
+            StartBut.Text = "Start Diag"
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -90,7 +91,7 @@ Public Class DiagForm
         ErrorBox.SelectionStart = ErrorBox.TextLength
         ErrorBox.SelectionLength = 1
         ErrorBox.ScrollToCaret()
-        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\diagErr" & Now.Date & ".txt", tekst & vbCrLf, True)
+        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\diagErr" & Replace(Now.Date, "/", ".") & ".txt", tekst & vbCrLf, True)
     End Sub
 
     Public Sub display(ByVal tekst As String, Optional ByVal WriteIt As Boolean = False)
@@ -105,8 +106,9 @@ Public Class DiagForm
         DiagKartenBox.SelectionLength = 1
         DiagKartenBox.ScrollToCaret()
 
-        ' One file per day, appended. The name follows the current culture's date format.
-        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\diag" & Now.Date & ".txt", tekst & vbCrLf, True)
+        ' One file per day, appended. The name follows the current culture's date format, with
+        ' dots for its slashes.
+        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\diag" & Replace(Now.Date, "/", ".") & ".txt", tekst & vbCrLf, True)
     End Sub
 
     Private Sub ExitBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitBut.Click

@@ -74,9 +74,9 @@ Public Class LCNForm
                         TPS = vbNewLine & vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).C.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).C.ProgramName
                         hauptform.ReadoutHDMI(3)
                         TPS &= vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).D.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).D.ProgramName
+                        TPS &= vbNewLine & vbNewLine
+                        AddPat(TPS, hauptform.GV.SlotData(Kanal).C.ModKanal, "", hauptform.GV.SlotData(Kanal).C.TSID)
                     End If
-                    TPS &= vbNewLine & vbNewLine
-                    AddPat(TPS, hauptform.GV.SlotData(Kanal).C.ModKanal, "", hauptform.GV.SlotData(Kanal).C.TSID)
                 Else
                     If hauptform.GV.SlotData(Kanal).OutputType = hauptform.QamType Or hauptform.GV.SlotData(Kanal).OutputType = hauptform.CofdmType Then
                         ' Q34 is cleared before tuners A and B are read and set before C and D are
@@ -163,7 +163,7 @@ exitProgrammingLCN:
             Else
                 Dim sid As String = hauptform.GVArr.LCN(a).SId
                 sid = sid.Replace("0x", "&H")
-                LCNGrid.Rows.Add(aktrow + 1, hauptform.GVArr.LCN(a).PrgName, hauptform.GVArr.LCN(a).SId, hauptform.GVArr.LCN(a).Channel, hauptform.GVArr.LCN(a).TSID, hauptform.GVArr.LCN(a).ServiceTyp, CLng(sid))
+                LCNGrid.Rows.Add(aktrow + 1, hauptform.GVArr.LCN(a).PrgName, hauptform.GVArr.LCN(a).SId, hauptform.GVArr.LCN(a).Channel, hauptform.GVArr.LCN(a).TSID, hauptform.GVArr.LCN(a).ServiceTyp, If(IsNumeric(sid), CLng(sid), 0))
                 aktrow += 1
             End If
         Next
@@ -378,23 +378,22 @@ weiter:
 
     End Sub
     ''' <summary>
-    ''' Loops through index LCNCount inclusive, which is the spare element SaveLCN leaves after the
-    ''' last row.
+    ''' Loops through index LCNCount - 1, the last row; the spare element SaveLCN leaves after it
+    ''' is not loaded.
     ''' </summary>
     Sub LoadLNC()
         LCNGrid.Rows.Clear()
         Dim nr = hauptform.GVArr.LCNCount
         Try
-            For a As Integer = 0 To hauptform.GVArr.LCNCount
+            For a As Integer = 0 To hauptform.GVArr.LCNCount - 1
                 If hauptform.GVArr.LCN(a).PrgName = "" And hauptform.GVArr.LCN(a).SId = "" Then
                     LCNGrid.Rows.Add(a + 1, "", "", "")
                 Else
                     Dim sid As String = hauptform.GVArr.LCN(a).SId
                     sid = sid.Replace("0x", "&H")
 
-                    ' A SID that CLng cannot read ends loading at that row, because the Catch
-                    ' below swallows the error.
-                    LCNGrid.Rows.Add(a + 1, hauptform.GVArr.LCN(a).PrgName, hauptform.GVArr.LCN(a).SId, hauptform.GVArr.LCN(a).Channel, hauptform.GVArr.LCN(a).TSID, hauptform.GVArr.LCN(a).ServiceTyp, CLng(sid))
+                    ' A SID that is no number gets 0 in the hidden numeric column.
+                    LCNGrid.Rows.Add(a + 1, hauptform.GVArr.LCN(a).PrgName, hauptform.GVArr.LCN(a).SId, hauptform.GVArr.LCN(a).Channel, hauptform.GVArr.LCN(a).TSID, hauptform.GVArr.LCN(a).ServiceTyp, If(IsNumeric(sid), CLng(sid), 0))
                 End If
             Next
         Catch
@@ -1137,7 +1136,8 @@ exitProgrammingLCN:
         hauptform.GVArr.PDS = PDS.Text
 
         Try
-            ' Either NIT option selects the NIT path. Errors from either path are swallowed below.
+            ' Either NIT option selects the NIT path. An error from either path is shown and
+            ' cancels, as in ProgramLCN.
             If NitLCNCheckBox.Checked = True Or NitOnlyCheckBox.Checked = True Then
                 ProgLCNNIT()
 
@@ -1145,7 +1145,8 @@ exitProgrammingLCN:
                 ProgLCNNoNit()
             End If
         Catch
-
+            MsgBox("ProgramLCN Error :" & Err.Description)
+            hauptform.GVArr.Canceld = True
         End Try
     End Sub
 

@@ -244,8 +244,8 @@ Public Class NITForm
         nitnr = hauptform.GVArr.ActiveHeadendNr
 
 
-        ' First pass: resets every supported card in the active headend. A and B are always reset.
-        ' C and D are reset only for the exact type "S2->Quad", so "S2->Quad DUC" gets two resets.
+        ' First pass: resets every supported card in the active headend. A and B are always reset,
+        ' C and D on the four-output types "S2->Quad" and "S2->Quad DUC".
         For i = 1 To 8
             If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam" Then
                 hauptform.SetActiveSlot(i, False, False, False)
@@ -254,7 +254,7 @@ Public Class NITForm
                 ProgNit(nitnr, i, 0, True)
                 DISStat("Reset NIT Card: " & CStr(i) & " B")
                 ProgNit(nitnr, i, 1, True)
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Then
+                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
                     DISStat("Reset NIT Card: " & CStr(i) & " C")
                     ProgNit(nitnr, i, 2, True)
                     DISStat("Reset NIT Card: " & CStr(i) & " D")
@@ -289,7 +289,7 @@ Public Class NITForm
                     NitProg = True
                 End If
 
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Then
+                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
                     If hauptform.GVArr.Canceld = True Then Exit For
 
                     If hauptform.GVArr.GV5(nitnr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
@@ -362,7 +362,7 @@ Public Class NITForm
                     ReadNit(i, 1)
                     Exit For
                 End If
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Then
+                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
                     If hauptform.GVArr.Canceld = True Then Exit For
                     If hauptform.GVArr.GV5(nitnr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Then
                         hauptform.SetActiveSlot(i, False, False, False)
@@ -413,7 +413,7 @@ Public Class NITForm
                         If hauptform.GVArr.GV5(j).SlotData(ii).B.ModKanal = ausgangskanalbox.Text Then
                             datagrid.Rows.Add(0, hauptform.GVArr.GV5(j).SlotData(ii).B.TSID, hauptform.GVArr.GV5(j).SlotData(ii).B.ONID, hauptform.GVArr.GV5(j).SlotData(ii).B.ModFreq, hauptform.GVArr.GV5(j).SlotData(ii).B.QAMConstellation, hauptform.GVArr.GV5(j).SlotData(ii).B.ModSymbolRate, hauptform.LeftStr(hauptform.GetKanalName(hauptform.GVArr.GV5(j).SlotData(ii).B.ModFreq, True, 0), 3))
                         End If
-                        If hauptform.GVArr.GV5(j).SlotData(ii).CardType = "S2->Quad" Then
+                        If hauptform.GVArr.GV5(j).SlotData(ii).CardType = "S2->Quad" Or hauptform.GVArr.GV5(j).SlotData(ii).CardType = "S2->Quad DUC" Then
                             If hauptform.GVArr.GV5(j).SlotData(ii).C.ModKanal = ausgangskanalbox.Text Then
                                 datagrid.Rows.Add(0, hauptform.GVArr.GV5(j).SlotData(ii).C.TSID, hauptform.GVArr.GV5(j).SlotData(ii).C.ONID, hauptform.GVArr.GV5(j).SlotData(ii).C.ModFreq, hauptform.GVArr.GV5(j).SlotData(ii).C.QAMConstellation, hauptform.GVArr.GV5(j).SlotData(ii).C.ModSymbolRate, hauptform.LeftStr(hauptform.GetKanalName(hauptform.GVArr.GV5(j).SlotData(ii).C.ModFreq, True, 0), 3))
                             End If
@@ -428,8 +428,8 @@ Public Class NITForm
             rowindex = 1
             For ii = 0 To DataLines.GetUpperBound(0)
                 str = Split(DataLines(ii), ",")
-                ' Only lines with at least four comma-separated fields are taken as entries.
-                If str.GetUpperBound(0) > 2 Then
+                ' Only lines with at least six comma-separated fields are taken as entries.
+                If str.GetUpperBound(0) > 4 Then
                     FirstStr = str(4)
                     Select Case FirstStr
                         Case 6
@@ -526,8 +526,8 @@ Public Class NITForm
 
     Private Sub UpBut_Click(sender As Object, e As EventArgs) Handles UpBut.Click
         Dim r As Object, tsid As Object, onid As Object, freq As Object, [const] As Object, symb As Object, chanValue As Object, c As Integer
-        ' The bound is checked on the current row, but the row moved is Rownr.
-        If datagrid.CurrentRow.Index > 0 Then
+        ' The bound is checked on Rownr, the row that is moved.
+        If Rownr > 0 Then
 
             r = Rownr
             tsid = Val(datagrid.Rows(r).Cells(1).Value)
@@ -568,7 +568,7 @@ Public Class NITForm
         Dim r As Object, tsid As Object, onid As Object, freq As Object, [const] As Object, symb As Object, chanValue As Object, c As Integer
 
         ' Row 98 is the last of the 99 table rows, so it cannot move down.
-        If datagrid.CurrentRow.Index < 98 Then
+        If Rownr < 98 Then
             r = Rownr
             tsid = Val(datagrid.Rows(r).Cells(1).Value)
             onid = Val(datagrid.Rows(r).Cells(2).Value)

@@ -5,7 +5,7 @@ Option Explicit On
 ''' </summary>
 Public Class PIDRemapForm
     ''' <summary>
-    ''' 0 to 3 for tuners A to D. LoadMask sets it, and only after a PAT reply was parsed.
+    ''' 0 to 3 for tuners A to D. LoadMask sets it from the selected tuner before the PAT query.
     ''' </summary>
     Dim card As Integer
     Private Sub PIDRemapForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -31,6 +31,7 @@ Public Class PIDRemapForm
             If RadioButtonB.Checked = True Then TP = 1
             If RadioButtonC.Checked = True Then TP = 2
             If RadioButtonD.Checked = True Then TP = 3
+            card = Val(TP)
             ' If the reply stays blank, or contains "NO PAT", the service list shows "No PAT" and
             ' the PID lists stay empty.
             Call hauptform.GetTPS(CInt(Val(TP)), False, Result, "")
@@ -38,7 +39,6 @@ Public Class PIDRemapForm
                 FilterBoxA.Items.Clear()
                 If InStr(Result, "NO PAT") = 0 Then
                     Dim temp() As String = Split(Result, vbCrLf)
-                    Call hauptform.Display(TPname, False)
                     For x = 2 To UBound(temp) - 2
                         FilterBoxA.Items.Add(hauptform.TextOnly(temp(x), ""))
                     Next
@@ -75,6 +75,7 @@ Public Class PIDRemapForm
                         If hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.RemapTSID <> "" Then TSIDTextbox.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.RemapTSID Else TSIDTextbox.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.TSID
                         StatusLocked.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.LockInfo
                     End If
+                    Call hauptform.Display(TPname, False)
                     ' Hex throws on non-numeric text. The Catch below then shows the error, and
                     ' the first service is not loaded.
                     TSIDBOX.Text = "TS ID (0x" & Hex(TSIDTextbox.Text) & " hex)"
@@ -268,7 +269,7 @@ Public Class PIDRemapForm
         ' Stores the typed text, not the hex value, because LoadMask puts it back into the text
         ' box.
         Call SaveTSID(Mid(TSIDTextbox.Text, 1, 4))
-        TSIDBOX.Text = "TS ID (0x" & Hex(TSIDTextbox.Text) & " hex)"
+        TSIDBOX.Text = "TS ID (0x" & Hex(Mid(TSIDTextbox.Text, 1, 4)) & " hex)"
     End Sub
 
     Private Sub SaveTSID(ByVal id As String)

@@ -78,6 +78,11 @@ Public Class PIDFORM
                             hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.PalPrg += Mid$(FilterBoxA.Items.Item(i), 8, 10) + ","
                         End If
                     End If
+                    ' With the block filter selected, unchecked items are sent instead of checked
+                    ' ones.
+                    If FilterBoxA.GetItemChecked(i) = False And BlockFilterBut.Checked = True Then
+                        hauptform.SendComdataS2Qam(PC & "P" + Mid$(FilterBoxA.Items.Item(i), 1, 6), "", False, 0.16D, False, True, False, False)
+                    End If
                 Next
             End If
 

@@ -242,8 +242,7 @@ Partial Public Class PegelForm
                     ' more before one save.
                     If Not NoSave Then
                         ' SSAVE gets a 5 s timeout instead of 1.6 s. If it fails, the raised
-                        ' error lands in the empty Catch, so SetActiveSlot(0) is skipped and
-                        ' the caller is not told.
+                        ' error lands in the Catch, which skips SetActiveSlot(0) and shows it.
                         If hauptform.SendComdataS2Qam("SSAVE", "", False, 5D, False, True, False, False) = False Then Err.Raise(999, "Send Pegel Error")
                         hauptform.SetActiveSlot(0, False, False, False)
                     End If
@@ -251,7 +250,7 @@ Partial Public Class PegelForm
                 End If
             End If
         Catch
-
+            MsgBox(Err.Source & ": " & Err.Description, MsgBoxStyle.Critical)
         End Try
     End Sub
 

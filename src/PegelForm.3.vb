@@ -109,8 +109,8 @@ Partial Public Class PegelForm
                 Exit Sub
             End If
 
-            ' Any exception ends processing without a message. The reset of IForm and the disposal
-            ' of InfoForm after the loop are then skipped.
+            ' Any exception ends processing with a message; IForm is reset and InfoForm disposed
+            ' there too.
             Try
 
                 ' Centers the info window over this form.
@@ -177,6 +177,9 @@ Partial Public Class PegelForm
                 hauptform.GVArr.Canceld = False
                 PegelForm_Load(Nothing, Nothing)
             Catch
+                IForm = False
+                InfoForm.Dispose()
+                MsgBox(Err.Description)
             End Try
         End If
     End Sub
@@ -327,8 +330,11 @@ Partial Public Class PegelForm
                 IForm = False
                 PegelForm_Load(Nothing, Nothing)
             Catch ex As Exception
+                IForm = False
+                InfoForm.Dispose()
                 MsgBox(Err.Description)
             End Try
         End If
+        Me.Enabled = True
     End Sub
 End Class

@@ -52,7 +52,7 @@ Public Class ProgForm
             Dim tmp(200) As String
             For x As Integer = 0 To UBound(data)
                 arr = Split(data(x), vbTab)
-                If UBound(arr) > 0 Then
+                If UBound(arr) > 7 Then
                     ' One grid row per program; a line lists its programs joined by "%%".
                     zeile = Split(arr(8), "%%")
                     For i As Integer = 0 To UBound(zeile)
@@ -118,10 +118,10 @@ Public Class ProgForm
                 databas = Split(IO.File.ReadAllText(fname, System.Text.Encoding.Default), vbCrLf)
                 For i As Integer = 0 To data.GetUpperBound(0) - 1
                     neu = Split(data(i), vbTab)
-                    For j As Integer = 0 To databas.GetUpperBound(0) - 1
+                    For j As Integer = 0 To databas.GetUpperBound(0)
                         arr = Split(databas(j), vbTab)
                         text = ""
-                        If arr(0) = neu(6) And arr(3) = neu(3) And arr(4) = neu(4) Then
+                        If arr(0) = neu(6) AndAlso arr(3) = neu(3) AndAlso arr(4) = neu(4) Then
                             neu(1) = arr(1)
                             neu(2) = arr(2)
                             neu(6) = arr(0)

@@ -152,8 +152,8 @@ Public Class SignalTestForm
                 If sig > 75 And sig < 81 Then ShapeSignalC.FillColor = Color.Yellow
                 If sig > 80 Or sig < 60 Then ShapeSignalC.FillColor = Color.Red
                 ShapeSignalC.Width = (sig - 45) * 2
-                If cn >= 13 Then ShapeCNC.FillColor = Color.Green
-                If cn < 13 Then ShapeCNC.FillColor = Color.Yellow
+                If cn > 13 Then ShapeCNC.FillColor = Color.Green
+                If cn <= 13 Then ShapeCNC.FillColor = Color.Yellow
                 If cn < 12 Then ShapeCNC.FillColor = Color.Red
                 ShapeCNC.Width = Math.Max((cn - 10) * 10, 0)
             End If
@@ -191,8 +191,8 @@ Public Class SignalTestForm
                 If sig > 75 And sig < 81 Then ShapeSignalD.FillColor = Color.Yellow
                 If sig > 80 Or sig < 60 Then ShapeSignalD.FillColor = Color.Red
                 ShapeSignalD.Width = (sig - 45) * 2
-                If cn >= 13 Then ShapeCND.FillColor = Color.Green
-                If cn < 13 Then ShapeCND.FillColor = Color.Yellow
+                If cn > 13 Then ShapeCND.FillColor = Color.Green
+                If cn <= 13 Then ShapeCND.FillColor = Color.Yellow
                 If cn < 12 Then ShapeCND.FillColor = Color.Red
                 ShapeCND.Width = Math.Max((cn - 10) * 10, 0)
             End If

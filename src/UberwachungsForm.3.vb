@@ -216,25 +216,25 @@ Partial Public Class UberwachungsForm
                                                 End If
                                             End If
 
-                                            ' INACC counters are compared with the value stored on
-                                            ' the previous pass. A fault is raised only when the
-                                            ' stored value is lower than the current one and the
-                                            ' current value is above zero. If the INACC line is
-                                            ' missing, the "-1" default keeps this check from
-                                            ' firing.
-                                            If InAccArr((((s - 1) * 8) + fk), 1) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) > 0 Then
+                                            ' INACC counts are compared, as numbers, with the value
+                                            ' stored on the previous pass (after its colon). A fault
+                                            ' is raised only when the stored count is lower than the
+                                            ' current one and the current count is above zero. If the
+                                            ' INACC line is missing, the "-1" default keeps this check
+                                            ' from firing.
+                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 1), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 2) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) > 0 Then
+                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 2), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).B.Errortxt = "INACC Err b:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 3) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) > 0 Then
+                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 3), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).C.Errortxt = "INACC Err c:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1")
                                             End If
 
-                                            If InAccArr((((s - 1) * 8) + fk), 4) < hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1") And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) > 0 Then
+                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 4), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) > 0 Then
                                                 hauptform.GV.SlotData(fk).D.Errortxt = "INACC Err d:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1")
                                             End If
                                         End If
@@ -261,13 +261,13 @@ Partial Public Class UberwachungsForm
                                                 hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & InAccArr((((s - 1) * 8) + fk), 1)
                                             End If
                                             If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 2).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & InAccArr((((s - 1) * 8) + fk), 2)
+                                                hauptform.GV.SlotData(fk).B.Errortxt = "INACC Err b:" & InAccArr((((s - 1) * 8) + fk), 2)
                                             End If
                                             If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 3).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & InAccArr((((s - 1) * 8) + fk), 3)
+                                                hauptform.GV.SlotData(fk).C.Errortxt = "INACC Err c:" & InAccArr((((s - 1) * 8) + fk), 3)
                                             End If
                                             If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 4).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & InAccArr((((s - 1) * 8) + fk), 4)
+                                                hauptform.GV.SlotData(fk).D.Errortxt = "INACC Err d:" & InAccArr((((s - 1) * 8) + fk), 4)
                                             End If
 
                                         End If
@@ -452,7 +452,7 @@ Partial Public Class UberwachungsForm
                     For s2 = 1 To 8 ' Jeder Slot
                         If s1 = SurveillanceHE And s2 = SurveillanceSlot Then
                             SetLabel(SurveillanceSlot & SurveillanceHE, "Surveillance unit")
-                            Exit For
+                            Continue For
                         Else
                             ' Only slots whose output type is QAM are tuned.
                             If hauptform.GVArr.GV5(s1).SlotData(s2).OutputType = hauptform.QamType Then
@@ -707,7 +707,7 @@ Partial Public Class UberwachungsForm
         hauptform.GVArr.Canceld = True
         OkBut.Enabled = True
 
-        hauptform.NoMSG = True
+        hauptform.NoMSG = False
 
     End Sub
 

@@ -4,10 +4,9 @@ Partial Public Class UberwachungsForm
     Private Sub OkBut_Click(sender As Object, e As EventArgs) Handles OkBut.Click
         'speichern
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\DH8Twinqam", "SurveillanceCard", KassetteCombo.SelectedIndex)
-        ' CNValue is stored as the number Val reads, while CNMinValue keeps the raw text. The key
-        ' names differ only in case, and registry key names ignore case, so Load reads the same
-        ' key.
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\DH8Twinqam", "CNValue", Val(CNWertTextBox.Text))
+        ' CNValue and CNMinValue keep the raw text, decimal comma included. The key names differ
+        ' only in case, and registry key names ignore case, so Load reads the same key.
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\DH8Twinqam", "CNValue", CNWertTextBox.Text)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\DH8Twinqam", "CNMinValue", CNMinTextBox.Text)
 
         Me.Hide()

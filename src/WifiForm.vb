@@ -149,13 +149,17 @@ Public Class WifiForm
     End Sub
 
     Private Sub IpComboList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IpComboList.SelectedIndexChanged
-        ' SelectedIndex is used directly as the index into GVArr.IPS. This only matches while the
-        ' listed entries are IPS(0), IPS(1) and so on, in order and without gaps.
-        SSIDTextBox.Text = hauptform.GVArr.IPS(IpComboList.SelectedIndex).SSID
-        APNameTextBox.Text = hauptform.GVArr.IPS(IpComboList.SelectedIndex).APSSIDP
-        APPasswordTextBox.Text = hauptform.GVArr.IPS(IpComboList.SelectedIndex).APPasword
-        PasswortTextBox.Text = hauptform.GVArr.IPS(IpComboList.SelectedIndex).Password
-        PortCombo.Text = hauptform.GVArr.IPS(IpComboList.SelectedIndex).Port
+        ' The GVArr.IPS entry listed with this text; an entry that lists none (the remote IP) keeps
+        ' SelectedIndex as the index.
+        Dim n As Integer = IpComboList.SelectedIndex
+        For x = 0 To 9
+            If hauptform.GVArr.IPS(x).IP & ":" & hauptform.GVArr.IPS(x).Port & " - " & hauptform.GVArr.IPS(x).APSSIDP = CStr(IpComboList.SelectedItem) Then n = x : Exit For
+        Next
+        SSIDTextBox.Text = hauptform.GVArr.IPS(n).SSID
+        APNameTextBox.Text = hauptform.GVArr.IPS(n).APSSIDP
+        APPasswordTextBox.Text = hauptform.GVArr.IPS(n).APPasword
+        PasswortTextBox.Text = hauptform.GVArr.IPS(n).Password
+        PortCombo.Text = hauptform.GVArr.IPS(n).Port
     End Sub
 
     Private Sub UseTCPCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UseTCPCheckBox.CheckedChanged
@@ -177,8 +181,8 @@ Public Class WifiForm
     Private Sub DeleteallBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteallBut.Click
         IpComboList.Items.Clear()
         IpComboList.Text = ""
-        ' Only IPS entries 0 to 4 are cleared.
-        For x = 0 To 4
+        ' All IPS entries are cleared.
+        For x = 0 To 9
             hauptform.GVArr.IPS(x).IP = ""
         Next
         IpComboList.Items.Add(hauptform.RemoteIP)
@@ -192,8 +196,9 @@ Public Class WifiForm
         str = "p" & PortCombo.Text
 
         ' The request goes to the port stored in the selected entry, while PortCombo holds the new
-        ' port, for example "p11222". The entry must contain a colon, or index 1 does not exist.
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text, ":")(1)), 2)
+        ' port, for example "p11222". An entry without a colon (the remote IP) gives port 0, which
+        ' ends in "Network error".
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
         If InStr(rstr, "ok", CompareMethod.Binary) Then
         Else
             MsgBox("Network error")
@@ -206,7 +211,7 @@ Public Class WifiForm
 
 
         ' Sends "O", then opens the adapter's address over http if it is a valid host name.
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text, ":")(1)), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
         If Uri.CheckHostName(Split(IpComboList.Text, ":")(0)) <> UriHostNameType.Unknown Then
             Shell("explorer.exe" & " http://" & Split(IpComboList.Text, ":")(0))
         End If
@@ -224,7 +229,7 @@ Public Class WifiForm
         Dim rstr As Object, str As Object
         str = "u1"
         ' Sends "u1" to the selected adapter.
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text, ":")(1)), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
     End Sub
 
     Private Sub LedOnBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedOnBut.Click

@@ -194,7 +194,7 @@ Public Class hauptform
         End If
         If WriteIt Then
             Try
-                My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\Error debug" & Replace(Now.Date, "\", "") & ".txt", Now & " " & Text & vbCrLf, True)
+                My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") & "\Error debug" & Replace(Now.Date, "/", ".") & ".txt", Now & " " & Text & vbCrLf, True)
             Catch
             End Try
         End If

@@ -66,6 +66,7 @@ Public Class OffSetForm
             End If
         Catch
             MsgBox(Err.Description)
+            hauptform.GVArr.Canceld = True
         End Try
     End Sub
 
@@ -73,13 +74,14 @@ Public Class OffSetForm
         Try
             If hauptform.HeadendTypeCombo.SelectedIndex = 0 Then hauptform.HeadendTypeCombo.SelectedIndex = 1
             ' Disabled while sending so a second click cannot start another programming run. Any
-            ' exception is discarded, so the button is always re-enabled below.
+            ' exception is shown, and the button is always re-enabled below.
             SaveBut.Enabled = False
             ProgOffset()
             ' SSAVE runs only after both offsets have been sent, so it stores the values just
-            ' programmed.
-            If Not hauptform.SendComdataS2Qam("SSAVE", "", False, 1.6D, False, True, False, False) Then MsgBox("Error")
+            ' programmed; not after an error in ProgOffset, which sets Canceld.
+            If Not hauptform.GVArr.Canceld AndAlso Not hauptform.SendComdataS2Qam("SSAVE", "", False, 1.6D, False, True, False, False) Then MsgBox("Error")
         Catch
+            MsgBox(Err.Description)
         End Try
         SaveBut.Enabled = True
     End Sub
@@ -172,7 +174,7 @@ Public Class OffSetForm
 
         If ListBox1.Items.Count > ListBox1.SelectedIndex + 1 Then
             ListBox1.SetSelected(ListBox1.SelectedIndex + 1, True)
-        Else
+        ElseIf ListBox1.Items.Count > 0 Then
             ListBox1.SetSelected(0, True)
         End If
     End Sub
@@ -193,7 +195,7 @@ Public Class OffSetForm
             StartBut.Text = "Start"
             StoppButton = True
         End If
-        ListBox1.SetSelected(0, True)
+        If ListBox1.Items.Count > 0 Then ListBox1.SetSelected(0, True)
         Dim S
         If Slot1.Checked = True Then S = 1
         If Slot2.Checked = True Then S = 2

@@ -241,12 +241,11 @@ Public Class transponderform
             Dim Answr As Object = MsgBox("Copy to original transponderlisting", MsgBoxStyle.YesNo)
             If Answr = MsgBoxResult.Yes Then
                 Try
-                    System.IO.File.Delete("\\fileserver.example\DH8TWINQAM\Satfreq.txt")
-                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", "\\fileserver.example\DH8TWINQAM\Satfreq.txt")
-                    System.IO.File.Delete("\\fileserver.example\DH8TWINQAM\DH8TWINQAM\bin\Release\Satfreq.txt")
-                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", "\\fileserver.example\DH8TWINQAM\DH8TWINQAM\bin\Release\Satfreq.txt")
-                    System.IO.File.Delete(hauptform.WorkDir + "Satfreq.txt")
-                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", hauptform.WorkDir + "Satfreq.txt")
+                    ' Each copy overwrites its original, so a missing list or a failed copy leaves
+                    ' the originals as they were.
+                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", "\\fileserver.example\DH8TWINQAM\Satfreq.txt", True)
+                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", "\\fileserver.example\DH8TWINQAM\DH8TWINQAM\bin\Release\Satfreq.txt", True)
+                    System.IO.File.Copy(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", hauptform.WorkDir + "Satfreq.txt", True)
                     System.IO.File.Delete(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt")
                 Catch
                     MsgBox(Err.Description, MsgBoxStyle.Critical)
@@ -275,8 +274,9 @@ Public Class transponderform
             Dim splitFile() As String
             For n As Integer = 0 To UBound(lines)
                 splitFile = Split(lines(n), Chr(9))
+                ReDim Preserve splitFile(13)
                 If InStr(lines(n), txt, CompareMethod.Text) Then
-                    datagrid.Rows.Add(Microsoft.VisualBasic.Right("00" + splitFile(1), 3), splitFile(2), splitFile(3), splitFile(4), splitFile(5), splitFile(8).Replace("%%", "; "), splitFile(6), splitFile(0), splitFile(9), splitFile(10))
+                    datagrid.Rows.Add(Microsoft.VisualBasic.Right("00" + splitFile(1), 3), splitFile(2), splitFile(3), splitFile(4), splitFile(5), Replace(splitFile(8), "%%", "; "), splitFile(6), splitFile(0), splitFile(9), splitFile(10))
                 End If
             Next
 

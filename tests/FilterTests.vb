@@ -54,6 +54,17 @@ Public Class FilterTests
                             Assert.Contains("O: 0", .Stat)
                         End With
                         Assert.Empty(Messages)
+                        Drive(Of Form)(Main.PIDBut, Sub(f)
+                                                        Dim p = CType(f, PIDFORM)
+                                                        p.BlockFilterBut.Checked = True        ' the block filter sends the unticked programs
+                                                        p.PassFilterBut.Checked = False
+                                                        For i = 0 To 2
+                                                            p.FilterBoxA.SetItemChecked(i, i > 0)
+                                                        Next
+                                                        Dim m = Mark()
+                                                        p.SetFilterbutA.PerformClick()
+                                                        Assert.Equal({"0R", "0O0", "0P0x0081", "SSAVE"}, SentSince(m).Where(Function(c) c Like "0[ROP]*" Or c = "SSAVE"))
+                                                    End Sub)
                     End Sub)
     End Sub
 
@@ -89,11 +100,27 @@ Public Class FilterTests
                         Assert.Equal({&H6F41}, b.Filter)
                         Assert.False(b.FilterAll)
                         Assert.Equal("0x0081 ", Main.GV.SlotData(2).A.CIFilter)
+                        Dim keyA = "", keyB = ""
                         Drive(Of Form)(Main.CIFilterBut, Sub(f)
                                                              Dim c = CType(f, CIFilterform)
                                                              Assert.Equal({"0x0081: 0x19Sky Cinema HD"}, Ticked(c.FilterBoxA))
                                                              Assert.Equal({"0x6F41: 0x01BR Fernsehen"}, Ticked(c.FilterBoxB))
+                                                             ' saved again with the program filter: only the items ticked now stay
+                                                             c.SetPrgFilterCheck.Checked = True
+                                                             CallPrivate(c, "SetPrgFilterCheck_MouseClick", Nothing, Nothing)
+                                                             c.FilterBoxA.SetItemChecked(0, False) : c.FilterBoxA.SetItemChecked(1, True)
+                                                             keyA = CStr(c.FilterBoxA.Items(1))
+                                                             c.SetFilterbutA.PerformClick()
+                                                             c.FilterBoxB.SetItemChecked(3, False) : c.FilterBoxB.SetItemChecked(2, True)
+                                                             keyB = CStr(c.FilterBoxB.Items(2))
+                                                             c.SetFilterbutB.PerformClick()
                                                          End Sub)
+                        For Each t In {New With {.D = Main.GV.SlotData(2).A, .K = keyA}, New With {.D = Main.GV.SlotData(2).B, .K = keyB}}
+                            Assert.Equal(Left(t.K, 6) & " ", t.D.Filter)
+                            Assert.Equal(Left(t.K, 6) & " ", t.D.CIFilter)
+                            Assert.Equal(Mid(t.K, 8, 10) & ",", t.D.PalPrg)
+                            Assert.Equal(Mid(t.K, 8, 10) & ",", t.D.CIPrg)
+                        Next
                         Assert.Empty(Messages)
                     End Sub)
     End Sub
@@ -141,6 +168,18 @@ Public Class FilterTests
                         Assert.Equal(0, tu.RemapTsid)
                         Assert.Equal("", Main.GV.SlotData(1).A.RemapTSID)
                         Assert.Empty(Messages)
+                        SyncLock Head.SyncRoot
+                            Head.Slots(1).Tuners(3).T = 0                     ' tuner D receives no PAT
+                        End SyncLock
+                        Drive(Of Form)(Main.PIDRemapBut, Sub(f)
+                                                             Dim r = CType(f, PIDRemapForm)
+                                                             r.RadioButtonD.Checked = True
+                                                             r.LoadMask()
+                                                             Assert.Equal({"No PAT"}, Items(r.FilterBoxA))
+                                                             Dim m = Mark()
+                                                             r.ResetCardBut.PerformClick()
+                                                             Assert.Contains("3SPMTRESET", SentSince(m))
+                                                         End Sub)
                     End Sub)
     End Sub
 

@@ -39,6 +39,13 @@ Public Class ListTests
                         Assert.Equal(11034000L, Head.Slots(3).Tuners(0).T)
                         Assert.Equal(27500L, Head.Slots(3).Tuners(0).S)
                         Assert.StartsWith("Lock / ", Main.StatusQamA.Text)
+                        ' a found line of fewer fields is padded, as in the fill
+                        File.WriteAllText(TempFile("SatfreqUpdated.txt"), File.ReadAllText(WorkDir & "Satfreq.txt") & Line("Hotbird 13.0E", "9", "Test", "12603", "V", "22000", "", "-", "Euronews 2", "1"))
+                        Answers.Enqueue("Euronews")
+                        Drive(Of transponderform)(Main.TransponderBut, Sub(t)
+                                                                           t.SearchBut.PerformClick()
+                                                                           Assert.Equal({"11034", "12603"}, Column(t.datagrid, 2))
+                                                                       End Sub)
                     End Sub)
     End Sub
 
@@ -68,9 +75,13 @@ Public Class ListTests
                                                           Assert.Equal(updated, File.ReadAllText(Share & "DH8TWINQAM\bin\Release\Satfreq.txt"))
                                                           Assert.Equal(updated, File.ReadAllText(WorkDir & "Satfreq.txt"))
                                                           Assert.False(File.Exists(TempFile("SatfreqUpdated.txt")))
+                                                          RightClick(t, "Label2_MouseClick", t.Label2)     ' no updated list now: the originals stay
+                                                          Assert.Equal(updated, File.ReadAllText(Share & "Satfreq.txt"))
+                                                          Assert.Equal(updated, File.ReadAllText(WorkDir & "Satfreq.txt"))
                                                       End Sub)
                             Assert.Equal({"Show all programs " & vbCrLf & "Zeige alle Programme", "Delete Transponder", "Revert to original transponderlisting",
-                                          "Delete Transponder", "Copy to original transponderlisting"}, Messages)
+                                          "Delete Transponder", "Copy to original transponderlisting", "Copy to original transponderlisting"}, Messages.Take(6))
+                            Assert.Equal(7, Messages.Count)                 ' the missing list is reported
                         End Sub)
         Finally
             File.WriteAllBytes(WorkDir & "Satfreq.txt", shipped)

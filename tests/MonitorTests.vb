@@ -65,7 +65,13 @@ Public Class MonitorTests
                                       Dim f = DirectCast(m, DiagForm)
                                       f.DiagKarten.Text = "2a3d"
                                       StopWhen(Function() Sent("3J") >= 2, AddressOf f.StartBut.PerformClick)   ' Cancel
-                                      f.StartBut.PerformClick()                ' runs until Cancel
+                                      Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                                      Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")  ' dates with slashes
+                                      Try
+                                          f.StartBut.PerformClick()            ' runs until Cancel
+                                      Finally
+                                          Threading.Thread.CurrentThread.CurrentCulture = culture
+                                      End Try
                                       box = f.DiagKartenBox.Text
                                       errs = f.ErrorBox.Text
                                       f.ExitBut.PerformClick()
@@ -82,7 +88,7 @@ Public Class MonitorTests
                         Assert.Contains(Split(errs, vbCrLf), Function(l) l.EndsWith(" " & vbTab & row1))
                         Dim temp = Environment.GetEnvironmentVariable("Temp")
                         Dim logs = Directory.GetFiles(temp, "diag*.txt").Select(Function(p) Path.GetFileName(p)).ToList
-                        Assert.Equal(2, logs.Count)
+                        Assert.Equal({"diag" & Now.ToString("M.d.yyyy") & ".txt", "diagErr" & Now.ToString("M.d.yyyy") & ".txt"}, logs.OrderBy(Function(n) n.Length))
                         Assert.Contains(row1, File.ReadAllText(Path.Combine(temp, logs.First(Function(n) Not n.StartsWith("diagErr")))))
                         Assert.Contains(row1, File.ReadAllText(Path.Combine(temp, logs.First(Function(n) n.StartsWith("diagErr")))))
                         Assert.Equal("2A3D", My.Computer.Registry.GetValue(Reg, "Kartdiag", ""))
@@ -191,10 +197,12 @@ Public Class MonitorTests
                                                        SetCN(11494, 10.9)     ' slot 1 B: 2.2 dB under its 13.1
                                                        dropAt = Sent("SSTAT")
                                                    End If
-                                                   Return dropAt > 0 AndAlso Sent("SSTAT") >= dropAt + 3   ' all three checked again
+                                                   If dropAt = 0 OrElse Sent("SSTAT") < dropAt + 3 Then Return False   ' all three checked again
+                                                   lamp1 = Lamp(f, "1A")               ' before the end of the pass marks the lamps
+                                                   Return True
                                                End Function, Sub() Press(f, MouseButtons.Left))
                                       Press(f, MouseButtons.Left)
-                                      log = f.StatusBox.Text : label11 = f.Label11.Text : lamp1 = Lamp(f, "1A")
+                                      log = f.StatusBox.Text : label11 = f.Label11.Text
                                       f.Close()
                                   End Sub
                         Main.UberwachungBut.PerformClick()
@@ -212,6 +220,7 @@ Public Class MonitorTests
                         Dim log = "", report = ""
                         SyncLock Head.SyncRoot
                             Head.Slots(1).Tuners(1).Err3 = 5                   ' counted before the start
+                            Head.Slots(1).Tuners(2).Inacc = 9
                         End SyncLock
                         OnModal = Sub(m)
                                       Dim f = DirectCast(m, UberwachungsForm)
@@ -235,11 +244,33 @@ Public Class MonitorTests
                                   End Sub
                         Main.UberwachungBut.PerformClick()
                         Dim slot1 = Split(log, vbCrLf).Where(Function(l) l.StartsWith("1 1 ")).ToList
-                        ' the first pass reports an err3 count above 4; later passes only growth
-                        Assert.Single(slot1, Function(l) l.EndsWith(" INACC Err a:: 0 err1:0 err2:0 err3:5"))
-                        Assert.Single(slot1, Function(l) l.EndsWith(" INACC Err c:: 1 err1:0 err2:0 err3:0"))
+                        ' the first pass reports an err3 count above 4 on its channel; later passes only growth (9 to 10)
+                        Assert.Single(slot1, Function(l) l.EndsWith(" INACC Err b:: 0 err1:0 err2:0 err3:5"))
+                        Assert.Single(slot1, Function(l) l.EndsWith(" INACC Err c:: 10 err1:0 err2:0 err3:0"))
                         Assert.Equal(2, slot1.Count)
-                        Assert.Contains("B1 1 C : 1 err1:0 err2:0 err3:0" & vbCrLf, report)
+                        Assert.Contains("B1 1 C : 10 err1:0 err2:0 err3:0" & vbCrLf, report)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SurveillanceTunesToTheOutputsInSlotsAfterTheUnit()
+        Harness.Run(Sub()
+                        SyncLock Head.SyncRoot                      ' the unit in slot 6, the HDMI card (386/394 MHz) after it in 7
+                            Dim unit = Head.Slots(7)
+                            Head.Slots(7) = Head.Slots(6) : Head.Slots(7).Slot = 7
+                            Head.Slots(6) = unit : unit.Slot = 6
+                        End SyncLock
+                        Main.ReadHeadend()
+                        OnModal = Sub(m)
+                                      Dim f = DirectCast(m, UberwachungsForm)
+                                      f.OutputCheck.Checked = True
+                                      f.InputCheck.Checked = False
+                                      StopWhen(Function() Sent("0T0386000") > 0 Or Sent("0T0306000") > 1, Sub() Press(f, MouseButtons.Left))
+                                      Press(f, MouseButtons.Left)
+                                      f.Close()
+                                  End Sub
+                        Main.UberwachungBut.PerformClick()
+                        Assert.Equal(1, Sent("0T0386000"))
                     End Sub)
     End Sub
 

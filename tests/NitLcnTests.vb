@@ -42,6 +42,9 @@ Public Class NitLcnTests
     Public Sub NitTableIsGeneratedFromAllHeadendsProgrammedAndKept()
         Harness.Run(Sub()
                         ConnectBoth()
+                        SyncLock Head(1).SyncRoot
+                            Head(1).Slots(3).Tuners(3).Nit(40) = "040SET0x0001,0x0001,DVB-C,802000,8,6900"   ' an old entry on the Quad DUC's output D
+                        End SyncLock
                         Dim progress As String = ""
                         Drive(Of NITForm)(Main.NITBut, Sub(n)
                                                            n.GenerateBut.PerformClick()
@@ -61,6 +64,8 @@ Public Class NitLcnTests
                         Assert.Equal("006SET0x1D4C,0x00B0,DVB-C,370000,6,6900", a.Nit(6))
                         Assert.Equal(7, a.Nit.Count)                        ' row 7 (slot 3 D) has no TSID
                         Assert.Equal(a.Nit.Values, Head(1).Slots(3).Tuners(1).Nit.Values)
+                        Assert.Equal(a.Nit.Values, Head(1).Slots(3).Tuners(2).Nit.Values)   ' Quad DUC outputs C and D, reset first
+                        Assert.Equal(a.Nit.Values, Head(1).Slots(3).Tuners(3).Nit.Values)
                         Assert.Equal("DHxBasis", a.NetworkName)
                         Assert.Equal(2, a.NitMode)
                         Assert.Equal(2, Head(1).Slots(1).NitSaveCount)      ' once per run
@@ -138,8 +143,33 @@ Public Class NitLcnTests
                                                            n.ReadNitBut.PerformClick()
                                                            Assert.Equal({"0|12020|1|306|256|6900|S21", "1|2748|19|346,5|128|6875|S26", "2|10|1|330|64|6900|S24",
                                                                          "3|17|133|338|256|6900|S25", "5|0|0|0|0|0|"}, GridText(n.datagrid, 5, 0, 6))
+                                                           ' output C of the Quad DUC card in slot 3
+                                                           n.ausgangskanalbox.SelectedItem = "S29   -   370 MHz"
+                                                           Dim m = Mark()
+                                                           n.ReadNitBut.PerformClick()
+                                                           Assert.Equal({"HSLOT3", "2CNIT"}, SentSince(m).Where(Function(c) c.StartsWith("HSLOT") Or c.EndsWith("CNIT")).Take(2))
+                                                           Assert.Equal("0|370", RowText(n.datagrid, 0, 0, 0) & "|" & RowText(n.datagrid, 0, 3, 3))
                                                        End Sub)
                         Assert.Contains("HSLOT1", Head.Received)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpAndDownStopAtTheEndsOfTheTable()
+        Harness.Run(Sub()
+                        Drive(Of NITForm)(Main.NITBut, Sub(n)
+                                                           n.DelNIT.PerformClick()
+                                                           n.datagrid.Rows(1).Cells(1).Value = "4660"
+                                                           n.datagrid.Rows(97).Cells(1).Value = "99"
+                                                           n.datagrid.CurrentCell = n.datagrid.Rows(1).Cells(1)
+                                                           n.UpBut.PerformClick()
+                                                           n.UpBut.PerformClick()
+                                                           n.datagrid.CurrentCell = n.datagrid.Rows(97).Cells(1)
+                                                           n.DownBut.PerformClick()
+                                                           n.DownBut.PerformClick()
+                                                           Assert.Equal({"4660", "0"}, GridText(n.datagrid, 2, 1, 1))
+                                                           Assert.Equal({"0", "99"}, GridText(n.datagrid, 99, 1, 1).Skip(97))
+                                                       End Sub)
                     End Sub)
     End Sub
 

@@ -168,6 +168,16 @@ Public Class PegelTests
                                                                Assert.Equal({8.0, 2.0}, {Tuner(6, 0).Attenuator, Tuner(6, 0).Pad})
                                                                p.NorCorr.Checked = False
                                                                p.AutoLevelBut.PerformClick()
+                                                               ' no base level: the run stops with a message and the form stays usable
+                                                               p.BasisLevelComboBox.Text = ""
+                                                               p.AutoLevelBut.PerformClick()
+                                                               Assert.True(p.Enabled)
+                                                               Assert.Single(Messages)
+                                                               SyncLock Head.SyncRoot
+                                                                   Head.Slots(1).Tuners(0).Attenuator = 0
+                                                               End SyncLock
+                                                               p.BasisLevelComboBox.Text = "4"
+                                                               p.AutoLevelBut.PerformClick()
                                                            End Sub)
                         ' correction on again: 1 dB at 306 and 354 MHz (doubled on slot 1's card)
                         Assert.Equal({10.0, 5.0}, {Tuner(1, 0).Attenuator, Tuner(3, 0).Attenuator})

@@ -216,15 +216,22 @@ Public Class ServiceTests
     <Fact>
     Public Sub WifiWrongAnswerShowsNetworkError()
         Harness.Run(Sub()
+                        ' a stored adapter after blank entries, listed first
+                        Main.GVArr.IPS(6) = New hauptform.IPStruc With {.IP = "127.0.0.1", .Port = 11221, .SSID = "Hotel-Technik", .APSSIDP = "DH8-Adapter-1"}
+                        Dim ssid = ""
                         Drive(Of Form)(Main.WifiBut,
                                        Sub(f)
                                            Dim w = CType(f, WifiForm)
+                                           ssid = w.SSIDTextBox.Text
                                            w.SSIDTextBox.Text = "Nachbar"
                                            w.ConnectBut.PerformClick()
                                            w.APNameTextBox.Text = ""
                                            w.ChangeBut.PerformClick()
+                                           w.DeleteallBut.PerformClick()
+                                           w.ChangePortBut.PerformClick()       ' the remote IP entry names no port
                                        End Sub)
-                        Assert.Equal({"Network error", "Network error"}, Messages)
+                        Assert.Equal("Hotel-Technik", ssid)
+                        Assert.Equal({"Network error", "Network error", "Network error"}, Messages)
                         Assert.Equal("Hotel-Technik", Head.Adapter.Ssid)
                         Assert.Equal("DH8-Adapter-1", Head.Adapter.ApName)
                     End Sub)

@@ -26,7 +26,7 @@ Public Class DeBugform
     Private Sub OpenTxtBut_Click(sender As Object, e As EventArgs) Handles OpenTxtBut.Click
         Hauptform.display("Open Text", True)
         ' The date is turned into text in the current culture, so the file name follows that
-        ' format; backslashes are removed to keep it a single file name.
+        ' format; its slashes become dots to keep it a single file name.
         Shell("explorer.exe " & Environment.GetEnvironmentVariable("Temp") & "\Error debug" & Replace(Now.Date, "/", ".") & ".txt")
     End Sub
     Private Sub TerminalBut_Click(sender As Object, e As EventArgs) Handles TerminalBut.Click

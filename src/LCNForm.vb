@@ -585,7 +585,7 @@ exitProgrammingLCN:
         hauptform.GVArr.LCNModus = False
         Dim TPS As String = ""
         hauptform.HeadendTypeCombo.SelectedIndex = 1
-        For a = 1 To LCNGrid.RowCount - 1
+        For a = 0 To LCNGrid.RowCount - 1
             LCNGrid.Rows(a).Cells(3).Value = ""
         Next
         InfoProgForm.Left = Left + Width / 2 - InfoProgForm.Width / 2

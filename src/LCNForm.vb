@@ -39,75 +39,75 @@ Public Class LCNForm
         InfoProgForm.Show()
         hauptform.GVArr.Canceld = False
 
-        For Kanal As Integer = 1 To 8
-            hauptform.GV.ActiveSlot = Kanal
-            hauptform.GV.ActiveCardsType = hauptform.GV.SlotData(Kanal).CardType
-            If hauptform.GV.SlotData(Kanal).MainTech = True Then
+        For Slot As Integer = 1 To 8
+            hauptform.GV.ActiveSlot = Slot
+            hauptform.GV.ActiveCardsType = hauptform.GV.SlotData(Slot).CardType
+            If hauptform.GV.SlotData(Slot).MainTech = True Then
                 ' Firmware versions are compared as text. DUC cards need V2.30 or later and other
                 ' cards V1.44 or later. One outdated card cancels the whole scan.
-                If hauptform.GV.SlotData(Kanal).DucCard = True And hauptform.GV.SlotData(Kanal).Software < "V2.30" Or hauptform.GV.SlotData(Kanal).DucCard = False And hauptform.GV.SlotData(Kanal).Software < "V1.44" Then
+                If hauptform.GV.SlotData(Slot).DucCard = True And hauptform.GV.SlotData(Slot).Software < "V2.30" Or hauptform.GV.SlotData(Slot).DucCard = False And hauptform.GV.SlotData(Slot).Software < "V1.44" Then
                     MsgBox("Update firmware to use LCN")
                     hauptform.GVArr.Canceld = True
                     InfoProgForm.Hide()
                     Exit Sub
                 End If
-                If (hauptform.GV.SlotData(Kanal).OutputType = hauptform.QamType Or hauptform.GV.SlotData(Kanal).OutputType = hauptform.CofdmType) And hauptform.GV.SlotData(Kanal).InputType = hauptform.HDMIType Then
-                    hauptform.SetActiveSlot(Kanal, False, False, False)
+                If (hauptform.GV.SlotData(Slot).OutputType = hauptform.QamType Or hauptform.GV.SlotData(Slot).OutputType = hauptform.CofdmType) And hauptform.GV.SlotData(Slot).InputType = hauptform.HDMIType Then
+                    hauptform.SetActiveSlot(Slot, False, False, False)
                     hauptform.ReadoutHDMI(0)
                     ' HDMI-input cards are not scanned. Instead, the same line layout AddPat
                     ' parses is built from the card's own data, giving for example "0x1234:
                     ' 0x01Name". There the type is at chars 9 to 12 and the name starts at 13.
-                    TPS = vbNewLine & vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).A.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).A.ProgramName
-                    If hauptform.GV.SlotData(Kanal).Channels >= 2 Then
+                    TPS = vbNewLine & vbNewLine & "0x" & hauptform.GV.SlotData(Slot).A.ServiceID & ": 0x01" & hauptform.GV.SlotData(Slot).A.ProgramName
+                    If hauptform.GV.SlotData(Slot).Channels >= 2 Then
                         hauptform.ReadoutHDMI(1)
-                        TPS &= vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).B.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).B.ProgramName
+                        TPS &= vbNewLine & "0x" & hauptform.GV.SlotData(Slot).B.ServiceID & ": 0x01" & hauptform.GV.SlotData(Slot).B.ProgramName
                     End If
                     ' The trailing newlines make sure the last service line is parsed, because
                     ' AddPat skips the final split element.
                     TPS &= vbNewLine & vbNewLine
-                    AddPat(TPS, hauptform.GV.SlotData(Kanal).A.ModKanal, "", hauptform.GV.SlotData(Kanal).A.TSID)
+                    AddPat(TPS, hauptform.GV.SlotData(Slot).A.ModKanal, "", hauptform.GV.SlotData(Slot).A.TSID)
 
 
                     ' C and D are added in one call keyed to C's channel and TSID.
-                    If hauptform.GV.SlotData(Kanal).Channels = 4 Then
+                    If hauptform.GV.SlotData(Slot).Channels = 4 Then
                         hauptform.ReadoutHDMI(2)
-                        TPS = vbNewLine & vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).C.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).C.ProgramName
+                        TPS = vbNewLine & vbNewLine & "0x" & hauptform.GV.SlotData(Slot).C.ServiceID & ": 0x01" & hauptform.GV.SlotData(Slot).C.ProgramName
                         hauptform.ReadoutHDMI(3)
-                        TPS &= vbNewLine & "0x" & hauptform.GV.SlotData(Kanal).D.ServiceID & ": 0x01" & hauptform.GV.SlotData(Kanal).D.ProgramName
+                        TPS &= vbNewLine & "0x" & hauptform.GV.SlotData(Slot).D.ServiceID & ": 0x01" & hauptform.GV.SlotData(Slot).D.ProgramName
                         TPS &= vbNewLine & vbNewLine
-                        AddPat(TPS, hauptform.GV.SlotData(Kanal).C.ModKanal, "", hauptform.GV.SlotData(Kanal).C.TSID)
+                        AddPat(TPS, hauptform.GV.SlotData(Slot).C.ModKanal, "", hauptform.GV.SlotData(Slot).C.TSID)
                     End If
                 Else
-                    If hauptform.GV.SlotData(Kanal).OutputType = hauptform.QamType Or hauptform.GV.SlotData(Kanal).OutputType = hauptform.CofdmType Then
+                    If hauptform.GV.SlotData(Slot).OutputType = hauptform.QamType Or hauptform.GV.SlotData(Slot).OutputType = hauptform.CofdmType Then
                         ' Q34 is cleared before tuners A and B are read and set before C and D are
                         ' read.
-                        hauptform.GV.SlotData(Kanal).Q34 = False
-                        hauptform.SetActiveSlot(Kanal, False, False, False)
-                        hauptform.displayInfo("Scanning " & Kanal & " A")
+                        hauptform.GV.SlotData(Slot).Q34 = False
+                        hauptform.SetActiveSlot(Slot, False, False, False)
+                        hauptform.displayInfo("Scanning " & Slot & " A")
                         GetTPS(0, TPS)
-                        TPS = FilterTVPrograms(TPS, 0, hauptform.GV.SlotData(Kanal).A.ONID)
+                        TPS = FilterTVPrograms(TPS, 0, hauptform.GV.SlotData(Slot).A.ONID)
                         ' RemapTSID, when set, is used instead of TSID so that grid rows match the
                         ' TSID the card sends.
-                        AddPat(TPS, hauptform.GV.SlotData(Kanal).A.ModKanal, hauptform.GV.SlotData(Kanal).A.Filter, IIf(hauptform.GV.SlotData(Kanal).A.RemapTSID <> "", hauptform.GV.SlotData(Kanal).A.RemapTSID, hauptform.GV.SlotData(Kanal).A.TSID))
+                        AddPat(TPS, hauptform.GV.SlotData(Slot).A.ModKanal, hauptform.GV.SlotData(Slot).A.Filter, IIf(hauptform.GV.SlotData(Slot).A.RemapTSID <> "", hauptform.GV.SlotData(Slot).A.RemapTSID, hauptform.GV.SlotData(Slot).A.TSID))
                         If hauptform.GVArr.Canceld = True Then GoTo exitProgrammingLCN
-                        hauptform.displayInfo("Scanning " & Kanal & " B")
+                        hauptform.displayInfo("Scanning " & Slot & " B")
                         GetTPS(1, TPS)
-                        TPS = FilterTVPrograms(TPS, 1, hauptform.GV.SlotData(Kanal).B.ONID)
+                        TPS = FilterTVPrograms(TPS, 1, hauptform.GV.SlotData(Slot).B.ONID)
                         If hauptform.GVArr.Canceld = True Then GoTo exitProgrammingLCN
-                        AddPat(TPS, hauptform.GV.SlotData(Kanal).B.ModKanal, hauptform.GV.SlotData(Kanal).B.Filter, IIf(hauptform.GV.SlotData(Kanal).B.RemapTSID <> "", hauptform.GV.SlotData(Kanal).B.RemapTSID, hauptform.GV.SlotData(Kanal).B.TSID))
+                        AddPat(TPS, hauptform.GV.SlotData(Slot).B.ModKanal, hauptform.GV.SlotData(Slot).B.Filter, IIf(hauptform.GV.SlotData(Slot).B.RemapTSID <> "", hauptform.GV.SlotData(Slot).B.RemapTSID, hauptform.GV.SlotData(Slot).B.TSID))
 
-                        If hauptform.GV.SlotData(Kanal).Channels = 4 Then
+                        If hauptform.GV.SlotData(Slot).Channels = 4 Then
                             hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 = True
-                            hauptform.displayInfo("Scanning " & Kanal & " C")
+                            hauptform.displayInfo("Scanning " & Slot & " C")
                             GetTPS(2, TPS)
-                            TPS = FilterTVPrograms(TPS, 2, hauptform.GV.SlotData(Kanal).C.ONID)
+                            TPS = FilterTVPrograms(TPS, 2, hauptform.GV.SlotData(Slot).C.ONID)
                             If hauptform.GVArr.Canceld = True Then GoTo exitProgrammingLCN
-                            AddPat(TPS, hauptform.GV.SlotData(Kanal).C.ModKanal, hauptform.GV.SlotData(Kanal).C.Filter, IIf(hauptform.GV.SlotData(Kanal).C.RemapTSID <> "", hauptform.GV.SlotData(Kanal).C.RemapTSID, hauptform.GV.SlotData(Kanal).C.TSID))
+                            AddPat(TPS, hauptform.GV.SlotData(Slot).C.ModKanal, hauptform.GV.SlotData(Slot).C.Filter, IIf(hauptform.GV.SlotData(Slot).C.RemapTSID <> "", hauptform.GV.SlotData(Slot).C.RemapTSID, hauptform.GV.SlotData(Slot).C.TSID))
 
-                            hauptform.displayInfo("Scanning " & Kanal & " D")
+                            hauptform.displayInfo("Scanning " & Slot & " D")
                             GetTPS(3, TPS)
-                            TPS = FilterTVPrograms(TPS, 3, hauptform.GV.SlotData(Kanal).D.ONID)
-                            AddPat(TPS, hauptform.GV.SlotData(Kanal).D.ModKanal, hauptform.GV.SlotData(Kanal).D.Filter, IIf(hauptform.GV.SlotData(Kanal).D.RemapTSID <> "", hauptform.GV.SlotData(Kanal).D.RemapTSID, hauptform.GV.SlotData(Kanal).D.TSID))
+                            TPS = FilterTVPrograms(TPS, 3, hauptform.GV.SlotData(Slot).D.ONID)
+                            AddPat(TPS, hauptform.GV.SlotData(Slot).D.ModKanal, hauptform.GV.SlotData(Slot).D.Filter, IIf(hauptform.GV.SlotData(Slot).D.RemapTSID <> "", hauptform.GV.SlotData(Slot).D.RemapTSID, hauptform.GV.SlotData(Slot).D.TSID))
                         End If
                         If hauptform.GVArr.Canceld = True Then GoTo exitProgrammingLCN
                     End If
@@ -592,33 +592,33 @@ exitProgrammingLCN:
         InfoProgForm.Top = Top + Height / 2 - InfoProgForm.Height / 2
         InfoProgForm.Label1.Text = "Scanning LCN"
         InfoProgForm.Show()
-        For Kanal As Integer = 1 To 8
-            hauptform.GV.ActiveSlot = Kanal
-            hauptform.GV.ActiveCardsType = hauptform.GV.SlotData(Kanal).CardType
-            If hauptform.GV.SlotData(Kanal).OutputType = hauptform.CofdmType Or hauptform.GV.SlotData(Kanal).OutputType = hauptform.QamType Then
-                hauptform.LoadSlotData(Kanal)
-                hauptform.SetActiveSlot(Kanal, False, False, False)
-                hauptform.displayInfo("Erase LCN " & Kanal & " A")
+        For Slot As Integer = 1 To 8
+            hauptform.GV.ActiveSlot = Slot
+            hauptform.GV.ActiveCardsType = hauptform.GV.SlotData(Slot).CardType
+            If hauptform.GV.SlotData(Slot).OutputType = hauptform.CofdmType Or hauptform.GV.SlotData(Slot).OutputType = hauptform.QamType Then
+                hauptform.LoadSlotData(Slot)
+                hauptform.SetActiveSlot(Slot, False, False, False)
+                hauptform.displayInfo("Erase LCN " & Slot & " A")
                 hauptform.SendComdataS2Qam(0 & "LCNCLR", "", False, 1.6D, True, True, False, False)
                 hauptform.SendComdataS2Qam("0CNITRESET", "", False, 1.6D, True, True, False, False)
                 hauptform.SendComdataS2Qam(0 & "s", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam(0 & "u0", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam(0 & "N2", "", False, 1.6D, True, True, False, False)
-                hauptform.displayInfo("Erase LCN " & Kanal & " B")
+                hauptform.displayInfo("Erase LCN " & Slot & " B")
                 hauptform.SendComdataS2Qam(1 & "LCNCLR", "", False, 1.6D, True, True, False, False)
                 hauptform.SendComdataS2Qam(1 & "s", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam(1 & "u0", "", False, 1.6D, False, True, False, False)
                 hauptform.SendComdataS2Qam(1 & "N2", "", False, 1.6D, True, True, False, False)
                 hauptform.SendComdataS2Qam("1CNITRESET", "", False, 1.6D, True, True, False, False)
-                If hauptform.GV.SlotData(Kanal).Channels = 4 Then
-                    hauptform.displayInfo("Erase LCN " & Kanal & " C")
+                If hauptform.GV.SlotData(Slot).Channels = 4 Then
+                    hauptform.displayInfo("Erase LCN " & Slot & " C")
                     hauptform.SendComdataS2Qam(2 & "LCNCLR", "", False, 1.6D, True, True, False, False)
                     hauptform.SendComdataS2Qam("2CNITRESET", "", False, 1.6D, True, True, False, False)
                     hauptform.SendComdataS2Qam(2 & "s", "", False, 1.6D, False, True, False, False)
                     hauptform.SendComdataS2Qam(2 & "u0", "", False, 1.6D, False, True, False, False)
                     hauptform.SendComdataS2Qam(2 & "N2", "", False, 1.6D, True, True, False, False)
 
-                    hauptform.displayInfo("Erase LCN " & Kanal & " D")
+                    hauptform.displayInfo("Erase LCN " & Slot & " D")
                     hauptform.SendComdataS2Qam(3 & "LCNCLR", "", False, 1.6D, True, True, False, False)
                     hauptform.SendComdataS2Qam("3CNITRESET", "", False, 1.6D, True, True, False, False)
                     hauptform.SendComdataS2Qam(3 & "s", "", False, 1.6D, False, True, False, False)
@@ -628,10 +628,10 @@ exitProgrammingLCN:
                 hauptform.SendComdataS2Qam("SCNITSAVE", "", False, 8D, False, True, False, False)
                 hauptform.SendComdataS2Qam("SSAVE", "", False, 8D, False, True, False, False)
                 ' Resets the NIT marker in the live slot data.
-                hauptform.GV.SlotData(Kanal).A.NitNr = 1
-                hauptform.GV.SlotData(Kanal).B.NitNr = 1
-                hauptform.GV.SlotData(Kanal).C.NitNr = 1
-                hauptform.GV.SlotData(Kanal).D.NitNr = 1
+                hauptform.GV.SlotData(Slot).A.NitNr = 1
+                hauptform.GV.SlotData(Slot).B.NitNr = 1
+                hauptform.GV.SlotData(Slot).C.NitNr = 1
+                hauptform.GV.SlotData(Slot).D.NitNr = 1
 
             End If
         Next

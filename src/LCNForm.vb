@@ -175,7 +175,7 @@ exitProgrammingLCN:
     ''' present.
     ''' </summary>
     Sub AddPat(ByVal TPS As String, ByVal kanal As String, ByVal PrgFilter As String, ByVal TSID As String)
-        Dim lineadd As Boolean
+        Dim RowFound As Boolean
         Dim StartPoint As Integer = 9
         Try
             If TPS <> "" Then
@@ -188,7 +188,7 @@ exitProgrammingLCN:
                         If stringvar(a).Length > 3 Then
                             If Strings.Right(stringvar(a), 1) = "*" Then
                             End If
-                            lineadd = False
+                            RowFound = False
                             If InStr(PrgFilter, Mid(stringvar(a), 1, 6)) Then hauptform.display(" Prog Filter:" & Mid(stringvar(a), 1, 6), False)
 
                             ' PrgFilter is a substring match on the SID, and an empty filter
@@ -205,7 +205,7 @@ exitProgrammingLCN:
                                     ' rows, while an imported row without a TSID is taken over by
                                     ' the first transport that carries its SID.
                                     If Trim(LCNGrid.Rows(b).Cells(2).Value) = Trim(Mid(stringvar(a), 1, 6)) And (LCNGrid.Rows(b).Cells(4).Value = TSID Or LCNGrid.Rows(b).Cells(4).Value = "") Then
-                                        lineadd = True
+                                        RowFound = True
                                         ' Column 6 holds the SID in decimal. For example, "0x0012"
                                         ' becomes "&H0012", and CLng turns that into 18.
                                         LCNGrid.Rows(b).Cells(6).Value = CLng(Mid(stringvar(a), 1, 6).Replace("0x", "&H"))
@@ -222,7 +222,7 @@ exitProgrammingLCN:
 
                                 ' Unmatched services are appended after the last row and numbered
                                 ' from prgnr.
-                                If lineadd = False Then
+                                If RowFound = False Then
                                     prgnr += 1
                                     LCNGrid.Rows.Add(prgnr, hauptform.TextOnly(Mid(stringvar(a), StartPoint), ""), Mid(stringvar(a), 1, 6), kanal, TSID, Mid(stringvar(a), 9, 4), CLng(Mid(stringvar(a), 1, 6).Replace("0x", "&H")))
                                 End If

@@ -181,21 +181,21 @@ exitProgrammingLCN:
             If TPS <> "" Then
                 ' A "NO PAT" anywhere in the text discards the whole block.
                 If InStr(TPS, "NO PAT") = 0 Then
-                    Dim stringvar() As String = Split(TPS, vbNewLine)
+                    Dim Zeilen() As String = Split(TPS, vbNewLine)
                     ' The last split element is never parsed, so callers must end the text with
                     ' vbNewLine.
-                    For a = 0 To UBound(stringvar) - 1
-                        If stringvar(a).Length > 3 Then
-                            If Strings.Right(stringvar(a), 1) = "*" Then
+                    For a = 0 To UBound(Zeilen) - 1
+                        If Zeilen(a).Length > 3 Then
+                            If Strings.Right(Zeilen(a), 1) = "*" Then
                             End If
                             RowFound = False
-                            If InStr(PrgFilter, Mid(stringvar(a), 1, 6)) Then hauptform.display(" Prog Filter:" & Mid(stringvar(a), 1, 6), False)
+                            If InStr(PrgFilter, Mid(Zeilen(a), 1, 6)) Then hauptform.display(" Prog Filter:" & Mid(Zeilen(a), 1, 6), False)
 
                             ' PrgFilter is a substring match on the SID, and an empty filter
                             ' accepts every service.
-                            If InStr(PrgFilter, Mid(stringvar(a), 1, 6)) Or PrgFilter = "" Then
+                            If InStr(PrgFilter, Mid(Zeilen(a), 1, 6)) Or PrgFilter = "" Then
 
-                                If Mid(stringvar(a), 9, 2).ToLower = "0x" Then
+                                If Mid(Zeilen(a), 9, 2).ToLower = "0x" Then
                                     StartPoint = 13
                                 End If
 
@@ -204,16 +204,16 @@ exitProgrammingLCN:
                                     ' TSID. The same SID on two transports therefore gives two
                                     ' rows, while an imported row without a TSID is taken over by
                                     ' the first transport that carries its SID.
-                                    If Trim(LCNGrid.Rows(b).Cells(2).Value) = Trim(Mid(stringvar(a), 1, 6)) And (LCNGrid.Rows(b).Cells(4).Value = TSID Or LCNGrid.Rows(b).Cells(4).Value = "") Then
+                                    If Trim(LCNGrid.Rows(b).Cells(2).Value) = Trim(Mid(Zeilen(a), 1, 6)) And (LCNGrid.Rows(b).Cells(4).Value = TSID Or LCNGrid.Rows(b).Cells(4).Value = "") Then
                                         RowFound = True
                                         ' Column 6 holds the SID in decimal. For example, "0x0012"
                                         ' becomes "&H0012", and CLng turns that into 18.
-                                        LCNGrid.Rows(b).Cells(6).Value = CLng(Mid(stringvar(a), 1, 6).Replace("0x", "&H"))
-                                        LCNGrid.Rows(b).Cells(5).Value = Mid(stringvar(a), 9, 4)
+                                        LCNGrid.Rows(b).Cells(6).Value = CLng(Mid(Zeilen(a), 1, 6).Replace("0x", "&H"))
+                                        LCNGrid.Rows(b).Cells(5).Value = Mid(Zeilen(a), 9, 4)
                                         LCNGrid.Rows(b).Cells(4).Value = TSID
                                         LCNGrid.Rows(b).Cells(3).Value = kanal
-                                        LCNGrid.Rows(b).Cells(2).Value = Mid(stringvar(a), 1, 6)
-                                        LCNGrid.Rows(b).Cells(1).Value = hauptform.TextOnly(Mid(stringvar(a), StartPoint), "")
+                                        LCNGrid.Rows(b).Cells(2).Value = Mid(Zeilen(a), 1, 6)
+                                        LCNGrid.Rows(b).Cells(1).Value = hauptform.TextOnly(Mid(Zeilen(a), StartPoint), "")
                                         ' Only the first matching row is updated, after which
                                         ' parsing continues with the next line.
                                         GoTo weiter
@@ -224,7 +224,7 @@ exitProgrammingLCN:
                                 ' from prgnr.
                                 If RowFound = False Then
                                     prgnr += 1
-                                    LCNGrid.Rows.Add(prgnr, hauptform.TextOnly(Mid(stringvar(a), StartPoint), ""), Mid(stringvar(a), 1, 6), kanal, TSID, Mid(stringvar(a), 9, 4), CLng(Mid(stringvar(a), 1, 6).Replace("0x", "&H")))
+                                    LCNGrid.Rows.Add(prgnr, hauptform.TextOnly(Mid(Zeilen(a), StartPoint), ""), Mid(Zeilen(a), 1, 6), kanal, TSID, Mid(Zeilen(a), 9, 4), CLng(Mid(Zeilen(a), 1, 6).Replace("0x", "&H")))
                                 End If
                             End If
                         End If

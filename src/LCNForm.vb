@@ -862,8 +862,8 @@ exitProgrammingLCN:
     End Sub
     Sub ProgLCNNIT(ByVal Basis As Integer, ByVal Slot As Integer, ByVal Tuner As Integer, Optional ByVal reset As Boolean = False)
 
-        Dim temp1 As Integer = 0
-        Dim temp2 As Integer = 0
+        Dim NitEntry As Integer = 0
+        Dim QamCode As Integer = 0
         Dim count As Integer = 0
         Dim StartPoint As Integer = 0
         Dim CardFreq As String
@@ -925,21 +925,21 @@ exitProgrammingLCN:
 
                 ' An entry whose TSID and ONID are both zero ends the walk. createNit leaves such
                 ' empty entries after the last real transport.
-                While Val(NITArrSort(temp1).TSID) <> 0 Or Val(NITArrSort(temp1).ONID) <> 0
-                    If CardFreq <> NITArrSort(temp1).ModKanal Then
+                While Val(NITArrSort(NitEntry).TSID) <> 0 Or Val(NITArrSort(NitEntry).ONID) <> 0
+                    If CardFreq <> NITArrSort(NitEntry).ModKanal Then
                         ' Maps 64, 128 and 256 QAM to 6, 7 and 8. Any other constellation keeps
                         ' the value from the previous entry, or 0 for the first one.
-                        Select Case NITArrSort(temp1).QAMConstellation
+                        Select Case NITArrSort(NitEntry).QAMConstellation
                             Case 64
-                                temp2 = 6
+                                QamCode = 6
                             Case 128
-                                temp2 = 7
+                                QamCode = 7
                             Case 256
-                                temp2 = 8
+                                QamCode = 8
                         End Select
-                        hauptform.displayInfo("Nit:" & temp1 & " Freq:" & NITArrSort(temp1).ModKanal)
+                        hauptform.displayInfo("Nit:" & NitEntry & " Freq:" & NITArrSort(NitEntry).ModKanal)
                         If hauptform.GV.SlotData(Slot).OutputType = hauptform.CofdmType Then
-                            Select Case NITArrSort(temp1).FEC
+                            Select Case NITArrSort(NitEntry).FEC
                                 Case "1/2"
                                     Fec = 0
                                 Case "2/3"
@@ -951,7 +951,7 @@ exitProgrammingLCN:
                                 Case "7/8"
                                     Fec = 4
                             End Select
-                            Select Case NITArrSort(temp1).GuardInterval
+                            Select Case NITArrSort(NitEntry).GuardInterval
                                 Case "1/4"
                                     GuardInterval = 0
                                 Case "1/8"
@@ -967,26 +967,26 @@ exitProgrammingLCN:
                             ' "0CNIT005SET0x000A,0x0001,DVB-T,330000,2,8,2,1," followed by the
                             ' bandwidth. Strings.Right keeps only the last four hex digits, so
                             ' values above 0xFFFF lose their high digits.
-                            CnitStr = Tuner & "CNIT" & Strings.Right("00" & temp1, 3) & "SET0x" & Strings.Right("000" & Hex(Val(NITArrSort(temp1).TSID)), 4) & ",0x" & Strings.Right("000" & Hex(Val(NITArrSort(temp1).ONID)), 4) & ",DVB-T," & hauptform.ValStr(NITArrSort(temp1).ModFreq) * 1000 & ",2," & temp2 & "," & Fec & "," & GuardInterval & "," & NITArrSort(temp1).Bandwidth
+                            CnitStr = Tuner & "CNIT" & Strings.Right("00" & NitEntry, 3) & "SET0x" & Strings.Right("000" & Hex(Val(NITArrSort(NitEntry).TSID)), 4) & ",0x" & Strings.Right("000" & Hex(Val(NITArrSort(NitEntry).ONID)), 4) & ",DVB-T," & hauptform.ValStr(NITArrSort(NitEntry).ModFreq) * 1000 & ",2," & QamCode & "," & Fec & "," & GuardInterval & "," & NITArrSort(NitEntry).Bandwidth
                         Else
                             ' For example, entry 5, TSID 10, ONID 1, QAM 256, a ValStr result of
                             ' 330 and symbol rate 6900 give
                             ' "0CNIT005SET0x000A,0x0001,DVB-C,330000,8,6900".
-                            CnitStr = Tuner & "CNIT" & Strings.Right("00" & temp1, 3) & "SET0x" & Strings.Right("000" & Hex(Val(NITArrSort(temp1).TSID)), 4) & ",0x" & Strings.Right("000" & Hex(Val(NITArrSort(temp1).ONID)), 4) & ",DVB-C," & hauptform.ValStr(NITArrSort(temp1).ModFreq) * 1000 & "," & temp2 & "," & NITArrSort(temp1).ModSymbolRate
+                            CnitStr = Tuner & "CNIT" & Strings.Right("00" & NitEntry, 3) & "SET0x" & Strings.Right("000" & Hex(Val(NITArrSort(NitEntry).TSID)), 4) & ",0x" & Strings.Right("000" & Hex(Val(NITArrSort(NitEntry).ONID)), 4) & ",DVB-C," & hauptform.ValStr(NITArrSort(NitEntry).ModFreq) * 1000 & "," & QamCode & "," & NITArrSort(NitEntry).ModSymbolRate
                         End If
 
                         If hauptform.SendComdataS2Qam(CnitStr, "", False, 1.6D, True, True, False, False) = False Then MsgBox("Cnit Error:" & CnitStr)
                         count = 0
                         If NitOnlyCheckBox.Checked = False Then
                             For b = 0 To hauptform.GVArr.LCN.GetUpperBound(0) - 1
-                                If hauptform.GVArr.LCN(b).Channel = NITArrSort(temp1).ModKanal Then
+                                If hauptform.GVArr.LCN(b).Channel = NITArrSort(NitEntry).ModKanal Then
                                     count += 1
                                     hauptform.displayInfo("LCN " & hauptform.GVArr.LCN(b).PrgName)
                                     hauptform.display(Now, False)
                                     If NitLCNServiceCheckBox.Checked Then
-                                        Ret2 = hauptform.SendComdataS2Qam(Tuner & "CNIT" & temp1 & "LCN" & hauptform.GVArr.LCN(b).SId & "," & b + 1 & "," & hauptform.GVArr.LCN(b).ServiceTyp, "", False, 1.6D, True, True, False, False)
+                                        Ret2 = hauptform.SendComdataS2Qam(Tuner & "CNIT" & NitEntry & "LCN" & hauptform.GVArr.LCN(b).SId & "," & b + 1 & "," & hauptform.GVArr.LCN(b).ServiceTyp, "", False, 1.6D, True, True, False, False)
                                     Else
-                                        Ret2 = hauptform.SendComdataS2Qam(Tuner & "CNIT" & temp1 & "LCN" & hauptform.GVArr.LCN(b).SId & "," & b + 1, "", False, 1.6D, True, True, False, False)
+                                        Ret2 = hauptform.SendComdataS2Qam(Tuner & "CNIT" & NitEntry & "LCN" & hauptform.GVArr.LCN(b).SId & "," & b + 1, "", False, 1.6D, True, True, False, False)
                                     End If
                                     If Ret2 = False Then hauptform.display("***************Nit Error**************************", False)
                                     BarValue += 1
@@ -1003,7 +1003,7 @@ exitProgrammingLCN:
                         ' local LCNs instead.
                         If NitOnlyCheckBox.Checked = False Then ProgramLCN(Tuner, CardFreq, Slot)
                     End If
-                    temp1 += 1
+                    NitEntry += 1
                 End While
                 hauptform.SendComdataS2Qam("SCNITSAVE", "", False, 8D, False, True, False, False)
                 hauptform.SendComdataS2Qam("SSAVE", "", False, 8D, False, True, False, False)

@@ -381,7 +381,7 @@ weiter:
     ''' Loops through index LCNCount - 1, the last row; the spare element SaveLCN leaves after it
     ''' is not loaded.
     ''' </summary>
-    Sub LoadLNC()
+    Sub LoadLCN()
         LCNGrid.Rows.Clear()
         Dim nr = hauptform.GVArr.LCNCount
         Try
@@ -426,7 +426,7 @@ weiter:
         Next
         ' Index 27 needs arrD to hold at least 28 entries.
         Channelbox.SelectedIndex = 27
-        LoadLNC()
+        LoadLCN()
         Select Case hauptform.GVArr.ActiveHeadendNr
             Case 1
                 Headend1.Checked = True

@@ -758,7 +758,7 @@ exitProgrammingLCN:
                         Else
                             ' Answering OK skips this tuner, so it is left out of the NIT. Cancel
                             ' stops NIT programming before anything is sent.
-                            If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "A", 1) = vbCancel Then
+                            If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "A", MsgBoxStyle.OkCancel) = vbCancel Then
                                 hauptform.GVArr.Canceld = True
                                 Exit Sub
                             End If
@@ -769,7 +769,7 @@ exitProgrammingLCN:
                             NITArr(nitnr) = hauptform.GVArr.GV5(headend).SlotData(slot).B
                             nitnr += 1
                         Else
-                            If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "B", 1) = vbCancel Then
+                            If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "B", MsgBoxStyle.OkCancel) = vbCancel Then
                                 hauptform.GVArr.Canceld = True
                                 Exit Sub
                             End If
@@ -781,7 +781,7 @@ exitProgrammingLCN:
                                 NITArr(nitnr) = hauptform.GVArr.GV5(headend).SlotData(slot).C
                                 nitnr += 1
                             Else
-                                If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "C", 1) = vbCancel Then
+                                If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "C", MsgBoxStyle.OkCancel) = vbCancel Then
                                     hauptform.GVArr.Canceld = True
                                     Exit Sub
                                 End If
@@ -792,7 +792,7 @@ exitProgrammingLCN:
                                 NITArr(nitnr) = hauptform.GVArr.GV5(headend).SlotData(slot).D
                                 nitnr += 1
                             Else
-                                If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "D", 1) = vbCancel Then
+                                If MsgBox("Nit Error. Scan headend!" & vbNewLine & "Basis:" & headend & vbNewLine & "Card:" & slot & "D", MsgBoxStyle.OkCancel) = vbCancel Then
                                     hauptform.GVArr.Canceld = True
                                     Exit Sub
                                 End If

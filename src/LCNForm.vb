@@ -123,9 +123,8 @@ exitProgrammingLCN:
         InfoProgForm.Dispose()
     End Sub
     Private Sub ReadAllProg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadAllProg.Click
-        Dim Headend = hauptform.GetHeadendnr()
         ' The headend check only applies when DH8TWINSoft is above 13.
-        If Headend <> hauptform.GVArr.ActiveHeadendNr And hauptform.GV.DH8TWINSoft > 13 Then
+        If hauptform.GetHeadendnr() <> hauptform.GVArr.ActiveHeadendNr And hauptform.GV.DH8TWINSoft > 13 Then
             If (MsgBox("Wrong Headend", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.MsgBoxSetForeground)) = vbCancel Then Exit Sub
         End If
         ' Clearing the channel column marks every service as "not found" until the scan sees it
@@ -1151,8 +1150,7 @@ exitProgrammingLCN:
     End Sub
 
     Private Sub ProgLCNBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgLCNBut.Click
-        Dim Headend = hauptform.GetHeadendnr()
-        If Headend <> hauptform.GVArr.ActiveHeadendNr And hauptform.GV.DH8TWINSoft > 13 Then
+        If hauptform.GetHeadendnr() <> hauptform.GVArr.ActiveHeadendNr And hauptform.GV.DH8TWINSoft > 13 Then
             If (MsgBox("Wrong Headend", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.MsgBoxSetForeground)) = vbCancel Then Exit Sub
         End If
 
@@ -1164,8 +1162,7 @@ exitProgrammingLCN:
         hauptform.GVArr.Canceld = False
 
         InfoProgForm.bar.Visible = True
-        Dim max = LCNGrid.RowCount * (FirstChannelsDrop.Text + IIf(LCNChecked.Checked, 1, 0))
-        InfoProgForm.bar.Maximum = max
+        InfoProgForm.bar.Maximum = LCNGrid.RowCount * (FirstChannelsDrop.Text + IIf(LCNChecked.Checked, 1, 0))
         BarValue = 0
         InfoProgForm.bar.Value = 0
 

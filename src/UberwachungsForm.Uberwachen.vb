@@ -8,8 +8,8 @@ Partial Public Class UberwachungsForm
     Public Sub Uberwachen()
 
         Dim outputcol As Color
-        Dim ZName As Object, Kal As Object
-        Dim SlotErr As Object, KalB As Object
+        Dim ErrB As Object, LockA As Object
+        Dim ErrA As Object, LockB As Object
 
         Dim SlotOut As Object
         Dim DnL As Object
@@ -556,15 +556,15 @@ Partial Public Class UberwachungsForm
 
                                 ' A four-channel slot monitored by a two-channel surveillance unit
                                 ' is measured in two rounds. A and B are checked first and their
-                                ' results are parked in SlotErr, ZName, Kal and KalB. Channels 0
+                                ' results are parked in ErrA, ErrB, LockA and LockB. Channels 0
                                 ' and 1 are then retuned to C and D and checked again. The second
                                 ' results are moved to C and D, and the parked A/B results are
                                 ' restored.
                                 If (hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2 And hauptform.GVArr.GV5(SurveillanceHE).SlotData(SurveillanceSlot).Channels = 2) Then
-                                    SlotErr = hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt
-                                    ZName = hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt
-                                    Kal = hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo
-                                    KalB = hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo
+                                    ErrA = hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt
+                                    ErrB = hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt
+                                    LockA = hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo
+                                    LockB = hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo
 
                                     hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).C.ModFreq)), 4) & "000", 0, True)
                                     hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).C.ModSymbolRate, 5), 0, True)
@@ -611,10 +611,10 @@ Partial Public Class UberwachungsForm
                                     hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo = hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo
                                     hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo = hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo
 
-                                    hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt = SlotErr
-                                    hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt = ZName
-                                    hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo = Kal
-                                    hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo = KalB
+                                    hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt = ErrA
+                                    hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt = ErrB
+                                    hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo = LockA
+                                    hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo = LockB
                                 End If
 
                                 ' Channels with ModFreq 0 are not in use. Their error is cleared

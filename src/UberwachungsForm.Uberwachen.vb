@@ -29,8 +29,8 @@ Partial Public Class UberwachungsForm
         Dim cnwert2 As String
         Dim cnwert3 As String
         Dim cnwertmin As Object
-        Dim SurveillanceFrontEnds As Boolean, AllFrontendError As Boolean
-        Dim AllQamError As Boolean
+        Dim SurveillanceFrontEnds As Boolean, FrontendOK As Boolean
+        Dim QamOK As Boolean
         Dim outcol As Color
         Dim errorstr As String
         Dim CNChecked As Boolean = False
@@ -141,7 +141,7 @@ Partial Public Class UberwachungsForm
                                     hauptform.GV.SlotData(fk).SSTAT = hauptform.GV.SlotData(fk).SSTAT.Trim
 
 
-                                    ' AllFrontendError is True when all four error texts are
+                                    ' FrontendOK is True when all four error texts are
                                     ' empty, and True later leads to green. Lock faults are listed
                                     ' here, and they also stop the C/N and INACC checks from
                                     ' running.
@@ -151,13 +151,13 @@ Partial Public Class UberwachungsForm
                                         hauptform.display(hauptform.GV.SlotData(fk).C.Errortxt, False)
                                         hauptform.display(hauptform.GV.SlotData(fk).D.Errortxt, False)
 
-                                        AllFrontendError = False
+                                        FrontendOK = False
                                     Else
-                                        AllFrontendError = True
+                                        FrontendOK = True
                                     End If
 
                                     CNChecked = False
-                                    If CheckCNBox.Checked And AllFrontendError = True Then 'CnCheck Frontends
+                                    If CheckCNBox.Checked And FrontendOK = True Then 'CnCheck Frontends
                                         CNChecked = True
                                         ' A missing C/N line returns "-error-", which Val reads as
                                         ' 0. Every later check treats a 0 reading as "no value".
@@ -293,9 +293,9 @@ Partial Public Class UberwachungsForm
                                         hauptform.display(hauptform.GV.SlotData(fk).B.Errortxt, False)
                                         hauptform.display(hauptform.GV.SlotData(fk).C.Errortxt, False)
                                         hauptform.display(hauptform.GV.SlotData(fk).D.Errortxt, False)
-                                        AllFrontendError = False
+                                        FrontendOK = False
                                     Else
-                                        AllFrontendError = True
+                                        FrontendOK = True
                                     End If
 
                                     ' After a send error, the surveillance slot is selected again
@@ -306,7 +306,7 @@ Partial Public Class UberwachungsForm
                                         hauptform.SendError = False
                                     End If
 
-                                    If AllFrontendError = True Then
+                                    If FrontendOK = True Then
                                         outcol = Color.Green
                                     Else
                                         outcol = Color.Red
@@ -631,15 +631,15 @@ Partial Public Class UberwachungsForm
                                 If hauptform.GVArr.GV5(s1).SlotData(s2).D.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo = "---"
 
 
-                                ' AllQamError True means no channel has error text, which gives
+                                ' QamOK True means no channel has error text, which gives
                                 ' green.
                                 If hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt <> "" Or hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt <> "" Or hauptform.GV.SlotData(SurveillanceSlot).C.Errortxt <> "" Or hauptform.GV.SlotData(SurveillanceSlot).D.Errortxt <> "" Then 'Frontend Lock
-                                    AllQamError = False
+                                    QamOK = False
                                 Else
-                                    AllQamError = True
+                                    QamOK = True
                                 End If
 
-                                If AllQamError = True Then
+                                If QamOK = True Then
                                     outcol = Color.Green
                                 Else
                                     outcol = Color.Red

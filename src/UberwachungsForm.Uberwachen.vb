@@ -34,7 +34,7 @@ Partial Public Class UberwachungsForm
         Dim outcol As Color
         Dim errorstr As String
         Dim CNChecked As Boolean = False
-        Dim TempStr As Object
+        Dim Constellation As Object
 
         hauptform.NoMSG = True
         hauptform.HeadendTypeCombo.SelectedIndex = 1
@@ -487,27 +487,27 @@ Partial Public Class UberwachungsForm
                                 hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).B.ModFreq)), 4) & "000", 1, True)
                                 hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).B.ModSymbolRate, 5), 1, True)
 
-                                ' Only 64, 128 and 256 are mapped. Any other value leaves TempStr
+                                ' Only 64, 128 and 256 are mapped. Any other value leaves Constellation
                                 ' as it was set for the previous channel.
                                 Select Case hauptform.GVArr.GV5(s1).SlotData(s2).A.QAMConstellation
                                     Case "64"
-                                        TempStr = 6
+                                        Constellation = 6
                                     Case "128"
-                                        TempStr = 7
+                                        Constellation = 7
                                     Case "256"
-                                        TempStr = 8
+                                        Constellation = 8
                                 End Select
-                                If hauptform.ProgramParameter("C", TempStr, 0, True) Then hauptform.display("Constelation:changed", False)
+                                If hauptform.ProgramParameter("C", Constellation, 0, True) Then hauptform.display("Constelation:changed", False)
 
                                 Select Case hauptform.GVArr.GV5(s1).SlotData(s2).B.QAMConstellation
                                     Case "64"
-                                        TempStr = 6
+                                        Constellation = 6
                                     Case "128"
-                                        TempStr = 7
+                                        Constellation = 7
                                     Case "256"
-                                        TempStr = 8
+                                        Constellation = 8
                                 End Select
-                                If hauptform.ProgramParameter("C", TempStr, 1, True) Then hauptform.display("Constelation:changed", False)
+                                If hauptform.ProgramParameter("C", Constellation, 1, True) Then hauptform.display("Constelation:changed", False)
 
 
                                 ' Channels 2 and 3 are tuned only when both the monitored slot and
@@ -521,23 +521,23 @@ Partial Public Class UberwachungsForm
 
                                     Select Case hauptform.GVArr.GV5(s1).SlotData(s2).C.QAMConstellation
                                         Case "64"
-                                            TempStr = 6
+                                            Constellation = 6
                                         Case "128"
-                                            TempStr = 7
+                                            Constellation = 7
                                         Case "256"
-                                            TempStr = 8
+                                            Constellation = 8
                                     End Select
-                                    If hauptform.ProgramParameter("C", TempStr, 2, True) Then hauptform.display("Constelation:changed", False)
+                                    If hauptform.ProgramParameter("C", Constellation, 2, True) Then hauptform.display("Constelation:changed", False)
 
                                     Select Case hauptform.GVArr.GV5(s1).SlotData(s2).D.QAMConstellation
                                         Case "64"
-                                            TempStr = 6
+                                            Constellation = 6
                                         Case "128"
-                                            TempStr = 7
+                                            Constellation = 7
                                         Case "256"
-                                            TempStr = 8
+                                            Constellation = 8
                                     End Select
-                                    If hauptform.ProgramParameter("C", TempStr, 3, True) Then hauptform.display("Constelation:changed", False)
+                                    If hauptform.ProgramParameter("C", Constellation, 3, True) Then hauptform.display("Constelation:changed", False)
 
                                 End If
 
@@ -575,23 +575,23 @@ Partial Public Class UberwachungsForm
 
                                     Select Case hauptform.GVArr.GV5(s1).SlotData(s2).C.QAMConstellation
                                         Case "64"
-                                            TempStr = 6
+                                            Constellation = 6
                                         Case "128"
-                                            TempStr = 7
+                                            Constellation = 7
                                         Case "256"
-                                            TempStr = 8
+                                            Constellation = 8
                                     End Select
-                                    If hauptform.ProgramParameter("C", TempStr, 0, True) Then hauptform.display("Constelation:changed", False)
+                                    If hauptform.ProgramParameter("C", Constellation, 0, True) Then hauptform.display("Constelation:changed", False)
 
                                     Select Case hauptform.GVArr.GV5(s1).SlotData(s2).D.QAMConstellation
                                         Case "64"
-                                            TempStr = 6
+                                            Constellation = 6
                                         Case "128"
-                                            TempStr = 7
+                                            Constellation = 7
                                         Case "256"
-                                            TempStr = 8
+                                            Constellation = 8
                                     End Select
-                                    If hauptform.ProgramParameter("C", TempStr, 1, True) Then hauptform.display("Constelation:changed", False)
+                                    If hauptform.ProgramParameter("C", Constellation, 1, True) Then hauptform.display("Constelation:changed", False)
 
                                     For wart = 1 To 50 'Auf Konstallationsänderungsbefehl warten
                                         hauptform.sleep(100)

@@ -66,9 +66,9 @@ Partial Public Class UberwachungsForm
             If InputCheck.Checked Then 'Input Frontend Test 
                 StatusLabel.Text = "Checking frontends"
                 ' Chassis 1..4. GV and ActiveHeadendNr are switched to the chassis being checked.
-                For s = 1 To 4
-                    hauptform.GV = hauptform.GVArr.GV5(s)
-                    hauptform.GVArr.ActiveHeadendNr = s
+                For Chassis = 1 To 4
+                    hauptform.GV = hauptform.GVArr.GV5(Chassis)
+                    hauptform.GVArr.ActiveHeadendNr = Chassis
                     SurveillanceFrontEnds = False
                     ' A chassis is only checked if at least one of its slots has MainTech set.
                     For sa = 1 To 8
@@ -81,41 +81,41 @@ Partial Public Class UberwachungsForm
                     If SurveillanceFrontEnds Then
                         hauptform.SetActiveSlot(1, False, True, False)
                         hauptform.SendError = False
-                        For fk = 1 To 8
-                            hauptform.gv.activeslot = fk
+                        For Slot = 1 To 8
+                            hauptform.gv.activeslot = Slot
                             ' The surveillance unit's own slot is skipped, because that unit is
                             ' used to tune the QAM outputs.
-                            If hauptform.GV.SlotData(fk).MainTech = True And Not (s = SurveillanceHE And fk = SurveillanceSlot) Then
-                                hauptform.SetActiveSlot(fk, False, False, False)
+                            If hauptform.GV.SlotData(Slot).MainTech = True And Not (Chassis = SurveillanceHE And Slot = SurveillanceSlot) Then
+                                hauptform.SetActiveSlot(Slot, False, False, False)
                                 'check Frontends
-                                If hauptform.GVArr.GV5(s).SlotData(fk).Channels > 2 Then
-                                    StatusLabel.Text = "Checking Frontend signals " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).B.ModKanal, 1, 3) _
-                                    & ", " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).C.ModKanal, 1, 3) _
-                                    & ", " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).D.ModKanal, 1, 3)
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2 Then
+                                    StatusLabel.Text = "Checking Frontend signals " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModKanal, 1, 3) _
+                                    & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModKanal, 1, 3) _
+                                    & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModKanal, 1, 3)
                                 Else
-                                    StatusLabel.Text = "Checking Frontend signals " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(s).SlotData(fk).B.ModKanal, 1, 3)
+                                    StatusLabel.Text = "Checking Frontend signals " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModKanal, 1, 3)
                                 End If
 
                                 outputcol = Color.Yellow
 
                                 ' In oval keys the letter stands for the chassis (A..D for 1..4),
                                 ' not for a channel. Yellow marks the slot that is being checked.
-                                Select Case s
+                                Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(fk) & "A", outputcol)
+                                        SetOval(CStr(Slot) & "A", outputcol)
                                     Case 2
-                                        SetOval(CStr(fk) & "B", outputcol)
+                                        SetOval(CStr(Slot) & "B", outputcol)
                                     Case 3
-                                        SetOval(CStr(fk) & "C", outputcol)
+                                        SetOval(CStr(Slot) & "C", outputcol)
                                     Case 4
-                                        SetOval(CStr(fk) & "D", outputcol)
+                                        SetOval(CStr(Slot) & "D", outputcol)
                                 End Select
                                 ' In a reset pass, slots are sent SRESET instead of being
                                 ' measured. Errors are swallowed so that one failing card does not
                                 ' stop the pass. Their ovals stay yellow until ResetFarbe runs.
                                 If ResetToDefault = True Then 'Reset S2 Card
                                     hauptform.HeadendTypeCombo.SelectedIndex = 1
-                                    hauptform.SetActiveSlot(fk, False, True, False)
+                                    hauptform.SetActiveSlot(Slot, False, True, False)
                                     Try
                                         hauptform.SendComdataS2Qam("SRESET", SlotOut, True, 1.6, DnL, True, False, False)
                                     Catch
@@ -123,33 +123,33 @@ Partial Public Class UberwachungsForm
                                 Else
                                     ' Cleared before CheckLockS2, so any text found afterwards was
                                     ' set during this slot's check.
-                                    hauptform.GV.SlotData(fk).A.Errortxt = ""
-                                    hauptform.GV.SlotData(fk).B.Errortxt = ""
-                                    hauptform.GV.SlotData(fk).C.Errortxt = ""
-                                    hauptform.GV.SlotData(fk).D.Errortxt = ""
+                                    hauptform.GV.SlotData(Slot).A.Errortxt = ""
+                                    hauptform.GV.SlotData(Slot).B.Errortxt = ""
+                                    hauptform.GV.SlotData(Slot).C.Errortxt = ""
+                                    hauptform.GV.SlotData(Slot).D.Errortxt = ""
                                     hauptform.CheckLockS2((CheckCNBox.Checked = False), 0, True)
 
                                     ' If SSTAT has no INACC0 line, wait one second and read the
                                     ' card once more before going on.
-                                    If hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "") = "" Then 'If Input Accumulation not present or readable second try
+                                    If hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0", True, "") = "" Then 'If Input Accumulation not present or readable second try
                                         hauptform.sleep(1000)
                                         hauptform.CheckLockS2((CheckCNBox.Checked = False), 0, True)
                                         hauptform.display("ERRRRRROOOORRR", True)
                                     End If
 
 
-                                    hauptform.GV.SlotData(fk).SSTAT = hauptform.GV.SlotData(fk).SSTAT.Trim
+                                    hauptform.GV.SlotData(Slot).SSTAT = hauptform.GV.SlotData(Slot).SSTAT.Trim
 
 
                                     ' FrontendOK is True when all four error texts are
                                     ' empty, and True later leads to green. Lock faults are listed
                                     ' here, and they also stop the C/N and INACC checks from
                                     ' running.
-                                    If hauptform.GV.SlotData(fk).A.Errortxt <> "" Or hauptform.GV.SlotData(fk).B.Errortxt <> "" Or hauptform.GV.SlotData(fk).C.Errortxt <> "" Or hauptform.GV.SlotData(fk).D.Errortxt <> "" Then 'Frontend Lock
-                                        hauptform.display(hauptform.GV.SlotData(fk).A.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).B.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).C.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).D.Errortxt, False)
+                                    If hauptform.GV.SlotData(Slot).A.Errortxt <> "" Or hauptform.GV.SlotData(Slot).B.Errortxt <> "" Or hauptform.GV.SlotData(Slot).C.Errortxt <> "" Or hauptform.GV.SlotData(Slot).D.Errortxt <> "" Then 'Frontend Lock
+                                        hauptform.display(hauptform.GV.SlotData(Slot).A.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).B.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).C.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).D.Errortxt, False)
 
                                         FrontendOK = False
                                     Else
@@ -161,10 +161,10 @@ Partial Public Class UberwachungsForm
                                         CNChecked = True
                                         ' A missing C/N line returns "-error-", which Val reads as
                                         ' 0. Every later check treats a 0 reading as "no value".
-                                        cnwert0 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).A.FrontEndData, " - C/N         : ", True, "-error-"))
-                                        cnwert1 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).B.FrontEndData, " - C/N         : ", True, "-error-"))
-                                        cnwert2 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).C.FrontEndData, " - C/N         : ", True, "-error-"))
-                                        cnwert3 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).D.FrontEndData, " - C/N         : ", True, "-error-"))
+                                        cnwert0 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).A.FrontEndData, " - C/N         : ", True, "-error-"))
+                                        cnwert1 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).B.FrontEndData, " - C/N         : ", True, "-error-"))
+                                        cnwert2 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).C.FrontEndData, " - C/N         : ", True, "-error-"))
+                                        cnwert3 = Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).D.FrontEndData, " - C/N         : ", True, "-error-"))
                                         If Not frischerstart Then
                                             ' StatusArr holds the highest C/N seen so far for each
                                             ' channel (updated below). A fault is raised when the
@@ -174,21 +174,21 @@ Partial Public Class UberwachungsForm
                                             ' 9". Channels with ModFreq 0 are skipped. So are
                                             ' readings of 0, which is what a missing C/N line
                                             ' turns into.
-                                            If StatusArr(((s - 1) * 8) + fk, 1) - cnwert0 > CNWertTextBox.Text And hauptform.GV.SlotData(fk).A.ModFreq > 0 And CBool(cnwert0) Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "A CN diff " & cnwert0
+                                            If StatusArr(((Chassis - 1) * 8) + Slot, 1) - cnwert0 > CNWertTextBox.Text And hauptform.GV.SlotData(Slot).A.ModFreq > 0 And CBool(cnwert0) Then
+                                                hauptform.GV.SlotData(Slot).A.Errortxt = "A CN diff " & cnwert0
 
                                             End If
 
-                                            If StatusArr(((s - 1) * 8) + fk, 2) - cnwert1 > CNWertTextBox.Text And hauptform.GV.SlotData(fk).B.ModFreq > 0 And CBool(cnwert1) Then
-                                                hauptform.GV.SlotData(fk).B.Errortxt = "B CN diff " & cnwert1
+                                            If StatusArr(((Chassis - 1) * 8) + Slot, 2) - cnwert1 > CNWertTextBox.Text And hauptform.GV.SlotData(Slot).B.ModFreq > 0 And CBool(cnwert1) Then
+                                                hauptform.GV.SlotData(Slot).B.Errortxt = "B CN diff " & cnwert1
                                             End If
 
-                                            If StatusArr(((s - 1) * 8) + fk, 3) - cnwert2 > CNWertTextBox.Text And hauptform.GV.SlotData(fk).C.ModFreq > 0 And CBool(cnwert2) Then
-                                                hauptform.GV.SlotData(fk).C.Errortxt = "C CN diff " & cnwert2
+                                            If StatusArr(((Chassis - 1) * 8) + Slot, 3) - cnwert2 > CNWertTextBox.Text And hauptform.GV.SlotData(Slot).C.ModFreq > 0 And CBool(cnwert2) Then
+                                                hauptform.GV.SlotData(Slot).C.Errortxt = "C CN diff " & cnwert2
                                             End If
 
-                                            If StatusArr(((s - 1) * 8) + fk, 4) - cnwert3 > CNWertTextBox.Text And hauptform.GV.SlotData(fk).D.ModFreq > 0 And CBool(cnwert3) Then
-                                                hauptform.GV.SlotData(fk).D.Errortxt = "D CN diff " & cnwert3
+                                            If StatusArr(((Chassis - 1) * 8) + Slot, 4) - cnwert3 > CNWertTextBox.Text And hauptform.GV.SlotData(Slot).D.ModFreq > 0 And CBool(cnwert3) Then
+                                                hauptform.GV.SlotData(Slot).D.Errortxt = "D CN diff " & cnwert3
                                             End If
 
                                             ' The box may use a decimal comma. Val only
@@ -202,17 +202,17 @@ Partial Public Class UberwachungsForm
                                             If CDbl(cnwert0) > 0 And CDbl(cnwert1) > 0 And CDbl(cnwert2) > 0 And CDbl(cnwert3) > 0 Then
                                                 ' A minimum of 0 or less turns the minimum check
                                                 ' off.
-                                                If cnwert0 < cnwertmin And hauptform.GV.SlotData(fk).A.ModFreq > 0 And cnwertmin > 0 Then
-                                                    hauptform.GV.SlotData(fk).A.Errortxt = "A CN Min " & cnwert0
+                                                If cnwert0 < cnwertmin And hauptform.GV.SlotData(Slot).A.ModFreq > 0 And cnwertmin > 0 Then
+                                                    hauptform.GV.SlotData(Slot).A.Errortxt = "A CN Min " & cnwert0
                                                 End If
-                                                If cnwert1 < cnwertmin And hauptform.GV.SlotData(fk).B.ModFreq > 0 And cnwertmin > 0 Then
-                                                    hauptform.GV.SlotData(fk).B.Errortxt = "B CN Min " & cnwert1
+                                                If cnwert1 < cnwertmin And hauptform.GV.SlotData(Slot).B.ModFreq > 0 And cnwertmin > 0 Then
+                                                    hauptform.GV.SlotData(Slot).B.Errortxt = "B CN Min " & cnwert1
                                                 End If
-                                                If cnwert2 < cnwertmin And hauptform.GV.SlotData(fk).C.ModFreq > 0 And cnwertmin > 0 Then
-                                                    hauptform.GV.SlotData(fk).C.Errortxt = "C CN Min " & cnwert2
+                                                If cnwert2 < cnwertmin And hauptform.GV.SlotData(Slot).C.ModFreq > 0 And cnwertmin > 0 Then
+                                                    hauptform.GV.SlotData(Slot).C.Errortxt = "C CN Min " & cnwert2
                                                 End If
-                                                If cnwert3 < cnwertmin And hauptform.GV.SlotData(fk).D.ModFreq > 0 And cnwertmin > 0 Then
-                                                    hauptform.GV.SlotData(fk).D.Errortxt = "D CN Min " & cnwert3
+                                                If cnwert3 < cnwertmin And hauptform.GV.SlotData(Slot).D.ModFreq > 0 And cnwertmin > 0 Then
+                                                    hauptform.GV.SlotData(Slot).D.Errortxt = "D CN Min " & cnwert3
                                                 End If
                                             End If
 
@@ -222,34 +222,34 @@ Partial Public Class UberwachungsForm
                                             ' current one and the current count is above zero. If the
                                             ' INACC line is missing, the "-1" default keeps this check
                                             ' from firing.
-                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 1), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0:", True, "-1")) > 0 Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1")
+                                            If Val(Mid(InAccArr((((Chassis - 1) * 8) + Slot), 1), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0:", True, "-1")) > 0 Then
+                                                hauptform.GV.SlotData(Slot).A.Errortxt = "INACC Err a:" & hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0", True, "-1")
                                             End If
 
-                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 2), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1:", True, "-1")) > 0 Then
-                                                hauptform.GV.SlotData(fk).B.Errortxt = "INACC Err b:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1")
+                                            If Val(Mid(InAccArr((((Chassis - 1) * 8) + Slot), 2), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC1:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC1:", True, "-1")) > 0 Then
+                                                hauptform.GV.SlotData(Slot).B.Errortxt = "INACC Err b:" & hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC1", True, "-1")
                                             End If
 
-                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 3), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2:", True, "-1")) > 0 Then
-                                                hauptform.GV.SlotData(fk).C.Errortxt = "INACC Err c:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1")
+                                            If Val(Mid(InAccArr((((Chassis - 1) * 8) + Slot), 3), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC2:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC2:", True, "-1")) > 0 Then
+                                                hauptform.GV.SlotData(Slot).C.Errortxt = "INACC Err c:" & hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC2", True, "-1")
                                             End If
 
-                                            If Val(Mid(InAccArr((((s - 1) * 8) + fk), 4), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3:", True, "-1")) > 0 Then
-                                                hauptform.GV.SlotData(fk).D.Errortxt = "INACC Err d:" & hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1")
+                                            If Val(Mid(InAccArr((((Chassis - 1) * 8) + Slot), 4), 2)) < Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC3:", True, "-1")) And Val(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC3:", True, "-1")) > 0 Then
+                                                hauptform.GV.SlotData(Slot).D.Errortxt = "INACC Err d:" & hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC3", True, "-1")
                                             End If
                                         End If
 
-                                        If CDbl(StatusArr(((s - 1) * 8) + fk, 1)) < cnwert0 Then StatusArr(((s - 1) * 8) + fk, 1) = cnwert0
-                                        If CDbl(StatusArr(((s - 1) * 8) + fk, 2)) < cnwert1 Then StatusArr(((s - 1) * 8) + fk, 2) = cnwert1
-                                        If CDbl(StatusArr(((s - 1) * 8) + fk, 3)) < cnwert2 Then StatusArr(((s - 1) * 8) + fk, 3) = cnwert2
-                                        If CDbl(StatusArr(((s - 1) * 8) + fk, 4)) < cnwert3 Then StatusArr(((s - 1) * 8) + fk, 4) = cnwert3
+                                        If CDbl(StatusArr(((Chassis - 1) * 8) + Slot, 1)) < cnwert0 Then StatusArr(((Chassis - 1) * 8) + Slot, 1) = cnwert0
+                                        If CDbl(StatusArr(((Chassis - 1) * 8) + Slot, 2)) < cnwert1 Then StatusArr(((Chassis - 1) * 8) + Slot, 2) = cnwert1
+                                        If CDbl(StatusArr(((Chassis - 1) * 8) + Slot, 3)) < cnwert2 Then StatusArr(((Chassis - 1) * 8) + Slot, 3) = cnwert2
+                                        If CDbl(StatusArr(((Chassis - 1) * 8) + Slot, 4)) < cnwert3 Then StatusArr(((Chassis - 1) * 8) + Slot, 4) = cnwert3
 
                                         ' The current counters are stored on every pass, including
                                         ' the first. The next pass compares against them.
-                                        InAccArr((((s - 1) * 8) + fk), 1) = hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, "-1")
-                                        InAccArr((((s - 1) * 8) + fk), 2) = hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, "-1")
-                                        InAccArr((((s - 1) * 8) + fk), 3) = hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, "-1")
-                                        InAccArr((((s - 1) * 8) + fk), 4) = hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, "-1")
+                                        InAccArr((((Chassis - 1) * 8) + Slot), 1) = hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0", True, "-1")
+                                        InAccArr((((Chassis - 1) * 8) + Slot), 2) = hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC1", True, "-1")
+                                        InAccArr((((Chassis - 1) * 8) + Slot), 3) = hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC2", True, "-1")
+                                        InAccArr((((Chassis - 1) * 8) + Slot), 4) = hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC3", True, "-1")
 
                                         ' On a fresh start there is no previous counter to compare
                                         ' with. Instead, "err3:" is replaced by five spaces and
@@ -257,17 +257,17 @@ Partial Public Class UberwachungsForm
                                         ' "... err3:12" ends in "   12", which reads as 12 and is
                                         ' greater than 4.
                                         If frischerstart = True Then
-                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 1).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).A.Errortxt = "INACC Err a:" & InAccArr((((s - 1) * 8) + fk), 1)
+                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((Chassis - 1) * 8) + Slot), 1).Replace("err3:", "     "), 5)) > 4 Then
+                                                hauptform.GV.SlotData(Slot).A.Errortxt = "INACC Err a:" & InAccArr((((Chassis - 1) * 8) + Slot), 1)
                                             End If
-                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 2).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).B.Errortxt = "INACC Err b:" & InAccArr((((s - 1) * 8) + fk), 2)
+                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((Chassis - 1) * 8) + Slot), 2).Replace("err3:", "     "), 5)) > 4 Then
+                                                hauptform.GV.SlotData(Slot).B.Errortxt = "INACC Err b:" & InAccArr((((Chassis - 1) * 8) + Slot), 2)
                                             End If
-                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 3).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).C.Errortxt = "INACC Err c:" & InAccArr((((s - 1) * 8) + fk), 3)
+                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((Chassis - 1) * 8) + Slot), 3).Replace("err3:", "     "), 5)) > 4 Then
+                                                hauptform.GV.SlotData(Slot).C.Errortxt = "INACC Err c:" & InAccArr((((Chassis - 1) * 8) + Slot), 3)
                                             End If
-                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((s - 1) * 8) + fk), 4).Replace("err3:", "     "), 5)) > 4 Then
-                                                hauptform.GV.SlotData(fk).D.Errortxt = "INACC Err d:" & InAccArr((((s - 1) * 8) + fk), 4)
+                                            If Val(Microsoft.VisualBasic.Right(InAccArr((((Chassis - 1) * 8) + Slot), 4).Replace("err3:", "     "), 5)) > 4 Then
+                                                hauptform.GV.SlotData(Slot).D.Errortxt = "INACC Err d:" & InAccArr((((Chassis - 1) * 8) + Slot), 4)
                                             End If
 
                                         End If
@@ -277,22 +277,22 @@ Partial Public Class UberwachungsForm
                                     ' Re-evaluated after the C/N and INACC checks, because those
                                     ' can add error texts. On a fault, the raw SSTAT and the
                                     ' counter values are dumped.
-                                    If hauptform.GV.SlotData(fk).A.Errortxt <> "" Or hauptform.GV.SlotData(fk).B.Errortxt <> "" Or hauptform.GV.SlotData(fk).C.Errortxt <> "" Or hauptform.GV.SlotData(fk).D.Errortxt <> "" Then 'Frontend Lock
-                                        hauptform.display(hauptform.GV.SlotData(fk).SSTAT, False)
-                                        hauptform.display(InAccArr((((s - 1) * 8) + fk), 1), False)
-                                        hauptform.display(InAccArr((((s - 1) * 8) + fk), 2), False)
-                                        hauptform.display(InAccArr((((s - 1) * 8) + fk), 3), False)
-                                        hauptform.display(InAccArr((((s - 1) * 8) + fk), 4), False)
+                                    If hauptform.GV.SlotData(Slot).A.Errortxt <> "" Or hauptform.GV.SlotData(Slot).B.Errortxt <> "" Or hauptform.GV.SlotData(Slot).C.Errortxt <> "" Or hauptform.GV.SlotData(Slot).D.Errortxt <> "" Then 'Frontend Lock
+                                        hauptform.display(hauptform.GV.SlotData(Slot).SSTAT, False)
+                                        hauptform.display(InAccArr((((Chassis - 1) * 8) + Slot), 1), False)
+                                        hauptform.display(InAccArr((((Chassis - 1) * 8) + Slot), 2), False)
+                                        hauptform.display(InAccArr((((Chassis - 1) * 8) + Slot), 3), False)
+                                        hauptform.display(InAccArr((((Chassis - 1) * 8) + Slot), 4), False)
 
-                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC0", True, ""), False)
-                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC1", True, ""), False)
-                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC2", True, ""), False)
-                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(fk).SSTAT, "INACC3", True, ""), False)
+                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC0", True, ""), False)
+                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC1", True, ""), False)
+                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC2", True, ""), False)
+                                        hauptform.display(hauptform.GetValueLine(hauptform.GV.SlotData(Slot).SSTAT, "INACC3", True, ""), False)
 
-                                        hauptform.display(hauptform.GV.SlotData(fk).A.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).B.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).C.Errortxt, False)
-                                        hauptform.display(hauptform.GV.SlotData(fk).D.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).A.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).B.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).C.Errortxt, False)
+                                        hauptform.display(hauptform.GV.SlotData(Slot).D.Errortxt, False)
                                         FrontendOK = False
                                     Else
                                         FrontendOK = True
@@ -319,54 +319,54 @@ Partial Public Class UberwachungsForm
                                                 ' After a C/N check the error texts are logged.
                                                 ' Otherwise the lock info is logged with every "Lock
                                                 ' / " removed, matched without regard to case.
-                                                errorstr = Now.ToString & " " & Trim(hauptform.GV.SlotData(fk).A.Errortxt & " " & hauptform.GV.SlotData(fk).B.Errortxt _
-                                                & " " & hauptform.GV.SlotData(fk).C.Errortxt & " " & hauptform.GV.SlotData(fk).D.Errortxt) & vbCrLf
+                                                errorstr = Now.ToString & " " & Trim(hauptform.GV.SlotData(Slot).A.Errortxt & " " & hauptform.GV.SlotData(Slot).B.Errortxt _
+                                                & " " & hauptform.GV.SlotData(Slot).C.Errortxt & " " & hauptform.GV.SlotData(Slot).D.Errortxt) & vbCrLf
                                             Else
-                                                errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(fk).A.LockInfo & " B:" & hauptform.GV.SlotData(fk).B.LockInfo _
-                                                & " C:" & hauptform.GV.SlotData(fk).C.LockInfo & " D:" & hauptform.GV.SlotData(fk).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
+                                                errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(Slot).A.LockInfo & " B:" & hauptform.GV.SlotData(Slot).B.LockInfo _
+                                                & " C:" & hauptform.GV.SlotData(Slot).C.LockInfo & " D:" & hauptform.GV.SlotData(Slot).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
                                             End If
                                             hauptform.display("ERRRRRROOOORRR", True)
-                                            StatusLockArr(((s - 1) * 8) + fk) += errorstr
-                                            StatusLockArr(0) += s & " " & fk & " " & errorstr
+                                            StatusLockArr(((Chassis - 1) * 8) + Slot) += errorstr
+                                            StatusLockArr(0) += Chassis & " " & Slot & " " & errorstr
                                             StatusBox.Text = StatusLockArr(0)
                                             StatusBoxLabel.Text = "Status"
                                         End If
                                     End If
 
                                     If LogAllCheck.Checked = True Then
-                                        errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(fk).A.LockInfo & " B:" & hauptform.GV.SlotData(fk).B.LockInfo _
-                                        & " C:" & hauptform.GV.SlotData(fk).C.LockInfo & " D:" & hauptform.GV.SlotData(fk).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
+                                        errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(Slot).A.LockInfo & " B:" & hauptform.GV.SlotData(Slot).B.LockInfo _
+                                        & " C:" & hauptform.GV.SlotData(Slot).C.LockInfo & " D:" & hauptform.GV.SlotData(Slot).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
 
-                                        StatusLockArr(((s - 1) * 8) + fk) += errorstr
-                                        StatusLockArr(0) += s & " " & fk & " " & errorstr
+                                        StatusLockArr(((Chassis - 1) * 8) + Slot) += errorstr
+                                        StatusLockArr(0) += Chassis & " " & Slot & " " & errorstr
                                         StatusBox.Text = StatusLockArr(0)
                                         StatusBoxLabel.Text = "Status"
                                     End If
 
                                     If CNChecked Then
-                                        SetLabel(CStr(fk) & CStr(s), "A:" & cnwert0 & " B:" & cnwert1 & " C:" & cnwert2 & " D:" & cnwert3)
+                                        SetLabel(CStr(Slot) & CStr(Chassis), "A:" & cnwert0 & " B:" & cnwert1 & " C:" & cnwert2 & " D:" & cnwert3)
                                     Else
-                                        SetLabel(CStr(fk) & CStr(s), Replace("A:" & hauptform.GV.SlotData(fk).A.LockInfo & " B:" & hauptform.GV.SlotData(fk).B.LockInfo _
-                                        & " C:" & hauptform.GV.SlotData(fk).C.LockInfo & " D:" & hauptform.GV.SlotData(fk).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text))
+                                        SetLabel(CStr(Slot) & CStr(Chassis), Replace("A:" & hauptform.GV.SlotData(Slot).A.LockInfo & " B:" & hauptform.GV.SlotData(Slot).B.LockInfo _
+                                        & " C:" & hauptform.GV.SlotData(Slot).C.LockInfo & " D:" & hauptform.GV.SlotData(Slot).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text))
                                     End If
-                                    Select Case s
+                                    Select Case Chassis
                                         Case 1
-                                            SetOval(CStr(fk) & "A", outcol)
+                                            SetOval(CStr(Slot) & "A", outcol)
                                         Case 2
-                                            SetOval(CStr(fk) & "B", outcol)
+                                            SetOval(CStr(Slot) & "B", outcol)
                                         Case 3
-                                            SetOval(CStr(fk) & "C", outcol)
+                                            SetOval(CStr(Slot) & "C", outcol)
                                         Case 4
-                                            SetOval(CStr(fk) & "D", outcol)
+                                            SetOval(CStr(Slot) & "D", outcol)
                                     End Select
                                 End If
 
                                 ' Error texts are cleared after every slot so that nothing carries
                                 ' over into the next check.
-                                hauptform.GV.SlotData(fk).A.Errortxt = ""
-                                hauptform.GV.SlotData(fk).B.Errortxt = ""
-                                hauptform.GV.SlotData(fk).C.Errortxt = ""
-                                hauptform.GV.SlotData(fk).D.Errortxt = ""
+                                hauptform.GV.SlotData(Slot).A.Errortxt = ""
+                                hauptform.GV.SlotData(Slot).B.Errortxt = ""
+                                hauptform.GV.SlotData(Slot).C.Errortxt = ""
+                                hauptform.GV.SlotData(Slot).D.Errortxt = ""
                                 ' Exit Do leaves the main loop at once. The end-of-pass updates to
                                 ' frischerstart and ResetToDefault are skipped.
                                 If hauptform.GVArr.Canceld Then
@@ -381,11 +381,11 @@ Partial Public Class UberwachungsForm
                         ' surveillance slot.
                         If ResetToDefault Then 'Reset Frontends
                             hauptform.sleep(3000)
-                            For fk = 1 To 8
+                            For Slot = 1 To 8
 
-                                hauptform.SetActiveSlot(fk, False, True, False)
+                                hauptform.SetActiveSlot(Slot, False, True, False)
 
-                                If hauptform.GV.SlotData(fk).InputType = hauptform.S2Type Then 'Reset Frontends
+                                If hauptform.GV.SlotData(Slot).InputType = hauptform.S2Type Then 'Reset Frontends
                                     hauptform.SendComdataS2Qam("0S22000", "", False, 1.6, True, True, False, False)
                                     hauptform.SendComdataS2Qam("1S22000", "", False, 1.6, True, True, False, False)
                                     hauptform.SendComdataS2Qam("0T1612000", "", False, 1.6, True, True, False, False)
@@ -399,7 +399,7 @@ Partial Public Class UberwachungsForm
 
                                 ' C and D settings are sent only to S2 cards with more than two
                                 ' channels.
-                                If hauptform.GV.SlotData(fk).Channels > 2 And hauptform.GV.SlotData(fk).InputType = hauptform.S2Type Then 'Reset
+                                If hauptform.GV.SlotData(Slot).Channels > 2 And hauptform.GV.SlotData(Slot).InputType = hauptform.S2Type Then 'Reset
                                     hauptform.SendComdataS2Qam("2a20", "", False, 1.6, True, True, False, False)
                                     hauptform.SendComdataS2Qam("3a20", "", False, 1.6, True, True, False, False)
                                     hauptform.SendComdataS2Qam("2S22000", "", False, 1.6, True, True, False, False)
@@ -417,7 +417,7 @@ Partial Public Class UberwachungsForm
                                 ' Keep any new command above it.
                                 hauptform.SendComdataS2Qam("SSAVE", SlotOut, True, 5, True, True, False, False)
 
-                                hauptform.ResetCard(fk)
+                                hauptform.ResetCard(Slot)
 
                             Next
 
@@ -448,48 +448,48 @@ Partial Public Class UberwachungsForm
                 If hauptform.ProgramParameter("m", 3, 2, False) Then hauptform.display("T2CMode:changed", True)
                 If hauptform.ProgramParameter("m", 3, 3, False) Then hauptform.display("T2CMode:changed", True)
 
-                For s1 = 1 To 4 ' 4 HeadendKasten
-                    For s2 = 1 To 8 ' Jeder Slot
-                        If s1 = SurveillanceHE And s2 = SurveillanceSlot Then
+                For Chassis = 1 To 4 ' 4 HeadendKasten
+                    For Slot = 1 To 8 ' Jeder Slot
+                        If Chassis = SurveillanceHE And Slot = SurveillanceSlot Then
                             SetLabel(SurveillanceSlot & SurveillanceHE, "Surveillance unit")
                             Continue For
                         Else
                             ' Only slots whose output type is QAM are tuned.
-                            If hauptform.GVArr.GV5(s1).SlotData(s2).OutputType = hauptform.QamType Then
+                            If hauptform.GVArr.GV5(Chassis).SlotData(Slot).OutputType = hauptform.QamType Then
                                 outputcol = Color.Yellow
-                                Select Case s1
+                                Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(s2) & "A", outputcol)
+                                        SetOval(CStr(Slot) & "A", outputcol)
                                     Case 2
-                                        SetOval(CStr(s2) & "B", outputcol)
+                                        SetOval(CStr(Slot) & "B", outputcol)
                                     Case 3
-                                        SetOval(CStr(s2) & "C", outputcol)
+                                        SetOval(CStr(Slot) & "C", outputcol)
                                     Case 4
-                                        SetOval(CStr(s2) & "D", outputcol)
+                                        SetOval(CStr(Slot) & "D", outputcol)
                                 End Select
 
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2 Then
-                                    StatusLabel.Text = "Checking Qam signals " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).B.ModKanal, 1, 3) _
-                                    & ", " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).C.ModKanal, 1, 3) _
-                                    & ", " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).D.ModKanal, 1, 3)
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2 Then
+                                    StatusLabel.Text = "Checking Qam signals " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModKanal, 1, 3) _
+                                    & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModKanal, 1, 3) _
+                                    & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModKanal, 1, 3)
                                 Else
-                                    StatusLabel.Text = "Checking Qam signals " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(s1).SlotData(s2).B.ModKanal, 1, 3)
+                                    StatusLabel.Text = "Checking Qam signals " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModKanal, 1, 3) & ", " & Mid(hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModKanal, 1, 3)
                                 End If
 
                                 ' The frequency becomes four digits plus "000". Example: ModFreq
                                 ' 306 becomes "0306" and then "0306000". Values above 9999 keep
                                 ' only their last four digits.
-                                hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).A.ModFreq)), 4) & "000", 0, True)
+                                hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModFreq)), 4) & "000", 0, True)
                                 ' The symbol rate is padded to five digits. Example: 6900 becomes
                                 ' "06900".
-                                hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).A.ModSymbolRate, 5), 0, True)
+                                hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModSymbolRate, 5), 0, True)
 
-                                hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).B.ModFreq)), 4) & "000", 1, True)
-                                hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).B.ModSymbolRate, 5), 1, True)
+                                hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModFreq)), 4) & "000", 1, True)
+                                hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModSymbolRate, 5), 1, True)
 
                                 ' Only 64, 128 and 256 are mapped. Any other value leaves Constellation
                                 ' as it was set for the previous channel.
-                                Select Case hauptform.GVArr.GV5(s1).SlotData(s2).A.QAMConstellation
+                                Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.QAMConstellation
                                     Case "64"
                                         Constellation = 6
                                     Case "128"
@@ -499,7 +499,7 @@ Partial Public Class UberwachungsForm
                                 End Select
                                 If hauptform.ProgramParameter("C", Constellation, 0, True) Then hauptform.display("Constelation:changed", False)
 
-                                Select Case hauptform.GVArr.GV5(s1).SlotData(s2).B.QAMConstellation
+                                Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.QAMConstellation
                                     Case "64"
                                         Constellation = 6
                                     Case "128"
@@ -512,14 +512,14 @@ Partial Public Class UberwachungsForm
 
                                 ' Channels 2 and 3 are tuned only when both the monitored slot and
                                 ' the surveillance unit have more than two channels.
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2 And hauptform.GVArr.GV5(SurveillanceHE).SlotData(SurveillanceSlot).Channels > 2 Then
-                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).C.ModFreq)), 4) & "000", 2, True)
-                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).C.ModSymbolRate, 5), 2, True)
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2 And hauptform.GVArr.GV5(SurveillanceHE).SlotData(SurveillanceSlot).Channels > 2 Then
+                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModFreq)), 4) & "000", 2, True)
+                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModSymbolRate, 5), 2, True)
 
-                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).D.ModFreq)), 4) & "000", 3, True)
-                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).D.ModSymbolRate, 5), 3, True)
+                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModFreq)), 4) & "000", 3, True)
+                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModSymbolRate, 5), 3, True)
 
-                                    Select Case hauptform.GVArr.GV5(s1).SlotData(s2).C.QAMConstellation
+                                    Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.QAMConstellation
                                         Case "64"
                                             Constellation = 6
                                         Case "128"
@@ -529,7 +529,7 @@ Partial Public Class UberwachungsForm
                                     End Select
                                     If hauptform.ProgramParameter("C", Constellation, 2, True) Then hauptform.display("Constelation:changed", False)
 
-                                    Select Case hauptform.GVArr.GV5(s1).SlotData(s2).D.QAMConstellation
+                                    Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.QAMConstellation
                                         Case "64"
                                             Constellation = 6
                                         Case "128"
@@ -560,20 +560,20 @@ Partial Public Class UberwachungsForm
                                 ' and 1 are then retuned to C and D and checked again. The second
                                 ' results are moved to C and D, and the parked A/B results are
                                 ' restored.
-                                If (hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2 And hauptform.GVArr.GV5(SurveillanceHE).SlotData(SurveillanceSlot).Channels = 2) Then
+                                If (hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2 And hauptform.GVArr.GV5(SurveillanceHE).SlotData(SurveillanceSlot).Channels = 2) Then
                                     ErrA = hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt
                                     ErrB = hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt
                                     LockA = hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo
                                     LockB = hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo
 
-                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).C.ModFreq)), 4) & "000", 0, True)
-                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).C.ModSymbolRate, 5), 0, True)
+                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModFreq)), 4) & "000", 0, True)
+                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModSymbolRate, 5), 0, True)
 
 
-                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(s1).SlotData(s2).D.ModFreq)), 4) & "000", 1, True)
-                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(s1).SlotData(s2).D.ModSymbolRate, 5), 1, True)
+                                    hauptform.ProgramParameter("T", Microsoft.VisualBasic.Right("0" & Trim(CStr(hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModFreq)), 4) & "000", 1, True)
+                                    hauptform.ProgramParameter("S", Microsoft.VisualBasic.Right("0" & hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModSymbolRate, 5), 1, True)
 
-                                    Select Case hauptform.GVArr.GV5(s1).SlotData(s2).C.QAMConstellation
+                                    Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.QAMConstellation
                                         Case "64"
                                             Constellation = 6
                                         Case "128"
@@ -583,7 +583,7 @@ Partial Public Class UberwachungsForm
                                     End Select
                                     If hauptform.ProgramParameter("C", Constellation, 0, True) Then hauptform.display("Constelation:changed", False)
 
-                                    Select Case hauptform.GVArr.GV5(s1).SlotData(s2).D.QAMConstellation
+                                    Select Case hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.QAMConstellation
                                         Case "64"
                                             Constellation = 6
                                         Case "128"
@@ -620,15 +620,15 @@ Partial Public Class UberwachungsForm
                                 ' Channels with ModFreq 0 are not in use. Their error is cleared
                                 ' and their lock info shows "---", so they never turn the slot
                                 ' red.
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).A.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt = ""
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).B.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt = ""
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).C.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).C.Errortxt = ""
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).D.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).D.Errortxt = ""
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).A.Errortxt = ""
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).B.Errortxt = ""
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).C.Errortxt = ""
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).D.Errortxt = ""
 
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).A.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo = "---"
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).B.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo = "---"
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).C.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo = "---"
-                                If hauptform.GVArr.GV5(s1).SlotData(s2).D.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo = "---"
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).A.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo = "---"
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).B.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo = "---"
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).C.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo = "---"
+                                If hauptform.GVArr.GV5(Chassis).SlotData(Slot).D.ModFreq = 0 Then hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo = "---"
 
 
                                 ' QamOK True means no channel has error text, which gives
@@ -647,9 +647,9 @@ Partial Public Class UberwachungsForm
                                         ' C and D appear in the log only for slots with more than
                                         ' two channels.
                                         errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
-                                        & IIf(hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
-                                        StatusLockArr(((s1 - 1) * 8) + s2) += errorstr
-                                        StatusLockArr(0) += s1 & " " & s2 & " " & errorstr
+                                        & IIf(hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
+                                        StatusLockArr(((Chassis - 1) * 8) + Slot) += errorstr
+                                        StatusLockArr(0) += Chassis & " " & Slot & " " & errorstr
                                         StatusBox.Text = StatusLockArr(0)
                                         StatusBoxLabel.Text = "Status"
                                     End If
@@ -657,25 +657,25 @@ Partial Public Class UberwachungsForm
 
                                 If LogAllCheck.Checked = True Then
                                     errorstr = Now.ToString & " " & Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
-                                    & IIf(hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
+                                    & IIf(hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text) & vbCrLf
 
-                                    StatusLockArr(((s1 - 1) * 8) + s2) += errorstr
-                                    StatusLockArr(0) += s1 & " " & s2 & " " & errorstr
+                                    StatusLockArr(((Chassis - 1) * 8) + Slot) += errorstr
+                                    StatusLockArr(0) += Chassis & " " & Slot & " " & errorstr
                                     StatusBox.Text = StatusLockArr(0)
                                     StatusBoxLabel.Text = "Status"
                                 End If
 
-                                SetLabel(CStr(s2) & CStr(s1), Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
-                                & IIf(hauptform.GVArr.GV5(s1).SlotData(s2).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text))
-                                Select Case s1
+                                SetLabel(CStr(Slot) & CStr(Chassis), Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
+                                & IIf(hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text))
+                                Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(s2) & "A", outcol)
+                                        SetOval(CStr(Slot) & "A", outcol)
                                     Case 2
-                                        SetOval(CStr(s2) & "B", outcol)
+                                        SetOval(CStr(Slot) & "B", outcol)
                                     Case 3
-                                        SetOval(CStr(s2) & "C", outcol)
+                                        SetOval(CStr(Slot) & "C", outcol)
                                     Case 4
-                                        SetOval(CStr(s2) & "D", outcol)
+                                        SetOval(CStr(Slot) & "D", outcol)
                                 End Select
                             End If
                         End If

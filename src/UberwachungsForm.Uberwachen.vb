@@ -102,13 +102,13 @@ Partial Public Class UberwachungsForm
                                 ' not for a channel. Yellow marks the slot that is being checked.
                                 Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(Slot) & "A", outputcol)
+                                        SetOval(Slot & "A", outputcol)
                                     Case 2
-                                        SetOval(CStr(Slot) & "B", outputcol)
+                                        SetOval(Slot & "B", outputcol)
                                     Case 3
-                                        SetOval(CStr(Slot) & "C", outputcol)
+                                        SetOval(Slot & "C", outputcol)
                                     Case 4
-                                        SetOval(CStr(Slot) & "D", outputcol)
+                                        SetOval(Slot & "D", outputcol)
                                 End Select
                                 ' In a reset pass, slots are sent SRESET instead of being
                                 ' measured. Errors are swallowed so that one failing card does not
@@ -344,20 +344,20 @@ Partial Public Class UberwachungsForm
                                     End If
 
                                     If CNChecked Then
-                                        SetLabel(CStr(Slot) & CStr(Chassis), "A:" & cnwert0 & " B:" & cnwert1 & " C:" & cnwert2 & " D:" & cnwert3)
+                                        SetLabel(Slot & Chassis, "A:" & cnwert0 & " B:" & cnwert1 & " C:" & cnwert2 & " D:" & cnwert3)
                                     Else
-                                        SetLabel(CStr(Slot) & CStr(Chassis), Replace("A:" & hauptform.GV.SlotData(Slot).A.LockInfo & " B:" & hauptform.GV.SlotData(Slot).B.LockInfo _
+                                        SetLabel(Slot & Chassis, Replace("A:" & hauptform.GV.SlotData(Slot).A.LockInfo & " B:" & hauptform.GV.SlotData(Slot).B.LockInfo _
                                         & " C:" & hauptform.GV.SlotData(Slot).C.LockInfo & " D:" & hauptform.GV.SlotData(Slot).D.LockInfo, "Lock / ", "", 1, -1, CompareMethod.Text))
                                     End If
                                     Select Case Chassis
                                         Case 1
-                                            SetOval(CStr(Slot) & "A", outcol)
+                                            SetOval(Slot & "A", outcol)
                                         Case 2
-                                            SetOval(CStr(Slot) & "B", outcol)
+                                            SetOval(Slot & "B", outcol)
                                         Case 3
-                                            SetOval(CStr(Slot) & "C", outcol)
+                                            SetOval(Slot & "C", outcol)
                                         Case 4
-                                            SetOval(CStr(Slot) & "D", outcol)
+                                            SetOval(Slot & "D", outcol)
                                     End Select
                                 End If
 
@@ -459,13 +459,13 @@ Partial Public Class UberwachungsForm
                                 outputcol = Color.Yellow
                                 Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(Slot) & "A", outputcol)
+                                        SetOval(Slot & "A", outputcol)
                                     Case 2
-                                        SetOval(CStr(Slot) & "B", outputcol)
+                                        SetOval(Slot & "B", outputcol)
                                     Case 3
-                                        SetOval(CStr(Slot) & "C", outputcol)
+                                        SetOval(Slot & "C", outputcol)
                                     Case 4
-                                        SetOval(CStr(Slot) & "D", outputcol)
+                                        SetOval(Slot & "D", outputcol)
                                 End Select
 
                                 If hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2 Then
@@ -665,17 +665,17 @@ Partial Public Class UberwachungsForm
                                     StatusBoxLabel.Text = "Status"
                                 End If
 
-                                SetLabel(CStr(Slot) & CStr(Chassis), Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
+                                SetLabel(Slot & Chassis, Replace("A:" & hauptform.GV.SlotData(SurveillanceSlot).A.LockInfo & " B:" & hauptform.GV.SlotData(SurveillanceSlot).B.LockInfo _
                                 & IIf(hauptform.GVArr.GV5(Chassis).SlotData(Slot).Channels > 2, " C:" & hauptform.GV.SlotData(SurveillanceSlot).C.LockInfo & " D:" & hauptform.GV.SlotData(SurveillanceSlot).D.LockInfo, ""), "Lock / ", "", 1, -1, CompareMethod.Text))
                                 Select Case Chassis
                                     Case 1
-                                        SetOval(CStr(Slot) & "A", outcol)
+                                        SetOval(Slot & "A", outcol)
                                     Case 2
-                                        SetOval(CStr(Slot) & "B", outcol)
+                                        SetOval(Slot & "B", outcol)
                                     Case 3
-                                        SetOval(CStr(Slot) & "C", outcol)
+                                        SetOval(Slot & "C", outcol)
                                     Case 4
-                                        SetOval(CStr(Slot) & "D", outcol)
+                                        SetOval(Slot & "D", outcol)
                                 End Select
                             End If
                         End If

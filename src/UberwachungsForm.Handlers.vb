@@ -233,14 +233,14 @@ Partial Public Class UberwachungsForm
 
     Private Sub ShowErrorBut_Click(sender As System.Object, e As System.EventArgs) Handles ShowErrorBut.Click
         Dim X, KN As Integer, Farbe As Color
-        Dim z As Boolean
+        Dim AnyError As Boolean
         Try
             For X = 1 To 4
                 For KN = 1 To 8
                     ' Slot index (X - 1) * 8 + KN matches ResetFarbe, for example base 2, cassette
                     ' 3 gives 11.
                     If StatusLockArr((X - 1) * 8 + KN) <> "" Then
-                        z = True
+                        AnyError = True
                         Farbe = Color.DarkOrange
                         Select Case X
                             Case 1
@@ -257,8 +257,8 @@ Partial Public Class UberwachungsForm
             Next
         Catch
         End Try
-        ' z stays False only when no slot has a status text.
-        If z = False Then MsgBox("No Errrors")
+        ' AnyError stays False only when no slot has a status text.
+        If AnyError = False Then MsgBox("No Errrors")
     End Sub
 
     Private Sub KassetteCombo_Click(sender As Object, e As EventArgs) Handles KassetteCombo.Click

@@ -101,11 +101,11 @@ Partial Public Class UberwachungsForm
             KassetteCombo.Items.Add("No avaliable")
             KassetteCombo.SelectedIndex = 0
         Else
-            Dim Count
-            Count = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\DH8TwinQAM", "SurveillanceCard", 0)
+            Dim SavedIndex
+            SavedIndex = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\DH8TwinQAM", "SurveillanceCard", 0)
             ' A saved index beyond the current list falls back to the first entry.
-            If Count < KassetteCombo.Items.Count Then
-                KassetteCombo.SelectedIndex = Count
+            If SavedIndex < KassetteCombo.Items.Count Then
+                KassetteCombo.SelectedIndex = SavedIndex
             Else
                 KassetteCombo.SelectedIndex = 0
             End If

@@ -310,7 +310,7 @@ Partial Public Class UberwachungsForm
     End Sub
 
     Private Sub ResetBut_Click(sender As Object, e As EventArgs) Handles ResetBut.Click
-        ' This only sets the flag; nothing in this form reads it.
+        ' This only sets the flag; Uberwachen acts on it and clears it at the end of a pass.
         ResetToDefault = True
 
     End Sub

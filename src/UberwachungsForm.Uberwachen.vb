@@ -112,7 +112,7 @@ Partial Public Class UberwachungsForm
                                 End Select
                                 ' In a reset pass, slots are sent SRESET instead of being
                                 ' measured. Errors are swallowed so that one failing card does not
-                                ' stop the pass. Their ovals stay yellow until ResetFarbe runs.
+                                ' stop the pass. Their ovals are left yellow.
                                 If ResetToDefault = True Then 'Reset S2 Card
                                     hauptform.HeadendTypeCombo.SelectedIndex = 1
                                     hauptform.SetActiveSlot(Slot, False, True, False)
@@ -429,7 +429,7 @@ Partial Public Class UberwachungsForm
                     End If
 
                 Next
-                ' Clears the ovals so that the QAM pass starts from a blank display.
+                ' Marks in orange the MainTech slots with a logged fault; the other ovals keep their colour.
                 ResetFarbe()
             End If 'Check Frontends
 

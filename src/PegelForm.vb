@@ -8,14 +8,14 @@ Partial Public Class PegelForm
     Public Sub InitLevels(sender As Object, senderLabel As Object)
         ' The rest of the name is the slot number. Val gives 0 if no digits follow.
         Dim Slot As Object = Val(Mid(sender.NAME, 2))
-        Dim kanal_x As Object
-        Dim Kanal, Pegel As Integer
+        Dim Kanal As Object
+        Dim Wert, Pegel As Integer
         Dim ModKanal, HD As String
         ' The first letter of the control name picks output channel a to d. Any other letter
         ' leaves Pegel at 0 and ModKanal at Nothing.
         Select Case sender.NAME.ToString.First
             Case "a"
-                kanal_x = 1
+                Kanal = 1
                 Pegel = -(hauptform.GV.SlotData(Slot).A.Attenuator + hauptform.GV.SlotData(Slot).A.ZFAttenuator)
                 ' As for channel B, off DUC and four-channel cards A.Attenuator is the whole level;
                 ' the pad SendPegel splits off above 30 (kept in A.ZFAttenuator) is part of it.
@@ -23,7 +23,7 @@ Partial Public Class PegelForm
                 ModKanal = hauptform.GV.SlotData(Slot).A.ModKanal
                 HD = IIf(hauptform.GV.SlotData(Slot).A.QAMConstellation = 256, " HD", "")
             Case "b"
-                kanal_x = 2
+                Kanal = 2
                 If hauptform.GV.SlotData(Slot).CardType = "S2->Quad" Or hauptform.GV.SlotData(Slot).DucCard = True Or hauptform.GV.SlotData(Slot).Channels = 4 Then
                     ' On S2->Quad, DUC or four-channel cards, channel B's level is channel A's
                     ' attenuator plus B's own ZF attenuator.
@@ -34,7 +34,7 @@ Partial Public Class PegelForm
                 ModKanal = hauptform.GV.SlotData(Slot).B.ModKanal
                 HD = IIf(hauptform.GV.SlotData(Slot).B.QAMConstellation = 256, " HD", "")
             Case "c"
-                kanal_x = 3
+                Kanal = 3
                 ' These checks run in order, so the last matching rule sets Pegel. If none
                 ' matches, Pegel stays 0.
                 If hauptform.GV.SlotData(Slot).DucCard = True And hauptform.GV.SlotData(Slot).Channels = 4 Then Pegel = -(hauptform.GV.SlotData(Slot).A.Attenuator + hauptform.GV.SlotData(Slot).C.ZFAttenuator)
@@ -46,7 +46,7 @@ Partial Public Class PegelForm
                 ModKanal = hauptform.GV.SlotData(Slot).C.ModKanal
                 HD = IIf(hauptform.GV.SlotData(Slot).C.QAMConstellation = 256, " HD", "")
             Case "d"
-                kanal_x = 4
+                Kanal = 4
                 If hauptform.GV.SlotData(Slot).DucCard = True And hauptform.GV.SlotData(Slot).Channels = 4 Then Pegel = -(hauptform.GV.SlotData(Slot).A.Attenuator + hauptform.GV.SlotData(Slot).D.ZFAttenuator)
                 If hauptform.GV.SlotData(Slot).CardType = "S2->Quad" Then Pegel = -(hauptform.GV.SlotData(Slot).C.Attenuator + hauptform.GV.SlotData(Slot).D.ZFAttenuator)
                 If hauptform.GV.SlotData(Slot).Channels = 4 And hauptform.GV.SlotData(Slot).HardwareVersion = 3 Then Pegel = -(hauptform.GV.SlotData(Slot).C.Attenuator + hauptform.GV.SlotData(Slot).D.ZFAttenuator)
@@ -61,13 +61,13 @@ Partial Public Class PegelForm
             If hauptform.GV.SlotData(Slot).InputType = hauptform.HDMIType Or hauptform.GV.SlotData(Slot).InputType = hauptform.AVType Then
                 ' HDMI and AV inputs show channel 1, and channel 3 only on cards with more than
                 ' two channels.
-                If kanal_x = 1 Or (kanal_x = 3 And hauptform.GV.SlotData(Slot).Channels > 2) Then
+                If Kanal = 1 Or (Kanal = 3 And hauptform.GV.SlotData(Slot).Channels > 2) Then
                     sender.visible = True
                     senderLabel.visible = True
                 End If
             Else
 
-                If (hauptform.GV.SlotData(Slot).Channels = 2) And (kanal_x = 1 Or kanal_x = 2) Then
+                If (hauptform.GV.SlotData(Slot).Channels = 2) And (Kanal = 1 Or Kanal = 2) Then
                     sender.visible = True
                     senderLabel.visible = True
                 End If
@@ -99,8 +99,8 @@ Partial Public Class PegelForm
             SummePegelMax = 30
             sender.Items.Clear()
             ' Fills 0 down to -MaxPegel in steps of 1. A negative MaxPegel leaves the list empty.
-            For Kanal = 0 To -hauptform.MaxPegel Step -1
-                sender.Items.Add(Kanal)
+            For Wert = 0 To -hauptform.MaxPegel Step -1
+                sender.Items.Add(Wert)
             Next
         End If
         ' This runs after the level list above, so it replaces that list with absolute dB 102 to
@@ -108,8 +108,8 @@ Partial Public Class PegelForm
         ' -4 and AttenuatorValue 6 give 92.
         If dBuse Then
             sender.Items.Clear()
-            For Kanal = 102 To 80 Step -1
-                sender.Items.Add(Kanal)
+            For Wert = 102 To 80 Step -1
+                sender.Items.Add(Wert)
             Next
             sender.text = 102 + Pegel - hauptform.GV.AttenuatorValue
         End If

@@ -43,38 +43,38 @@ Partial Public Class PegelForm
                                 Attenuatord = level
                         End Select
 
-                        Dim Attenuatorget = Attenuatora
+                        Dim HighestLevel = Attenuatora
 
                         ' With HDMI input, channels B and D are left out of the minimum, get
                         ' no stored pad and get no pad command.
                         If hauptform.GV.SlotData(Slot).InputType <> hauptform.HDMIType Then
-                            ' 0 - b < -get is the same as b > get, so the least negative level
+                            ' 0 - b < -HighestLevel is the same as b > HighestLevel, so the least negative level
                             ' becomes the shared attenuator and every per-channel pad stays at
-                            ' zero or above. Example: a = -10 and b = -6 give get = -6, so
+                            ' zero or above. Example: a = -10 and b = -6 give HighestLevel = -6, so
                             ' A.Attenuator = 6, A.ZFAttenuator = 4 and B.ZFAttenuator = 0.
-                            If 0 - Attenuatorb < -Attenuatorget Then Attenuatorget = Attenuatorb
+                            If 0 - Attenuatorb < -HighestLevel Then HighestLevel = Attenuatorb
 
                             If hauptform.GV.SlotData(Slot).Channels = 4 Then
-                                If 0 - Attenuatorc < -Attenuatorget Then Attenuatorget = Attenuatorc
-                                If 0 - Attenuatord < -Attenuatorget Then Attenuatorget = Attenuatord
+                                If 0 - Attenuatorc < -HighestLevel Then HighestLevel = Attenuatorc
+                                If 0 - Attenuatord < -HighestLevel Then HighestLevel = Attenuatord
                             End If
                         Else
                             If hauptform.GV.SlotData(Slot).Channels = 4 Then
-                                If 0 - Attenuatorc < -Attenuatorget Then Attenuatorget = Attenuatorc
+                                If 0 - Attenuatorc < -HighestLevel Then HighestLevel = Attenuatorc
                             End If
                         End If
 
-                        hauptform.GV.SlotData(Slot).A.Attenuator = -Attenuatorget
-                        hauptform.GV.SlotData(Slot).A.ZFAttenuator = -Attenuatora + Attenuatorget
+                        hauptform.GV.SlotData(Slot).A.Attenuator = -HighestLevel
+                        hauptform.GV.SlotData(Slot).A.ZFAttenuator = -Attenuatora + HighestLevel
 
                         If hauptform.GV.SlotData(Slot).InputType <> hauptform.HDMIType Then
-                            hauptform.GV.SlotData(Slot).B.ZFAttenuator = -Attenuatorb + Attenuatorget
+                            hauptform.GV.SlotData(Slot).B.ZFAttenuator = -Attenuatorb + HighestLevel
                         End If
 
                         If hauptform.GV.SlotData(Slot).Channels = 4 Then
-                            hauptform.GV.SlotData(Slot).C.ZFAttenuator = -Attenuatorc + Attenuatorget
+                            hauptform.GV.SlotData(Slot).C.ZFAttenuator = -Attenuatorc + HighestLevel
                             If hauptform.GV.SlotData(Slot).InputType <> hauptform.HDMIType Then
-                                hauptform.GV.SlotData(Slot).D.ZFAttenuator = -Attenuatord + Attenuatorget
+                                hauptform.GV.SlotData(Slot).D.ZFAttenuator = -Attenuatord + HighestLevel
                             End If
                         End If
 

@@ -117,53 +117,53 @@ Partial Public Class PegelForm
                                         hauptform.GV.SlotData(Slot).D.Attenuator = -level
                                 End Select
                             Else
-                                Dim MODFREQPegelLow As Integer
-                                Dim MODFREQPegelHigh As Integer
-                                Dim MODFREQ As Decimal
+                                Dim PegelLow As Integer
+                                Dim PegelHigh As Integer
+                                Dim ModFreqCorr As Decimal
 
                                 Select Case Kanal
                                     Case 1
-                                        MODFREQPegelLow = level
-                                        MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
-                                        MODFREQPegelHigh = -(hauptform.GV.SlotData(Slot).B.ZFAttenuator + hauptform.GV.SlotData(Slot).A.Attenuator)
+                                        PegelLow = level
+                                        ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
+                                        PegelHigh = -(hauptform.GV.SlotData(Slot).B.ZFAttenuator + hauptform.GV.SlotData(Slot).A.Attenuator)
                                     Case 2
-                                        MODFREQPegelHigh = level
-                                        MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
-                                        MODFREQPegelLow = -(hauptform.GV.SlotData(Slot).A.ZFAttenuator + hauptform.GV.SlotData(Slot).A.Attenuator)
+                                        PegelHigh = level
+                                        ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
+                                        PegelLow = -(hauptform.GV.SlotData(Slot).A.ZFAttenuator + hauptform.GV.SlotData(Slot).A.Attenuator)
                                     Case 3
-                                        MODFREQPegelLow = level
-                                        MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).C.ModFreq), Slot)
-                                        MODFREQPegelHigh = -(hauptform.GV.SlotData(Slot).D.ZFAttenuator + hauptform.GV.SlotData(Slot).C.Attenuator)
+                                        PegelLow = level
+                                        ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).C.ModFreq), Slot)
+                                        PegelHigh = -(hauptform.GV.SlotData(Slot).D.ZFAttenuator + hauptform.GV.SlotData(Slot).C.Attenuator)
                                     Case 4
-                                        MODFREQPegelHigh = level
-                                        MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).C.ModFreq), Slot)
-                                        MODFREQPegelLow = -(hauptform.GV.SlotData(Slot).C.ZFAttenuator + hauptform.GV.SlotData(Slot).C.Attenuator)
+                                        PegelHigh = level
+                                        ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).C.ModFreq), Slot)
+                                        PegelLow = -(hauptform.GV.SlotData(Slot).C.ZFAttenuator + hauptform.GV.SlotData(Slot).C.Attenuator)
                                 End Select
 
                                 ' The smaller attenuation of the pair goes to the shared
                                 ' attenuator and the pads carry the difference. Example: low =
                                 ' -8 and high = -12 give Attenuator 8, PADLow 0 and Padhigh 4.
-                                Dim Attenuator As Integer = Math.Min(-MODFREQPegelLow, -MODFREQPegelHigh)
-                                Dim PADLow As Integer = -MODFREQPegelLow - Attenuator
-                                Dim Padhigh As Integer = -MODFREQPegelHigh - Attenuator
+                                Dim Attenuator As Integer = Math.Min(-PegelLow, -PegelHigh)
+                                Dim PADLow As Integer = -PegelLow - Attenuator
+                                Dim Padhigh As Integer = -PegelHigh - Attenuator
 
                                 ' The attenuator plus frequency correction is capped at 15,
                                 ' and the excess is moved into both pads. Example: 12 + 5 =
                                 ' 17, so both pads gain 2 and Attenuator becomes 10. A
-                                ' fractional MODFREQ is rounded to even when it is stored back
+                                ' fractional ModFreqCorr is rounded to even when it is stored back
                                 ' into the Integer.
-                                If Attenuator + MODFREQ > 15 Then
-                                    PADLow = PADLow + ((Attenuator + MODFREQ) - 15)
-                                    Padhigh = Padhigh + ((Attenuator + MODFREQ) - 15)
-                                    Attenuator = 15 - MODFREQ
+                                If Attenuator + ModFreqCorr > 15 Then
+                                    PADLow = PADLow + ((Attenuator + ModFreqCorr) - 15)
+                                    Padhigh = Padhigh + ((Attenuator + ModFreqCorr) - 15)
+                                    Attenuator = 15 - ModFreqCorr
                                 End If
 
 
                                 If Kanal <= 2 Then
                                     If AutoLevel = False Or Kanal = 2 Then
                                         ' DUC and S2 output are excluded here, so Faktor is 2.
-                                        ' For example, Attenuator + MODFREQ = 15 sends "0a30".
-                                        hauptform.SendComdataS2Qam("0a" & ((Attenuator + MODFREQ) * Faktor), "", True, 1.6D, False, True, False, False)
+                                        ' For example, Attenuator + ModFreqCorr = 15 sends "0a30".
+                                        hauptform.SendComdataS2Qam("0a" & ((Attenuator + ModFreqCorr) * Faktor), "", True, 1.6D, False, True, False, False)
                                         hauptform.SendComdataS2Qam("0A" & (PADLow + PadFaktor), "", False, 1.6D, False, True, False, False)
                                         hauptform.SendComdataS2Qam("1A" & (Padhigh + PadFaktor), "", False, 1.6D, False, True, False, False)
                                     End If
@@ -173,7 +173,7 @@ Partial Public Class PegelForm
                                     hauptform.GV.SlotData(Slot).B.ZFAttenuator = Padhigh
                                 Else
                                     If AutoLevel = False Or Kanal = 4 Then
-                                        hauptform.SendComdataS2Qam("2a" & ((Attenuator + MODFREQ) * Faktor), "", True, 1.6D, False, True, False, False)
+                                        hauptform.SendComdataS2Qam("2a" & ((Attenuator + ModFreqCorr) * Faktor), "", True, 1.6D, False, True, False, False)
                                         hauptform.SendComdataS2Qam("2A" & (PADLow + PadFaktor), "", False, 1.6D, False, True, False, False)
                                         hauptform.SendComdataS2Qam("3A" & (Padhigh + PadFaktor), "", False, 1.6D, False, True, False, False)
                                     End If
@@ -194,41 +194,41 @@ Partial Public Class PegelForm
                                         hauptform.GV.SlotData(Slot).B.Attenuator = -level
                                 End Select
                             Else
-                                Dim MODFREQPegel1 As Integer
-                                Dim MODFREQPegel2 As Integer
-                                Dim MODFREQ As Decimal
+                                Dim Pad1 As Integer
+                                Dim Pad2 As Integer
+                                Dim ModFreqCorr As Decimal
 
                                 If Kanal = 1 Then
-                                    MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
+                                    ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).A.ModFreq), Slot)
                                 Else
-                                    MODFREQ = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).B.ModFreq), Slot)
+                                    ModFreqCorr = hauptform.FreqCorr(CDec(hauptform.GV.SlotData(Slot).B.ModFreq), Slot)
                                 End If
 
                                 ' Hardware version 1 uses the correction for frequency 0
                                 ' instead of the channel's own ModFreq.
-                                If hauptform.GV.SlotData(Slot).HardwareVersion = 1 Then MODFREQ = hauptform.FreqCorr(0, Slot)
+                                If hauptform.GV.SlotData(Slot).HardwareVersion = 1 Then ModFreqCorr = hauptform.FreqCorr(0, Slot)
 
-                                ' The device value is (-level + MODFREQ) * Faktor. Anything
+                                ' The device value is (-level + ModFreqCorr) * Faktor. Anything
                                 ' above 30 goes into both pad values. Example: level -18,
-                                ' MODFREQ 0 and Faktor 2 give 36, so PAD is 6 and Attenuator
+                                ' ModFreqCorr 0 and Faktor 2 give 36, so PAD is 6 and Attenuator
                                 ' is 30. Without overflow the pads keep their default of 0.
-                                Dim Attenuator As Integer = (-level + MODFREQ) * Faktor
+                                Dim Attenuator As Integer = (-level + ModFreqCorr) * Faktor
 
                                 If Attenuator > 30 Then
                                     Dim PAD As Integer = Attenuator - 30
-                                    MODFREQPegel1 = PAD
-                                    MODFREQPegel2 = PAD
+                                    Pad1 = PAD
+                                    Pad2 = PAD
                                     Attenuator = Attenuator - PAD
                                 End If
 
                                 Select Case Kanal
                                     Case 1
-                                        hauptform.SendComdataS2Qam("0A" & (MODFREQPegel1 + PadFaktor), "", False, 1.6D, False, True, False, False)
-                                        hauptform.GV.SlotData(Slot).A.ZFAttenuator = MODFREQPegel1
+                                        hauptform.SendComdataS2Qam("0A" & (Pad1 + PadFaktor), "", False, 1.6D, False, True, False, False)
+                                        hauptform.GV.SlotData(Slot).A.ZFAttenuator = Pad1
                                         hauptform.GV.SlotData(Slot).A.Attenuator = -level
                                     Case 2
-                                        hauptform.SendComdataS2Qam("1A" & (MODFREQPegel2 + PadFaktor), "", False, 1.6D, False, True, False, False)
-                                        hauptform.GV.SlotData(Slot).B.ZFAttenuator = MODFREQPegel2
+                                        hauptform.SendComdataS2Qam("1A" & (Pad2 + PadFaktor), "", False, 1.6D, False, True, False, False)
+                                        hauptform.GV.SlotData(Slot).B.ZFAttenuator = Pad2
                                         hauptform.GV.SlotData(Slot).B.Attenuator = -level
                                 End Select
 

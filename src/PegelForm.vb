@@ -96,7 +96,7 @@ Partial Public Class PegelForm
 
         End If
         If hauptform.GV.SlotData(Slot).DucCard = True Or hauptform.GV.SlotData(Slot).CardType <> "" Then
-            SummePegelMax = 30
+            SummePegelMax = hauptform.MaxPegel
             sender.Items.Clear()
             ' Fills 0 down to -MaxPegel in steps of 1. A negative MaxPegel leaves the list empty.
             For Wert = 0 To -hauptform.MaxPegel Step -1

@@ -8,8 +8,8 @@ Partial Public Class PegelForm
     Friend WithEvents BasisLevelComboBox As System.Windows.Forms.ComboBox
 
     Public Sub SetSumme()
-        Dim A As Decimal = 0
-        Dim M As Decimal = 0
+        Dim Upper As Decimal = 0
+        Dim Lower As Decimal = 0
         Dim Max As Decimal = CDec(SummePegelMax)
         Dim Min As Decimal = CDec(SummePegelMax) * -1
 
@@ -36,42 +36,42 @@ Partial Public Class PegelForm
                 ' Cards whose status gives a negative "a:" value are left out of the range.
                 If CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0 Then
                     If hauptform.GV.SlotData(i).DucCard And (hauptform.GV.SlotData(i).Channels = 4) Then
-                        A = hauptform.GV.SlotData(i).A.Attenuator
+                        Upper = hauptform.GV.SlotData(i).A.Attenuator
                         ' Subtracting the chosen value v from each attenuator must leave it within
                         ' 0..SummePegelMax. So v may be at most the attenuator and at least the
                         ' attenuator minus SummePegelMax. With SummePegelMax 10 and attenuators 3
                         ' and 6, the list runs from 3 down to -4.
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
                     End If
                     If hauptform.GV.SlotData(i).CardType = "S2->Quad" Then
-                        A = hauptform.GV.SlotData(i).A.Attenuator
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Upper = hauptform.GV.SlotData(i).A.Attenuator
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
 
-                        A = hauptform.GV.SlotData(i).C.Attenuator
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).C.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Upper = hauptform.GV.SlotData(i).C.Attenuator
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).C.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
                     End If
                     If (hauptform.GV.SlotData(i).Channels = 2) And (CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0) Then
-                        A = hauptform.GV.SlotData(i).A.Attenuator
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Upper = hauptform.GV.SlotData(i).A.Attenuator
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
 
-                        A = hauptform.GV.SlotData(i).B.Attenuator
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).B.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Upper = hauptform.GV.SlotData(i).B.Attenuator
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).B.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
                     End If
                     If hauptform.GV.SlotData(i).Channels = 1 Then
-                        A = hauptform.GV.SlotData(i).A.Attenuator
-                        M = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
-                        If A < Max Then Max = A
-                        If M > Min Then Min = M
+                        Upper = hauptform.GV.SlotData(i).A.Attenuator
+                        Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
+                        If Upper < Max Then Max = Upper
+                        If Lower > Min Then Min = Lower
                     End If
                 End If
             Next i

@@ -10,7 +10,7 @@ Partial Public Class PegelForm
     Public Sub SetSumme()
         Dim Upper As Decimal = 0
         Dim Lower As Decimal = 0
-        Dim Max As Decimal = CDec(SummePegelMax)
+        Dim Max As Decimal = SummePegelMax
         Dim Min As Decimal = CDec(SummePegelMax) * -1
 
         ' A non-negative AttenuatorValue makes the list offer steps of the common attenuator. A
@@ -34,7 +34,7 @@ Partial Public Class PegelForm
         Else
             For i = 1 To 8
                 ' Cards whose status gives a negative "a:" value are left out of the range.
-                If CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0 Then
+                If hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0 Then
                     If hauptform.GV.SlotData(i).DucCard And (hauptform.GV.SlotData(i).Channels = 4) Then
                         Upper = hauptform.GV.SlotData(i).A.Attenuator
                         ' Subtracting the chosen value v from each attenuator must leave it within
@@ -56,7 +56,7 @@ Partial Public Class PegelForm
                         If Upper < Max Then Max = Upper
                         If Lower > Min Then Min = Lower
                     End If
-                    If (hauptform.GV.SlotData(i).Channels = 2) And (CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0) Then
+                    If (hauptform.GV.SlotData(i).Channels = 2) And (hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0) Then
                         Upper = hauptform.GV.SlotData(i).A.Attenuator
                         Lower = (-SummePegelMax) + hauptform.GV.SlotData(i).A.Attenuator
                         If Upper < Max Then Max = Upper
@@ -125,7 +125,7 @@ Partial Public Class PegelForm
                     ' Cancel is checked only between slots, so a card already started is sent
                     ' completely.
                     If Not hauptform.GVArr.Canceld Then
-                        If CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0 Then
+                        If hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0 Then
                             If (hauptform.GV.SlotData(i).Channels = 4) And hauptform.GV.SlotData(i).DucCard Then
                                 hauptform.GV.SlotData(i).A.Attenuator -= Val(Summe.Text)
                                 ' The stored attenuator is shifted first. The level is then
@@ -149,7 +149,7 @@ Partial Public Class PegelForm
                                 InfoForm.Info.Text = "Card " & i & "C Level:" & Diff
                                 SendPegel(i, 3, Diff, False, False)
                             End If
-                            If (hauptform.GV.SlotData(i).Channels = 2) And (CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0) Then
+                            If (hauptform.GV.SlotData(i).Channels = 2) And (hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0) Then
                                 ' Two- and one-channel cards keep their stored attenuator, and the
                                 ' level is taken relative to it. Attenuator 5 with selection 2
                                 ' gives -3, and a selection above the attenuator gives 0.
@@ -207,7 +207,7 @@ Partial Public Class PegelForm
                     If Not hauptform.GVArr.Canceld Then
                         ' Only cards with a non-negative "a:" status value and MainTech set are
                         ' leveled.
-                        If ((CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0) And hauptform.GV.SlotData(i).MainTech) Then
+                        If ((hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0) And hauptform.GV.SlotData(i).MainTech) Then
                             ' S2 outputs always get -10 on A and B, whatever the base level. This
                             ' is a separate If, so such a card can still match the branches below.
                             If hauptform.GV.SlotData(i).OutputType = hauptform.S2Type Then
@@ -271,7 +271,7 @@ Partial Public Class PegelForm
                                         SendPegel(i, 2, Level, False, False)
                                     End If
                                 End If
-                                If (hauptform.GV.SlotData(i).Channels = 4) And (CDbl(hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1")) >= 0) Then
+                                If (hauptform.GV.SlotData(i).Channels = 4) And (hauptform.GetValueLine(hauptform.GV.SlotData(i).A.Stat, "a:", True, "-1") >= 0) Then
                                     If hauptform.GV.SlotData(i).C.QAMConstellation = 256 Then
                                         Level = -BasisLevel
                                     Else

@@ -36,7 +36,7 @@ Public Class SignalTestForm
         ' "-error-", which Val reads as 0.
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
         ' Four characters are parsed here too. For example, "12.34" is read as 12.3.
-        cn = CDec(Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4)))
+        cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         CSR = 4
         ' A zero or missing C/N counts as no signal, so the 101 a missing Power line would give
         ' never shows as a level.
@@ -88,7 +88,7 @@ Public Class SignalTestForm
         ' Tuner B uses the same parsing and rating as tuner A.
         DataStr = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.FrontEndData
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
-        cn = CDec(Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4)))
+        cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         CSR = 4
         If cn = 0 Then sig = 0
         If InStr(DataStr, "8-PSK ") Then
@@ -127,7 +127,7 @@ Public Class SignalTestForm
         ' Tuner C uses the same parsing and rating as tuner A.
         DataStr = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.FrontEndData
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
-        cn = CDec(Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4)))
+        cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         If cn = 0 Then sig = 0
         CSR = 4
         If InStr(DataStr, "8-PSK ") Then
@@ -166,7 +166,7 @@ Public Class SignalTestForm
         ' Tuner D uses the same parsing and rating as tuner A.
         DataStr = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.FrontEndData
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
-        cn = CDec(Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4)))
+        cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         If cn = 0 Then sig = 0
         CSR = 4
         If InStr(DataStr, "8-PSK ") Then

@@ -13,7 +13,7 @@ Public Class SignalTestForm
     ''' with no data does not affect the others.
     ''' </summary>
     Private Sub TestBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestBut.Click
-        Dim cn As Decimal, sig As Integer, DataStr As Object, CSR As Integer
+        Dim cn As Decimal, sig As Integer, DataStr As Object, Constellation As Integer
         ' Called before any slot data is read. Everything below uses the FrontEndData and SSTAT
         ' values as they stand after this call returns.
         hauptform.CheckLockS2(False, 0, False)
@@ -37,20 +37,20 @@ Public Class SignalTestForm
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
         ' Four characters are parsed here too. For example, "12.34" is read as 12.3.
         cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
-        CSR = 4
+        Constellation = 4
         ' A zero or missing C/N counts as no signal, so the 101 a missing Power line would give
         ' never shows as a level.
         If cn = 0 Then sig = 0
         ' InStr returns a position, and any nonzero position counts as true. Without "8-PSK " in
         ' the report, the QPSK thresholds apply.
         If InStr(DataStr, "8-PSK ") Then
-            CSR = 8
+            Constellation = 8
         End If
         SignalALabel.Text = "Signal:" & sig & "dB"
         CNALabel.Text = "CN:" & cn & "dB"
         ' The colour rules run in order, and a later match overrides an earlier one.
         If cn > 0 Then
-            If CSR = 4 Then
+            If Constellation = 4 Then
                 If sig >= 50 And sig < 76 Then ShapeSignalA.FillColor = Color.Green
                 If sig > 45 And sig < 50 Then ShapeSignalA.FillColor = Color.Yellow
                 If sig > 75 And sig < 81 Then ShapeSignalA.FillColor = Color.Yellow
@@ -89,15 +89,15 @@ Public Class SignalTestForm
         DataStr = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.FrontEndData
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
         cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
-        CSR = 4
+        Constellation = 4
         If cn = 0 Then sig = 0
         If InStr(DataStr, "8-PSK ") Then
-            CSR = 8
+            Constellation = 8
         End If
         SignalBLabel.Text = "Signal:" & sig & "dB"
         CNBLabel.Text = "CN:" & cn & "dB"
         If cn > 0 Then
-            If CSR = 4 Then
+            If Constellation = 4 Then
                 If sig >= 50 And sig < 76 Then ShapeSignalB.FillColor = Color.Green
                 If sig > 45 And sig < 50 Then ShapeSignalB.FillColor = Color.Yellow
                 If sig > 75 And sig < 81 Then ShapeSignalB.FillColor = Color.Yellow
@@ -129,14 +129,14 @@ Public Class SignalTestForm
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
         cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         If cn = 0 Then sig = 0
-        CSR = 4
+        Constellation = 4
         If InStr(DataStr, "8-PSK ") Then
-            CSR = 8
+            Constellation = 8
         End If
         SignalCLabel.Text = "Signal:" & sig & "dB"
         CNCLabel.Text = "CN:" & cn & "dB"
         If cn > 0 Then
-            If CSR = 4 Then
+            If Constellation = 4 Then
                 If sig >= 50 And sig < 76 Then ShapeSignalC.FillColor = Color.Green
                 If sig > 45 And sig < 50 Then ShapeSignalC.FillColor = Color.Yellow
                 If sig > 75 And sig < 81 Then ShapeSignalC.FillColor = Color.Yellow
@@ -168,14 +168,14 @@ Public Class SignalTestForm
         sig = 101 + Val(Strings.Left(hauptform.GetValueLine(DataStr, " - Power       : ", True, "-error-"), 4))
         cn = Val(Strings.Left(hauptform.GetValueLine(DataStr, " - C/N         : ", True, "-error-"), 4))
         If cn = 0 Then sig = 0
-        CSR = 4
+        Constellation = 4
         If InStr(DataStr, "8-PSK ") Then
-            CSR = 8
+            Constellation = 8
         End If
         SignalDLabel.Text = "Signal:" & sig & "dB"
         CNDLabel.Text = "CN:" & cn & "dB"
         If cn > 0 Then
-            If CSR = 4 Then
+            If Constellation = 4 Then
                 If sig >= 50 And sig < 76 Then ShapeSignalD.FillColor = Color.Green
                 If sig > 45 And sig < 50 Then ShapeSignalD.FillColor = Color.Yellow
                 If sig > 75 And sig < 81 Then ShapeSignalD.FillColor = Color.Yellow

@@ -35,7 +35,7 @@ Public Class DiagForm
                     ' list the last letter is empty, Asc throws and the Catch ends polling.
                     QamNo = Asc(Mid(DiagKarten.Text, x + 1, 1)) - 65
                     hauptform.SendComdataS2Qam(QamNo & "J", InLine, False, 1.6D, True, True, False, False)
-                    ' Remove(n) throws on values shorter than n characters, which also ends the
+                    ' Remove(n) throws on values of n characters or fewer, which also ends the
                     ' loop through the Catch.
                     DiagLine &= vbTab & hauptform.GetValueLine(InLine, " - Power       : ", False, "-error-").Remove(4) & vbTab & hauptform.GetValueLine(InLine, " - C/N         : ", False, "-error-").Remove(4).Trim & vbTab & hauptform.GetValueLine(InLine, " - BER         : ", False, "-error-").Remove(3).Trim & vbTab & hauptform.GetValueLine(InLine, " - Error Count : ", False, "-error-").Trim
 

@@ -1,7 +1,6 @@
 Public Class NITForm
     ''' <summary>
-    ''' Row last entered in the grid. Up and Down move this row, but they check their bounds against
-    ''' CurrentRow.Index.
+    ''' Row last entered in the grid. Up and Down move this row and check their bounds against it.
     ''' </summary>
     Dim Rownr As Integer
 

@@ -5,7 +5,7 @@ Public Class NITForm
     Dim Rownr As Integer
 
     Private Sub NITForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim s As Object, Count As Object
+        Dim s As Object, KanalName As Object
         Dim Kanal(128) As String
         ' A network ID of 0 counts as unset. The form then falls back to ID 1 and a default name
         ' before filling the text boxes.
@@ -31,8 +31,8 @@ Public Class NITForm
 
                 ' Kanal is filled at index s, and only indices 1 to 128 are offered in the box.
                 ' Anything stored at index 0 is never listed.
-                Count = hauptform.GetKanalName(hauptform.GVArr.NIT(i).Freq, True, s)
-                Kanal(s) = Count
+                KanalName = hauptform.GetKanalName(hauptform.GVArr.NIT(i).Freq, True, s)
+                Kanal(s) = KanalName
             End If
         Next
         For i = 1 To 128
@@ -77,7 +77,7 @@ Public Class NITForm
     Private Sub GenerateBut_Click(sender As Object, e As EventArgs) Handles GenerateBut.Click
         Dim i, d, k As Integer
         Dim Nr As Integer
-        Dim s As Object, Count As Object
+        Dim s As Object, KanalName As Object
         Dim Kanal(128) As String
 
         datagrid.Rows.Clear()
@@ -122,8 +122,8 @@ Public Class NITForm
         For i = 1 To 99
             If hauptform.GVArr.NIT(i).Freq > 0 Then
 
-                Count = hauptform.GetKanalName(hauptform.GVArr.NIT(i).Freq, True, s)
-                Kanal(s) = Count
+                KanalName = hauptform.GetKanalName(hauptform.GVArr.NIT(i).Freq, True, s)
+                Kanal(s) = KanalName
             End If
         Next
         For i = 1 To 128

@@ -227,7 +227,7 @@ Public Class NITForm
 
         End If
         Dim i As Integer
-        Dim nitnr As Object
+        Dim HeadendNr As Object
         Dim NitProg As Boolean = False
         InfoProgForm.Left = Me.Left + (Me.Width / 2) - (InfoProgForm.Width / 2)
         InfoProgForm.Top = Me.Top + (Me.Height / 2) - (InfoProgForm.Height / 2)
@@ -240,24 +240,24 @@ Public Class NITForm
         hauptform.GVArr.NetWorkID = Val(NetworkID.Text)
         hauptform.GVArr.NetWorkName = NetworkName.Text
 
-        nitnr = hauptform.GVArr.ActiveHeadendNr
+        HeadendNr = hauptform.GVArr.ActiveHeadendNr
 
 
         ' First pass: resets every supported card in the active headend. A and B are always reset,
         ' C and D on the four-output types "S2->Quad" and "S2->Quad DUC".
         For i = 1 To 8
-            If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam" Then
+            If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam" Then
                 hauptform.SetActiveSlot(i, False, False, False)
 
                 DISStat("Reset NIT Card: " & CStr(i) & " A")
-                ProgNit(nitnr, i, 0, True)
+                ProgNit(HeadendNr, i, 0, True)
                 DISStat("Reset NIT Card: " & CStr(i) & " B")
-                ProgNit(nitnr, i, 1, True)
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
+                ProgNit(HeadendNr, i, 1, True)
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Then
                     DISStat("Reset NIT Card: " & CStr(i) & " C")
-                    ProgNit(nitnr, i, 2, True)
+                    ProgNit(HeadendNr, i, 2, True)
                     DISStat("Reset NIT Card: " & CStr(i) & " D")
-                    ProgNit(nitnr, i, 3, True)
+                    ProgNit(HeadendNr, i, 3, True)
                 End If
                 If hauptform.GVArr.Canceld = True Then Exit For
             End If
@@ -266,44 +266,44 @@ Public Class NITForm
         ' Second pass: programs each output whose ModKanal equals the selected channel, or every
         ' output when "All" is selected.
         For i = 1 To 8
-            If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam" Then
+            If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam" Then
 
 
                 If hauptform.GVArr.Canceld = True Then Exit For
 
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                     hauptform.SetActiveSlot(i, False, False, False)
 
                     DISStat("Prog NIT Card: " & CStr(i) & " A")
-                    ProgNit(nitnr, i, 0)
+                    ProgNit(HeadendNr, i, 0)
                     NitProg = True
                 End If
                 If hauptform.GVArr.Canceld = True Then Exit For
 
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                     hauptform.SetActiveSlot(i, False, False, False)
 
                     DISStat("Prog NIT Card: " & CStr(i) & " B")
-                    ProgNit(nitnr, i, 1)
+                    ProgNit(HeadendNr, i, 1)
                     NitProg = True
                 End If
 
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Then
                     If hauptform.GVArr.Canceld = True Then Exit For
 
-                    If hauptform.GVArr.GV5(nitnr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
+                    If hauptform.GVArr.GV5(HeadendNr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                         hauptform.SetActiveSlot(i, False, False, False)
                         DISStat("Prog NIT Card: " & CStr(i) & " C")
-                        ProgNit(nitnr, i, 2)
+                        ProgNit(HeadendNr, i, 2)
                         NitProg = True
                     End If
                     If hauptform.GVArr.Canceld = True Then Exit For
 
-                    If hauptform.GVArr.GV5(nitnr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
+                    If hauptform.GVArr.GV5(HeadendNr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                         hauptform.SetActiveSlot(i, False, False, False)
 
                         DISStat("Prog NIT Card: " & CStr(i) & " D")
-                        ProgNit(nitnr, i, 3)
+                        ProgNit(HeadendNr, i, 3)
                         NitProg = True
                     End If
                 End If
@@ -325,7 +325,7 @@ Public Class NITForm
 
     Private Sub ReadNitBut_Click(sender As Object, e As EventArgs) Handles ReadNitBut.Click
         Dim i As Integer
-        Dim nitnr As Object
+        Dim HeadendNr As Object
         If hauptform.HeadendTypeCombo.SelectedIndex = 0 Then
 
             hauptform.HeadendTypeCombo.SelectedIndex = 1
@@ -339,15 +339,15 @@ Public Class NITForm
         InfoProgForm.Left = Me.Left + (Me.Width / 2) - (InfoProgForm.Width / 2)
         InfoProgForm.Top = Me.Top + (Me.Height / 2) - (InfoProgForm.Height / 2)
         InfoProgForm.Show()
-        nitnr = hauptform.GVArr.ActiveHeadendNr
+        HeadendNr = hauptform.GVArr.ActiveHeadendNr
 
         ' Only the active headend is searched, and "QPSK->Qam" is not in this list although it is
         ' programmed. The first output matching the channel is read, and the search stops there.
         For i = 1 To 8
-            If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "QPSK->Qam typ 2" Then
+            If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam typ 2" Then
 
                 If hauptform.GVArr.Canceld = True Then Exit For
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Then
                     hauptform.SetActiveSlot(i, False, False, False)
                     DISStat("Read NIT Card: " & CStr(i) & " A")
                     ReadNit(i, 0)
@@ -355,22 +355,22 @@ Public Class NITForm
 
                 End If
                 If hauptform.GVArr.Canceld = True Then Exit For
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Then
                     hauptform.SetActiveSlot(i, False, False, False)
                     DISStat("read NIT Card: " & CStr(i) & " B")
                     ReadNit(i, 1)
                     Exit For
                 End If
-                If hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(nitnr).SlotData(i).CardType = "S2->Quad DUC" Then
+                If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Then
                     If hauptform.GVArr.Canceld = True Then Exit For
-                    If hauptform.GVArr.GV5(nitnr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Then
+                    If hauptform.GVArr.GV5(HeadendNr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Then
                         hauptform.SetActiveSlot(i, False, False, False)
                         DISStat("Read NIT Card: " & CStr(i) & " C")
                         ReadNit(i, 2)
                         Exit For
                     End If
                     If hauptform.GVArr.Canceld = True Then Exit For
-                    If hauptform.GVArr.GV5(nitnr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Then
+                    If hauptform.GVArr.GV5(HeadendNr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Then
                         hauptform.SetActiveSlot(i, False, False, False)
                         DISStat("Read NIT Card: " & CStr(i) & " D")
                         ReadNit(i, 3)

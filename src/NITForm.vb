@@ -393,7 +393,7 @@ Public Class NITForm
         Dim tmp As Object
         Dim DataLines() As String
         Dim FirstStr As String
-        Dim test As Object
+        Dim k As Object
         Dim rowindex As Object
         Dim ii As Integer
         Dim str() As String
@@ -447,8 +447,8 @@ Public Class NITForm
             Next
             ' Padding starts numbering at rowindex + 1. For example, three parsed entries leave
             ' rowindex 4, so the padding rows are numbered 5 to 99.
-            For test = rowindex + 1 To 99
-                datagrid.Rows.Add(test, "0", "0", 0, 0, 0)
+            For k = rowindex + 1 To 99
+                datagrid.Rows.Add(k, "0", "0", 0, 0, 0)
 
             Next
         End If

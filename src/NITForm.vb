@@ -392,7 +392,6 @@ Public Class NITForm
 
         Dim tmp As Object
         Dim DataLines() As String
-        Dim FirstStr As String
         Dim k As Object
         Dim rowindex As Object
         Dim ii As Integer
@@ -429,8 +428,7 @@ Public Class NITForm
                 str = Split(DataLines(ii), ",")
                 ' Only lines with at least six comma-separated fields are taken as entries.
                 If str.GetUpperBound(0) > 4 Then
-                    FirstStr = str(4)
-                    Select Case FirstStr
+                    Select Case str(4)
                         Case 6
                             str(4) = 64
                         Case 7

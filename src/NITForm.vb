@@ -139,7 +139,7 @@ Public Class NITForm
     ''' method only sends the two reset commands for that output and returns.
     ''' </summary>
     Sub ProgNit(ByVal Basis As Integer, ByVal Slot As Integer, ByVal nr As Integer, Optional ByVal reset As Boolean = False)
-        Dim c, k As Object
+        Dim c As Object
         Dim tp As Integer
         Dim modtech As Integer = 0
         Dim Tmpfrq As Integer
@@ -194,9 +194,9 @@ Public Class NITForm
                 ' Example: nr 0, tp 5, tsid 1, onid 1, frequency 346, 64 QAM and symbol rate 6900
                 ' give "0CNIT005SET0x0001,0x0001,DVB-C,346000,6,6900". The entry number is padded
                 ' to 3 digits, the IDs to 4 hex digits, and the frequency is multiplied by 1000.
-                k = CStr(nr) & "CNIT" & Microsoft.VisualBasic.Right("00" & tp, 3) & "SET0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(1).Value)), 4) & ",0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(2).Value)), 4) & ",DVB-C," & (hauptform.ValStr(datagrid.Rows(c).Cells(3).Value) * 1000) & "," & CStr(modtech) & "," & datagrid.Rows(c).Cells(5).Value
+                Befehl = CStr(nr) & "CNIT" & Microsoft.VisualBasic.Right("00" & tp, 3) & "SET0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(1).Value)), 4) & ",0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(2).Value)), 4) & ",DVB-C," & (hauptform.ValStr(datagrid.Rows(c).Cells(3).Value) * 1000) & "," & CStr(modtech) & "," & datagrid.Rows(c).Cells(5).Value
 
-                hauptform.SendComdataS2Qam(k, "", False, 1.6D, False, True, False, False)
+                hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
                 tp += 1
                 c += 1
             End While

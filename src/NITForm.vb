@@ -13,7 +13,7 @@ Public Class NITForm
             hauptform.GVArr.NetWorkID = 1
             hauptform.GVArr.NetWorkName = "DHxBasis"
         End If
-        NetworkID.Text = CStr(hauptform.GVArr.NetWorkID)
+        NetworkID.Text = hauptform.GVArr.NetWorkID
         NetworkName.Text = hauptform.GVArr.NetWorkName
         ausgangskanalbox.Items.Clear()
         ausgangskanalbox.Items.Add("All")
@@ -146,9 +146,9 @@ Public Class NITForm
         Dim Befehl As String
         Try
             If reset Then
-                Befehl = CStr(nr) & "N2"
+                Befehl = nr & "N2"
                 hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
-                Befehl = CStr(nr) & "CNITRESET"
+                Befehl = nr & "CNITRESET"
                 hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
                 Exit Sub
             End If
@@ -167,9 +167,9 @@ Public Class NITForm
 
 
             ' Network name and ID are sent before the table entries.
-            Befehl = CStr(nr) & "s" & hauptform.GVArr.NetWorkName
+            Befehl = nr & "s" & hauptform.GVArr.NetWorkName
             hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
-            Befehl = CStr(nr) & "u" & hauptform.GVArr.NetWorkID
+            Befehl = nr & "u" & hauptform.GVArr.NetWorkID
             hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
 
             c = 0
@@ -194,7 +194,7 @@ Public Class NITForm
                 ' Example: nr 0, tp 5, tsid 1, onid 1, frequency 346, 64 QAM and symbol rate 6900
                 ' give "0CNIT005SET0x0001,0x0001,DVB-C,346000,6,6900". The entry number is padded
                 ' to 3 digits, the IDs to 4 hex digits, and the frequency is multiplied by 1000.
-                Befehl = CStr(nr) & "CNIT" & Microsoft.VisualBasic.Right("00" & tp, 3) & "SET0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(1).Value)), 4) & ",0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(2).Value)), 4) & ",DVB-C," & (hauptform.ValStr(datagrid.Rows(c).Cells(3).Value) * 1000) & "," & CStr(modtech) & "," & datagrid.Rows(c).Cells(5).Value
+                Befehl = nr & "CNIT" & Microsoft.VisualBasic.Right("00" & tp, 3) & "SET0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(1).Value)), 4) & ",0x" & Microsoft.VisualBasic.Right("000" & Hex(Val(datagrid.Rows(c).Cells(2).Value)), 4) & ",DVB-C," & (hauptform.ValStr(datagrid.Rows(c).Cells(3).Value) * 1000) & "," & modtech & "," & datagrid.Rows(c).Cells(5).Value
 
                 hauptform.SendComdataS2Qam(Befehl, "", False, 1.6D, False, True, False, False)
                 tp += 1
@@ -249,14 +249,14 @@ Public Class NITForm
             If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Twin CI" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam typ 2" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "QPSK->Qam" Then
                 hauptform.SetActiveSlot(i, False, False, False)
 
-                DISStat("Reset NIT Card: " & CStr(i) & " A")
+                DISStat("Reset NIT Card: " & i & " A")
                 ProgNit(HeadendNr, i, 0, True)
-                DISStat("Reset NIT Card: " & CStr(i) & " B")
+                DISStat("Reset NIT Card: " & i & " B")
                 ProgNit(HeadendNr, i, 1, True)
                 If hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad" Or hauptform.GVArr.GV5(HeadendNr).SlotData(i).CardType = "S2->Quad DUC" Then
-                    DISStat("Reset NIT Card: " & CStr(i) & " C")
+                    DISStat("Reset NIT Card: " & i & " C")
                     ProgNit(HeadendNr, i, 2, True)
-                    DISStat("Reset NIT Card: " & CStr(i) & " D")
+                    DISStat("Reset NIT Card: " & i & " D")
                     ProgNit(HeadendNr, i, 3, True)
                 End If
                 If hauptform.GVArr.Canceld = True Then Exit For
@@ -274,7 +274,7 @@ Public Class NITForm
                 If hauptform.GVArr.GV5(HeadendNr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                     hauptform.SetActiveSlot(i, False, False, False)
 
-                    DISStat("Prog NIT Card: " & CStr(i) & " A")
+                    DISStat("Prog NIT Card: " & i & " A")
                     ProgNit(HeadendNr, i, 0)
                     NitProg = True
                 End If
@@ -283,7 +283,7 @@ Public Class NITForm
                 If hauptform.GVArr.GV5(HeadendNr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                     hauptform.SetActiveSlot(i, False, False, False)
 
-                    DISStat("Prog NIT Card: " & CStr(i) & " B")
+                    DISStat("Prog NIT Card: " & i & " B")
                     ProgNit(HeadendNr, i, 1)
                     NitProg = True
                 End If
@@ -293,7 +293,7 @@ Public Class NITForm
 
                     If hauptform.GVArr.GV5(HeadendNr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                         hauptform.SetActiveSlot(i, False, False, False)
-                        DISStat("Prog NIT Card: " & CStr(i) & " C")
+                        DISStat("Prog NIT Card: " & i & " C")
                         ProgNit(HeadendNr, i, 2)
                         NitProg = True
                     End If
@@ -302,7 +302,7 @@ Public Class NITForm
                     If hauptform.GVArr.GV5(HeadendNr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Or ausgangskanalbox.SelectedIndex = 0 Then
                         hauptform.SetActiveSlot(i, False, False, False)
 
-                        DISStat("Prog NIT Card: " & CStr(i) & " D")
+                        DISStat("Prog NIT Card: " & i & " D")
                         ProgNit(HeadendNr, i, 3)
                         NitProg = True
                     End If
@@ -349,7 +349,7 @@ Public Class NITForm
                 If hauptform.GVArr.Canceld = True Then Exit For
                 If hauptform.GVArr.GV5(HeadendNr).SlotData(i).A.ModKanal = ausgangskanalbox.Text Then
                     hauptform.SetActiveSlot(i, False, False, False)
-                    DISStat("Read NIT Card: " & CStr(i) & " A")
+                    DISStat("Read NIT Card: " & i & " A")
                     ReadNit(i, 0)
                     Exit For
 
@@ -357,7 +357,7 @@ Public Class NITForm
                 If hauptform.GVArr.Canceld = True Then Exit For
                 If hauptform.GVArr.GV5(HeadendNr).SlotData(i).B.ModKanal = ausgangskanalbox.Text Then
                     hauptform.SetActiveSlot(i, False, False, False)
-                    DISStat("read NIT Card: " & CStr(i) & " B")
+                    DISStat("read NIT Card: " & i & " B")
                     ReadNit(i, 1)
                     Exit For
                 End If
@@ -365,14 +365,14 @@ Public Class NITForm
                     If hauptform.GVArr.Canceld = True Then Exit For
                     If hauptform.GVArr.GV5(HeadendNr).SlotData(i).C.ModKanal = ausgangskanalbox.Text Then
                         hauptform.SetActiveSlot(i, False, False, False)
-                        DISStat("Read NIT Card: " & CStr(i) & " C")
+                        DISStat("Read NIT Card: " & i & " C")
                         ReadNit(i, 2)
                         Exit For
                     End If
                     If hauptform.GVArr.Canceld = True Then Exit For
                     If hauptform.GVArr.GV5(HeadendNr).SlotData(i).D.ModKanal = ausgangskanalbox.Text Then
                         hauptform.SetActiveSlot(i, False, False, False)
-                        DISStat("Read NIT Card: " & CStr(i) & " D")
+                        DISStat("Read NIT Card: " & i & " D")
                         ReadNit(i, 3)
                         Exit For
                     End If
@@ -612,7 +612,7 @@ Public Class NITForm
         If e.Button = Windows.Forms.MouseButtons.Right Then
             p = hauptform.GVArr.ActiveHeadendNr
             For i = 1 To 4
-                DISStat("Loading Headend " & CStr(i))
+                DISStat("Loading Headend " & i)
 
                 hauptform.LoadHeadend(i, False)
                 ProgBut_Click(Nothing, Nothing)

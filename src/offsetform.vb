@@ -165,12 +165,12 @@ Public Class OffSetForm
         hauptform.SetActiveSlot(S, False, True, False)
         If hauptform.HeadendTypeCombo.SelectedIndex = 0 Then hauptform.HeadendTypeCombo.SelectedIndex = 1
 
-        Dim AA As Object
-        AA = ListBox1.SelectedItem
+        Dim Befehl As Object
+        Befehl = ListBox1.SelectedItem
         hauptform.SetActiveSlot(hauptform.GV.ActiveSlot, False, True, False)
-        Dim s2
-        hauptform.SendComdataS2Qam(AA, s2, False, 1.6D, True, True, False, False)
-        hauptform.display(s2, False)
+        Dim Antwort
+        hauptform.SendComdataS2Qam(Befehl, Antwort, False, 1.6D, True, True, False, False)
+        hauptform.display(Antwort, False)
 
         If ListBox1.Items.Count > ListBox1.SelectedIndex + 1 Then
             ListBox1.SetSelected(ListBox1.SelectedIndex + 1, True)
@@ -208,17 +208,17 @@ Public Class OffSetForm
         hauptform.SetActiveSlot(S, False, True, False)
         If hauptform.HeadendTypeCombo.SelectedIndex = 0 Then hauptform.HeadendTypeCombo.SelectedIndex = 1
 
-        Dim AA As Object
-        Dim s2
+        Dim Befehl As Object
+        Dim Antwort
         ' One pass from the first line: at most Items.Count commands. Stopping is checked before
         ' each command, not during one.
         For ee = 1 To ListBox1.Items.Count
             hauptform.Doevents()
             If StoppButton = True Then Exit For
-            AA = ListBox1.SelectedItem
+            Befehl = ListBox1.SelectedItem
             hauptform.SetActiveSlot(hauptform.GV.ActiveSlot, False, True, False)
-            hauptform.SendComdataS2Qam(AA, s2, False, 1.6D, True, True, False, False)
-            hauptform.display(s2, False)
+            hauptform.SendComdataS2Qam(Befehl, Antwort, False, 1.6D, True, True, False, False)
+            hauptform.display(Antwort, False)
 
             If ListBox1.Items.Count > ListBox1.SelectedIndex + 1 Then
                 ListBox1.SetSelected(ListBox1.SelectedIndex + 1, True)

@@ -250,8 +250,7 @@ Public Class OffSetForm
             ' an empty last line.
             Dim Tests() As String = Split(My.Computer.FileSystem.ReadAllText(hauptform.GVArr.Batch1), vbCrLf)
             ListBox1.Items.Clear()
-            Dim AnzT As Integer = UBound(Tests)
-            For i = 1 To AnzT
+            For i = 1 To UBound(Tests)
                 ListBox1.Items.Add(Tests(i))
             Next
         End If
@@ -271,8 +270,7 @@ Public Class OffSetForm
         If hauptform.GVArr.Batch2 <> "" Then
             Dim Tests() As String = Split(My.Computer.FileSystem.ReadAllText(hauptform.GVArr.Batch2), vbCrLf)
             ListBox1.Items.Clear()
-            Dim AnzT As Integer = UBound(Tests)
-            For i = 1 To AnzT
+            For i = 1 To UBound(Tests)
                 ListBox1.Items.Add(Tests(i))
             Next
         End If
@@ -291,8 +289,7 @@ Public Class OffSetForm
         If hauptform.GVArr.Batch3 <> "" Then
             Dim Tests() As String = Split(My.Computer.FileSystem.ReadAllText(hauptform.GVArr.Batch3), vbCrLf)
             ListBox1.Items.Clear()
-            Dim AnzT As Integer = UBound(Tests)
-            For i = 1 To AnzT
+            For i = 1 To UBound(Tests)
                 ListBox1.Items.Add(Tests(i))
             Next
         End If
@@ -311,8 +308,7 @@ Public Class OffSetForm
         If hauptform.GVArr.Batch4 <> "" Then
             Dim Tests() As String = Split(My.Computer.FileSystem.ReadAllText(hauptform.GVArr.Batch4), vbCrLf)
             ListBox1.Items.Clear()
-            Dim AnzT As Integer = UBound(Tests)
-            For i = 1 To AnzT
+            For i = 1 To UBound(Tests)
                 ListBox1.Items.Add(Tests(i))
             Next
         End If

@@ -8,8 +8,7 @@ Public Class OffSetForm
     ''' </summary>
     Private Sub ProgOffset()
         hauptform.GVArr.Canceld = False
-        ' Every path that sends card commands first moves HeadendTypeCombo from index 0 to index
-        ' 1.
+        ' Before the card commands are sent, HeadendTypeCombo is moved from index 0 to index 1.
         If hauptform.HeadendTypeCombo.SelectedIndex = 0 Then hauptform.HeadendTypeCombo.SelectedIndex = 1
         'Select slot
         Dim aslot

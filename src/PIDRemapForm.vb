@@ -34,7 +34,7 @@ Public Class PIDRemapForm
             card = Val(TP)
             ' If the reply stays blank, or contains "NO PAT", the service list shows "No PAT" and
             ' the PID lists stay empty.
-            Call hauptform.GetTPS(CInt(Val(TP)), False, Result, "")
+            Call hauptform.GetTPS(Val(TP), False, Result, "")
             If Result.Trim <> "" Then
                 FilterBoxA.Items.Clear()
                 If InStr(Result, "NO PAT") = 0 Then

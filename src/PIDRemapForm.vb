@@ -1,13 +1,13 @@
 Option Explicit On
 ''' <summary>
-''' Dialog for one card at a time. Every card command starts with the card number; the save commands
+''' Dialog for one card at a time. Every card command starts with the tuner number; the save commands
 ''' SSPMTSAVE and SSAVE have none.
 ''' </summary>
 Public Class PIDRemapForm
     ''' <summary>
     ''' 0 to 3 for tuners A to D. LoadMask sets it from the selected tuner before the PAT query.
     ''' </summary>
-    Dim card As Integer
+    Dim TunerNr As Integer
     Private Sub PIDRemapForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting Checked in code raises no MouseClick, so the form loads only once here.
         RadioButtonA.Checked = True
@@ -31,7 +31,7 @@ Public Class PIDRemapForm
             If RadioButtonB.Checked = True Then TP = 1
             If RadioButtonC.Checked = True Then TP = 2
             If RadioButtonD.Checked = True Then TP = 3
-            card = Val(TP)
+            TunerNr = Val(TP)
             ' If the reply stays blank, or contains "NO PAT", the service list shows "No PAT" and
             ' the PID lists stay empty.
             Call hauptform.GetTPS(Val(TP), False, Result, "")
@@ -43,7 +43,7 @@ Public Class PIDRemapForm
                         FilterBoxA.Items.Add(hauptform.TextOnly(temp(x), ""))
                     Next
                     If RadioButtonA.Checked = True Then
-                        card = 0
+                        TunerNr = 0
                         GroupBoxA.Text = "Tuner A"
                         TP = "0L"
                         TPname = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.Filter
@@ -52,7 +52,7 @@ Public Class PIDRemapForm
                         StatusLocked.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.LockInfo
                     End If
                     If RadioButtonB.Checked = True Then
-                        card = 1
+                        TunerNr = 1
                         GroupBoxA.Text = "Tuner b"
                         TP = "1L"
                         TPname = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.Filter
@@ -60,7 +60,7 @@ Public Class PIDRemapForm
                         StatusLocked.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.LockInfo
                     End If
                     If RadioButtonC.Checked = True Then
-                        card = 2
+                        TunerNr = 2
                         GroupBoxA.Text = "Tuner C"
                         TP = "2L"
                         TPname = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.Filter
@@ -68,7 +68,7 @@ Public Class PIDRemapForm
                         StatusLocked.Text = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.LockInfo
                     End If
                     If RadioButtonD.Checked = True Then
-                        card = 3
+                        TunerNr = 3
                         GroupBoxA.Text = "Tuner d"
                         TP = "3L"
                         TPname = hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.Filter
@@ -122,9 +122,9 @@ Public Class PIDRemapForm
         PIDSortOrderBox.Items.Clear()
         PIDBOX.Items.Add("Get PID")
 
-        ' The service ID is the first six characters of the selected entry. For card 2 and an
+        ' The service ID is the first six characters of the selected entry. For tuner 2 and an
         ' entry starting with S, this sends "2SPMT" & S & "LIST".
-        Call hauptform.SendComdataS2Qam(card & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "LIST", Result, False, 1.6, False, True, False, False)
+        Call hauptform.SendComdataS2Qam(TunerNr & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "LIST", Result, False, 1.6, False, True, False, False)
 
         If Result <> "" Then
             PIDBOX.Items.Clear()
@@ -139,10 +139,10 @@ Public Class PIDRemapForm
             PIDBOX.Items.Add("No PID")
         End If
 
-        Call hauptform.SendComdataS2Qam(card & "SPMT", Result, False, 1.6, False, True, False, False)
+        Call hauptform.SendComdataS2Qam(TunerNr & "SPMT", Result, False, 1.6, False, True, False, False)
         ' The reset is sent, but the lists below are still built from the reply received before
         ' it.
-        If InStr(Result, "0x0000") <> 0 Then Call hauptform.SendComdataS2Qam(card & "SPMTRESET", "", False, 1.6, False, True, False, False)
+        If InStr(Result, "0x0000") <> 0 Then Call hauptform.SendComdataS2Qam(TunerNr & "SPMTRESET", "", False, 1.6, False, True, False, False)
 
         ' Removing the 0x0000 entries keeps them out of the sort and delete lists.
         Result = Result.Replace("0x0000", "")
@@ -193,11 +193,11 @@ Public Class PIDRemapForm
         ' With an empty sort list no SORT is sent, but the deletes and the save still are.
         If PIDS.Length > 0 Then
             PIDS = Mid(PIDS, 1, PIDS.Length - 1)
-            Call hauptform.SendComdataS2Qam(card & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "SORT" & PIDS, Res, False, 1.6, False, True, False, False)
+            Call hauptform.SendComdataS2Qam(TunerNr & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "SORT" & PIDS, Res, False, 1.6, False, True, False, False)
         End If
         For i = 0 To PIDDeleteBox.Items.Count - 1
             ' Blank entries are skipped, so nothing is sent for them.
-            If Mid(PIDDeleteBox.Items(i), 1, 6).Trim <> "" Then Call hauptform.SendComdataS2Qam(card & "SPMTDEL" & Mid(PIDDeleteBox.Items(i), 1, 6), "", False, 1.6, False, True, False, False)
+            If Mid(PIDDeleteBox.Items(i), 1, 6).Trim <> "" Then Call hauptform.SendComdataS2Qam(TunerNr & "SPMTDEL" & Mid(PIDDeleteBox.Items(i), 1, 6), "", False, 1.6, False, True, False, False)
         Next
         Call hauptform.SendComdataS2Qam("SSPMTSAVE", Res, False, 1.6, False, True, False, False)
         Call hauptform.Display(Res, False)
@@ -207,7 +207,7 @@ Public Class PIDRemapForm
     Private Sub ResetStreamBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetStreamBut.Click
         Call EnableMask(False)
         Dim Res As Object = Nothing
-        Call hauptform.SendComdataS2Qam(card & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "RESET", "", False, 1.6, False, True, False, False)
+        Call hauptform.SendComdataS2Qam(TunerNr & "SPMT" & Mid(FilterBoxA.Text, 1, 6) & "RESET", "", False, 1.6, False, True, False, False)
         Call hauptform.SendComdataS2Qam("SSPMTSAVE", Res, False, 1.6, False, True, False, False)
         ' Reloads the service from the device so the lists show its state after the reset.
         Call FilterBoxA_MouseUp(Nothing, Nothing)
@@ -217,7 +217,7 @@ Public Class PIDRemapForm
     Private Sub ResetCardBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCardBut.Click
         Call EnableMask(False)
         Dim Res As Object = Nothing
-        Call hauptform.SendComdataS2Qam(card & "SPMTRESET", "", False, 1.6, False, True, False, False)
+        Call hauptform.SendComdataS2Qam(TunerNr & "SPMTRESET", "", False, 1.6, False, True, False, False)
         Call hauptform.SendComdataS2Qam("SSPMTSAVE", Res, False, 1.6, False, True, False, False)
         Call FilterBoxA_MouseUp(Nothing, Nothing)
         Call EnableMask(True)
@@ -253,7 +253,7 @@ Public Class PIDRemapForm
 
     Private Sub ResetTSIDBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetTSIDBut.Click
         Dim Res As Object = Nothing
-        Call hauptform.SendComdataS2Qam(card & "z0", "", False, 1.6, False, True, False, False)
+        Call hauptform.SendComdataS2Qam(TunerNr & "z0", "", False, 1.6, False, True, False, False)
         Call hauptform.SendComdataS2Qam("SSAVE", Res, False, 1.6, False, True, False, False)
         ' An empty RemapTSID makes LoadMask fall back to the card's own TSID.
         Call SaveTSID("")
@@ -263,8 +263,8 @@ Public Class PIDRemapForm
     Private Sub ChangeTSIDBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeTSIDBut.Click
         Dim Res As Object = Nothing
         ' Only the first four characters are used, read as a decimal number and sent as hex. For
-        ' card 1, "1000" sends "1z0x3E8".
-        Call hauptform.SendComdataS2Qam(card & "z0x" & Hex(Mid(TSIDTextbox.Text, 1, 4)), "", False, 1.6, False, True, False, False)
+        ' tuner 1, "1000" sends "1z0x3E8".
+        Call hauptform.SendComdataS2Qam(TunerNr & "z0x" & Hex(Mid(TSIDTextbox.Text, 1, 4)), "", False, 1.6, False, True, False, False)
         Call hauptform.SendComdataS2Qam("SSAVE", Res, False, 1.6, False, True, False, False)
         ' Stores the typed text, not the hex value, because LoadMask puts it back into the text
         ' box.
@@ -273,11 +273,11 @@ Public Class PIDRemapForm
     End Sub
 
     Private Sub SaveTSID(ByVal id As String)
-        ' A card value outside 0 to 3 stores nothing.
-        If card = 0 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.RemapTSID = id
-        If card = 1 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.RemapTSID = id
-        If card = 2 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.RemapTSID = id
-        If card = 3 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.RemapTSID = id
+        ' A TunerNr outside 0 to 3 stores nothing.
+        If TunerNr = 0 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.RemapTSID = id
+        If TunerNr = 1 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.RemapTSID = id
+        If TunerNr = 2 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.RemapTSID = id
+        If TunerNr = 3 Then hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.RemapTSID = id
     End Sub
 
     Private Sub RadioButtonB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonB.CheckedChanged

@@ -287,14 +287,14 @@ Public Class transponderform
         Dim output As String = ""
         Dim loadedSattxt
         Dim Row() As String
-        Dim Data As Object
+        Dim FEC As Object
         Dim f As Integer
         Dim TsidNr As Object
-        Dim Dt As Object
-        Dim TPSDat As Object
-        Dim FEC As Object
-        Dim Insert As Boolean
-        Dim strclr As Object
+        Dim Pol As Object
+        Dim SatPrefix As Object
+        Dim SymbolRate As Object
+        Dim Found As Boolean
+        Dim NewRecord As Object
 
         ' The command is prefixed with the card number, e.g. "0GETNITINFO ".
         hauptform.SendComdataS2Qam(Card & "GETNITINFO ", output, False, 5, False, True, False, False)
@@ -312,23 +312,23 @@ Public Class transponderform
                 ' Characters 3 to 6 are read as hex, e.g. "1F4A" gives 8010.
                 TsidNr = Val("&h" & nitarray(n).Substring(3, 4))           'Data(4)
                 f = Val(Split(nitarray(n), ",")(1))
-                Dt = Split(nitarray(n), ",")(3)                           'Data(5)
+                Pol = Split(nitarray(n), ",")(3)                          'Data(5)
                 ' The first six characters divided by ten, e.g. "275000" gives 27500. A shorter
                 ' field throws and the whole line is skipped by the empty Catch.
-                FEC = Split(nitarray(n), ",")(4).Substring(0, 6)          'Data(6)
-                FEC = FEC / 10
-                Data = Split(nitarray(n), ",")(5).Substring(0, 3)         'Data(7)
+                SymbolRate = Split(nitarray(n), ",")(4).Substring(0, 6)   'Data(6)
+                SymbolRate = SymbolRate / 10
+                FEC = Split(nitarray(n), ",")(5).Substring(0, 3)          'Data(7)
                 ' Only reply lines containing the first four characters of the satellite name are
                 ' added; a name shorter than four characters makes every line throw.
-                TPSDat = Satellite.Text.Substring(0, 4)
-                Insert = False
+                SatPrefix = Satellite.Text.Substring(0, 4)
+                Found = False
 
                 ' GetTPS is called only for an entry within 2 of the frequency currently tuned on
                 ' that card's side.
-                If (Card = 0 Or Card = 2) And Math.Abs(hauptform.satfreqA.Text - f) < 3 Then hauptform.GetTPS(Card, False, "", Data)
-                If (Card = 1 Or Card = 3) And Math.Abs(hauptform.satfreqB.Text - f) < 3 Then hauptform.GetTPS(Card, False, "", Data)
+                If (Card = 0 Or Card = 2) And Math.Abs(hauptform.satfreqA.Text - f) < 3 Then hauptform.GetTPS(Card, False, "", FEC)
+                If (Card = 1 Or Card = 3) And Math.Abs(hauptform.satfreqB.Text - f) < 3 Then hauptform.GetTPS(Card, False, "", FEC)
 
-                If f > 0 And InStr(nitarray(n), TPSDat) Then
+                If f > 0 And InStr(nitarray(n), SatPrefix) Then
                     ' The last element is left out; after a trailing CRLF it is the empty string.
                     For m As Integer = 0 To UBound(datalines) - 1
                         Row = Split(datalines(m), Chr(9))
@@ -336,20 +336,20 @@ Public Class transponderform
                         If UBound(Row) = 11 Then
                             If UCase(Row(0)) = UCase(Satellite.Text) Then
                                 ' An existing record matches when its frequency is within 1 and
-                                ' field 5 equals FEC; a match suppresses the append.
-                                If Math.Abs(f - Val(Row(3))) < 2 And FEC = Val(Row(5)) Then
-                                    Insert = True
+                                ' field 5 equals SymbolRate; a match suppresses the append.
+                                If Math.Abs(f - Val(Row(3))) < 2 And SymbolRate = Val(Row(5)) Then
+                                    Found = True
                                     Exit For
                                 End If
                             End If
                         End If
                     Next
                     '------------------------
-                    If Not Insert Then
-                        ' Written as field 0 satellite, 1 TSID, 3 frequency, 4 Dt, 5 FEC, 12 Data;
+                    If Not Found Then
+                        ' Written as field 0 satellite, 1 TSID, 3 frequency, 4 Pol, 5 SymbolRate, 12 FEC;
                         ' field 6, the scan date, stays empty.
-                        strclr = Satellite.Text & Chr(9) & TsidNr & Chr(9) & Chr(9) & f & Chr(9) & Dt & Chr(9) & FEC & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Data & Chr(9) & vbCrLf
-                        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", strclr, True)
+                        NewRecord = Satellite.Text & Chr(9) & TsidNr & Chr(9) & Chr(9) & f & Chr(9) & Pol & Chr(9) & SymbolRate & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & FEC & Chr(9) & vbCrLf
+                        My.Computer.FileSystem.WriteAllText(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt", NewRecord, True)
                     End If
                 End If
             Catch

@@ -119,10 +119,7 @@ Public Class transponderform
         Dim SymbolB As Object
         Dim TPSA As Object
         Dim TPSB As Object
-        Dim RowNrTunerA As Object
-        Dim RowNrTunerB As Object
         Dim SymbolA As Object
-        Dim Qm As Object
         Dim Qm1 As Object
         Dim Qm2 As Object
 
@@ -139,9 +136,9 @@ Public Class transponderform
         ' Cards 0 and 1 expect the slot's Q34 flag off, cards 2 and 3 expect it on;
         ' GOTOCDBut_Click is called when the flag does not match.
         If Cardselected < 2 Then
-            If hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 Then hauptform.GOTOCDBut_Click(RowNrTunerA, RowNrTunerB)
+            If hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 Then hauptform.GOTOCDBut_Click(Nothing, Nothing)
         Else
-            If Not hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 Then hauptform.GOTOCDBut_Click(RowNrTunerA, RowNrTunerB)
+            If Not hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 Then hauptform.GOTOCDBut_Click(Nothing, Nothing)
         End If
 
         ' The main form's tuner fields are saved here and written back after the loop, whether it
@@ -187,19 +184,19 @@ Public Class transponderform
                     ' Cards 0 and 2 are sent through tuner 1, cards 1 and 3 through tuner 2; the
                     ' network info is read only when that tuner's LockInfo has no "nolock".
                     If Cardselected = 0 Then
-                        hauptform.sendalltunerdata1_Click(Qm, Qm)
+                        hauptform.sendalltunerdata1_Click(Nothing, Nothing)
                         If InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).A.LockInfo, "nolock") = 0 Then ScanNit(Cardselected)
                     End If
                     If Cardselected = 1 Then
-                        hauptform.sendalltunerdata2_Click(Qm, Qm)
+                        hauptform.sendalltunerdata2_Click(Nothing, Nothing)
                         If InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).B.LockInfo, "nolock") = 0 Then ScanNit(Cardselected)
                     End If
                     If Cardselected = 2 Then
-                        hauptform.sendalltunerdata1_Click(Qm, Qm)
+                        hauptform.sendalltunerdata1_Click(Nothing, Nothing)
                         If InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).C.LockInfo, "nolock") = 0 Then ScanNit(Cardselected)
                     End If
                     If Cardselected = 3 Then
-                        hauptform.sendalltunerdata2_Click(Qm, Qm)
+                        hauptform.sendalltunerdata2_Click(Nothing, Nothing)
                         If InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.LockInfo, "nolock") = 0 Then ScanNit(Cardselected)
                     End If
                     If hauptform.GVArr.Canceld Then
@@ -229,9 +226,9 @@ Public Class transponderform
         ' After a cancel the restored values are not sent back to the tuner.
         If Not hauptform.GVArr.Canceld Then
             If Cardselected = 0 Or Cardselected = 2 Then
-                hauptform.sendalltunerdata1_Click(Qm, Qm)
+                hauptform.sendalltunerdata1_Click(Nothing, Nothing)
             Else
-                hauptform.sendalltunerdata2_Click(Qm, Qm)
+                hauptform.sendalltunerdata2_Click(Nothing, Nothing)
             End If
         End If
     End Sub

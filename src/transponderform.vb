@@ -101,8 +101,7 @@ Public Class transponderform
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim Answr As Object = MsgBox("Revert to original transponderlisting", MsgBoxStyle.YesNo)
-        If Answr = MsgBoxResult.Yes Then
+        If MsgBox("Revert to original transponderlisting", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             System.IO.File.Delete(Environment.GetEnvironmentVariable("Temp") + "\SatfreqUpdated.txt")
             FillTransponder()
         End If
@@ -235,8 +234,7 @@ Public Class transponderform
 
     Private Sub Label2_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label2.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim Answr As Object = MsgBox("Copy to original transponderlisting", MsgBoxStyle.YesNo)
-            If Answr = MsgBoxResult.Yes Then
+            If MsgBox("Copy to original transponderlisting", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Try
                     ' Each copy overwrites its original, so a missing list or a failed copy leaves
                     ' the originals as they were.

@@ -393,13 +393,13 @@ ScanEnd:
             ' Sorted by whole line, so records group by satellite name.
             Array.Sort(TPS)    ' alphabetisch sortieren
             For n As Integer = 0 To UBound(TPS)
-                Dim datafile As Object = Split(TPS(n), Chr(9))    ' löscht alle Datensätze in der die Variable Trennzeichen missing
-                If UBound(datafile) > 5 Then
+                Dim Fields As Object = Split(TPS(n), Chr(9))      ' löscht alle Datensätze in der die Variable Trennzeichen missing
+                If UBound(Fields) > 5 Then
                     ' Records with seven or more fields are kept if field 6 has more than two
                     ' characters or they belong to another satellite. Entries appended by ScanNit
                     ' start with an empty field 6, so for this satellite they are removed unless
                     ' that field was filled.
-                    If Trim(datafile(6)).Length > 2 Or sat <> datafile(0) Then _
+                    If Trim(Fields(6)).Length > 2 Or sat <> Fields(0) Then _
                     listd += TPS(n) + vbCrLf
                 End If
             Next

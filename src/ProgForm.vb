@@ -49,7 +49,6 @@ Public Class ProgForm
             data = Split(IO.File.ReadAllText(fname, System.Text.Encoding.Default), vbCrLf)
             Dim zeile As String()
             Dim arr As String()
-            Dim tmp(200) As String
             For x As Integer = 0 To UBound(data)
                 arr = Split(data(x), vbTab)
                 If UBound(arr) > 7 Then

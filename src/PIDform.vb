@@ -108,7 +108,7 @@ Public Class PIDFORM
     ''' start.
     ''' </summary>
     Private Sub PIDFORM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim filter As String, T As String, pc As String, strSplitArray() As String, filtertuneron As Boolean
+        Dim filter As String, T As String, PatReply As String, strSplitArray() As String, filtertuneron As Boolean
 
         FilterBoxA.Items.Clear()
         FilterBoxB.Items.Clear()
@@ -116,7 +116,7 @@ Public Class PIDFORM
         FilterBoxB.Items.Add("Get PAT")
         Me.Show()
 
-        pc = ""
+        PatReply = ""
         If hauptform.GV.SlotData(hauptform.GV.ActiveSlot).Q34 = False Then
             GroupBoxA.Text = "Tuner A"
             GroupBoxB.Text = "Tuner B"
@@ -136,14 +136,14 @@ Public Class PIDFORM
         End If
 
         ' Val stops at the first non-digit, so "0L" gives tuner 0 and "2L" gives tuner 2.
-        hauptform.GetTPS(CInt(Val(T)), False, pc, "")
+        hauptform.GetTPS(CInt(Val(T)), False, PatReply, "")
 
         ' An empty reply or one containing "NO PAT" leaves a single "No PAT" entry, which cannot
         ' be mistaken for a program.
-        If pc <> "" Then
+        If PatReply <> "" Then
             FilterBoxA.Items.Clear()
-            If InStr(pc, "NO PAT") = 0 Then
-                strSplitArray = Split(pc, vbCrLf)
+            If InStr(PatReply, "NO PAT") = 0 Then
+                strSplitArray = Split(PatReply, vbCrLf)
                 hauptform.display(filter, False)
                 ' The first two and last two reply lines are skipped, and list index is i - 2.
                 ' Example: a reply of 7 lines (UBound 6) gives i = 2..4, i.e. list items 0..2.
@@ -184,11 +184,11 @@ Public Class PIDFORM
             filtertuneron = InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.Stat, "O: 1") <> 0
         End If
 
-        hauptform.GetTPS(CInt(Val(T)), False, pc, "")
-        If pc <> "" Then
-            If InStr(pc, "NO PAT") = 0 Then
+        hauptform.GetTPS(CInt(Val(T)), False, PatReply, "")
+        If PatReply <> "" Then
+            If InStr(PatReply, "NO PAT") = 0 Then
                 FilterBoxB.Items.Clear()
-                strSplitArray = Split(pc, vbCrLf)
+                strSplitArray = Split(PatReply, vbCrLf)
                 hauptform.display(filter, False)
                 For i = 2 To UBound(strSplitArray) - 2 Step 1
                     FilterBoxB.Items.Add(hauptform.TextOnly(strSplitArray(i), ""))

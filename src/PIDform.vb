@@ -136,7 +136,7 @@ Public Class PIDFORM
         End If
 
         ' Val stops at the first non-digit, so "0L" gives tuner 0 and "2L" gives tuner 2.
-        hauptform.GetTPS(CInt(Val(T)), False, PatReply, "")
+        hauptform.GetTPS(Val(T), False, PatReply, "")
 
         ' An empty reply or one containing "NO PAT" leaves a single "No PAT" entry, which cannot
         ' be mistaken for a program.
@@ -184,7 +184,7 @@ Public Class PIDFORM
             filtertuneron = InStr(hauptform.GV.SlotData(hauptform.GV.ActiveSlot).D.Stat, "O: 1") <> 0
         End If
 
-        hauptform.GetTPS(CInt(Val(T)), False, PatReply, "")
+        hauptform.GetTPS(Val(T), False, PatReply, "")
         If PatReply <> "" Then
             If InStr(PatReply, "NO PAT") = 0 Then
                 FilterBoxB.Items.Clear()

@@ -55,7 +55,7 @@ Public Class CIFilterform
         SetBut(True)
     End Sub
 
-    Private Sub PIDFORM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CIFilterform_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim ret As String
         Dim str() As String
         Dim i, j As Integer
@@ -210,7 +210,7 @@ Public Class CIFilterform
         If SetPrgFilterCheck.Checked Then
             ' Reloads so the list shows every program, since Load ignores the stored filter while
             ' the box is ticked; clearing the box does not reload.
-            PIDFORM_Load(Nothing, Nothing)
+            CIFilterform_Load(Nothing, Nothing)
         End If
     End Sub
 End Class

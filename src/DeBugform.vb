@@ -36,8 +36,8 @@ Public Class DeBugform
         If Hauptform.GV.ActiveSlot <> 0 Then
 
             If Hauptform.HeadendTypeCombo.SelectedIndex = 0 Then Hauptform.HeadendTypeCombo.SelectedIndex = 1
-            Dim Porta As Object = InputBox("Command", "", inputcommand)
-            If Porta = "dump" Then
+            Dim TypedCommand As Object = InputBox("Command", "", inputcommand)
+            If TypedCommand = "dump" Then
                 ' Slots are read from index 1 through 8.
                 For i = 1 To 8
                     Hauptform.display("slot:" & i & " " & Hauptform.GV.SlotData(i).SINFO, True)
@@ -49,7 +49,7 @@ Public Class DeBugform
             Else
                 Dim outstr As String
                 Hauptform.SetActiveSlot(Hauptform.GV.ActiveSlot, False, True, False)
-                Hauptform.SendComdataS2Qam(Porta, outstr, False, 1.6, True, True, False, False) : inputcommand = Porta
+                Hauptform.SendComdataS2Qam(TypedCommand, outstr, False, 1.6, True, True, False, False) : inputcommand = TypedCommand
                 Hauptform.display(outstr, False)
             End If
         End If

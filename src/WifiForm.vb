@@ -106,7 +106,7 @@ Public Class WifiForm
     ''' click searches on port 11224 instead of 11221.
     ''' </summary>
     Private Sub searchadapterBut_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles searchadapterBut.MouseUp
-        Dim ipd As Object
+        Dim AdapterCount As Object
         Dim port As Integer
         EnableButs(False)
         port = 11221
@@ -118,7 +118,7 @@ Public Class WifiForm
         InfoForm.Info.Text = "Scanning"
         InfoForm.Show()
         Try
-            ipd = hauptform.GetAdapterIP(port)
+            AdapterCount = hauptform.GetAdapterIP(port)
             IpComboList.Items.Clear()
             For x = 0 To 8
                 If hauptform.GVArr.IPS(x).IP = Nothing Then hauptform.GVArr.IPS(x).IP = ""
@@ -130,9 +130,9 @@ Public Class WifiForm
             IpComboList.Items.Add(hauptform.RemoteIP)
             IpComboList.SelectedIndex = 0
             InfoForm.Dispose()
-            MsgBox("Wifi adpter found:" & ipd)
+            MsgBox("Wifi adpter found:" & AdapterCount)
             ' Only when GetAdapterIP returns 1 does IPS(0) become the main form's current adapter.
-            If ipd = 1 Then
+            If AdapterCount = 1 Then
                 hauptform.ComPortBut.Text = hauptform.GVArr.IPS(0).APSSIDP
                 hauptform.GV.RemotePort = hauptform.GVArr.IPS(0).Port
                 hauptform.GV.ComPort = hauptform.GVArr.IPS(0).IP

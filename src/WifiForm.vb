@@ -75,12 +75,10 @@ Public Class WifiForm
     Private Sub ConnectBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectBut.Click
         hauptform.GetLocalIp()
 
-        Dim rstr As Object, str As Object
+        Dim rstr As Object
         ' The command is "i" followed by SSID;password. For example, SSID Net1 and password abc
         ' send "iNet1;abc".
-        str = SSIDTextBox.Text & ";" & PasswortTextBox.Text
-
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "i" & str, CInt(PortCombo.Text), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "i" & SSIDTextBox.Text & ";" & PasswortTextBox.Text, CInt(PortCombo.Text), 2)
         ' The reply must contain "*OK" with exact case, while the AP and port changes look for
         ' lowercase "ok".
         If InStr(rstr, "*OK", CompareMethod.Binary) Then
@@ -90,11 +88,10 @@ Public Class WifiForm
     End Sub
 
     Private Sub ChangeBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeBut.Click
-        Dim rstr As Object, str As Object
+        Dim rstr As Object
         hauptform.GetLocalIp()
-        str = APNameTextBox.Text & ";" & APPasswordTextBox.Text
 
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "a" & str, CInt(PortCombo.Text), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "a" & APNameTextBox.Text & ";" & APPasswordTextBox.Text, CInt(PortCombo.Text), 2)
         If InStr(rstr, "ok", CompareMethod.Binary) Then
         Else
             MsgBox("Network error")
@@ -191,14 +188,13 @@ Public Class WifiForm
     End Sub
 
     Private Sub ChangePortBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePortBut.Click
-        Dim rstr As Object, str As Object
+        Dim rstr As Object
         hauptform.GetLocalIp()
-        str = "p" & PortCombo.Text
 
         ' The request goes to the port stored in the selected entry, while PortCombo holds the new
         ' port, for example "p11222". An entry without a colon (the remote IP) gives port 0, which
         ' ends in "Network error".
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "p" & PortCombo.Text, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
         If InStr(rstr, "ok", CompareMethod.Binary) Then
         Else
             MsgBox("Network error")
@@ -206,12 +202,11 @@ Public Class WifiForm
     End Sub
 
     Private Sub GroupBox4_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GroupBox4.MouseDoubleClick
-        Dim rstr As Object, str As Object
-        str = "O"
+        Dim rstr As Object
 
 
         ' Sends "O", then opens the adapter's address over http if it is a valid host name.
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "O", Val(Split(IpComboList.Text & ":", ":")(1)), 2)
         If Uri.CheckHostName(Split(IpComboList.Text, ":")(0)) <> UriHostNameType.Unknown Then
             Shell("explorer.exe" & " http://" & Split(IpComboList.Text, ":")(0))
         End If
@@ -226,22 +221,19 @@ Public Class WifiForm
     End Sub
 
     Private Sub GroupBox3_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GroupBox3.MouseDoubleClick
-        Dim rstr As Object, str As Object
-        str = "u1"
+        Dim rstr As Object
         ' Sends "u1" to the selected adapter.
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, Val(Split(IpComboList.Text & ":", ":")(1)), 2)
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "u1", Val(Split(IpComboList.Text & ":", ":")(1)), 2)
     End Sub
 
     Private Sub LedOnBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedOnBut.Click
-        Dim rstr As Object, str As Object
-        str = "l1"
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, CInt(PortCombo.Text), 2)
+        Dim rstr As Object
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "l1", CInt(PortCombo.Text), 2)
     End Sub
 
     Private Sub LEDOFFBUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LEDOFFBUT.Click
-        Dim rstr As Object, str As Object
-        str = "l0"
-        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), str, CInt(PortCombo.Text), 2)
+        Dim rstr As Object
+        rstr = hauptform.GetDataUDPTCP(Split(IpComboList.Text, ":")(0), "l0", CInt(PortCombo.Text), 2)
     End Sub
 
     Private Sub Label8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label8.Click

@@ -87,7 +87,7 @@ Public Class ComPortForm
                     cp = "mres"
                     Dim starttime As Double
                     For ii As Integer = 1 To 4
-                        hauptform.SP1.Write(CChar(Mid(cp, ii, 1)))
+                        hauptform.SP1.Write(Mid(cp, ii, 1))
                         hauptform.sleep(10)
                     Next
                     hauptform.SP1.Write(vbCrLf)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 7-9: program filter (PIDFORM), CI filter (CIFilterform) and PID remap (PIDRemapForm), each
+''' Program filter (PIDFORM), CI filter (CIFilterform) and PID remap (PIDRemapForm), each
 ''' opened the way the main window opens it, against the stand-in headend 1.
 ''' </summary>
 Public Class FilterTests

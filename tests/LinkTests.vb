@@ -1,4 +1,4 @@
-''' <summary>Jobs 2-4: the main window's link to the headend, against the stand-in.</summary>
+''' <summary>The main window's link to the headend, against the stand-in.</summary>
 Public Class LinkTests
     <Fact>
     Public Sub ConnectReadsTheHeadendsSlots()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 5 and 6: the transponder list (transponderform) and the program list with favourites (ProgForm).</summary>
+''' <summary>The transponder list (transponderform) and the program list with favourites (ProgForm).</summary>
 Public Class ListTests
     Private Const Share As String = "\\fileserver.example\DH8TWINQAM\"
     ''' <summary>The program's folder (hauptform.WorkDir), where Satfreq.txt ships and palFavorite.txt is kept.</summary>

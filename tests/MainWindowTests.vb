@@ -1,4 +1,4 @@
-''' <summary>Job 1: the main window opens with its controls and a way to each dialog.</summary>
+''' <summary>The main window opens with its controls and a way to each dialog.</summary>
 Public Class MainWindowTests
     <Fact>
     Public Sub MainWindowOpensWithEveryDialogEntry()

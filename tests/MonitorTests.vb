@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 14-16: diagnostics, surveillance and signal test, opened by their buttons in the main window.
+''' Diagnostics, surveillance and signal test, opened by their buttons in the main window.
 ''' Stand-in headend 1: slot 7 is the QAM-input card (the surveillance unit); slots 1, 3, 6 are
 ''' MainTech cards; slot 2 tuner B sits on a transponder of C/N 6.5; slot 3 tuner D is not tuned.
 ''' </summary>
@@ -55,7 +55,7 @@ Public Class MonitorTests
         Return f.ShapeContainer2.Shapes.First(Function(s) s.Name = "Oval" & Nr).FillColor
     End Function
 
-    ' ---------------------------------------------------------------- job 14: diagnostics
+    ' ---------------------------------------------------------------- diagnostics
 
     <Fact>
     Public Sub DiagnosticsPollsTheListedTunersUntilCancelAndLogsRowsAndErrors()
@@ -129,7 +129,7 @@ Public Class MonitorTests
                     End Sub)
     End Sub
 
-    ' ---------------------------------------------------------------- job 15: surveillance
+    ' ---------------------------------------------------------------- surveillance
 
     <Fact>
     Public Sub SurveillanceChecksTheFrontEndsAndTunesTheUnitToEachQamOutputUntilStop()
@@ -274,7 +274,7 @@ Public Class MonitorTests
                     End Sub)
     End Sub
 
-    ' ---------------------------------------------------------------- job 16: signal test
+    ' ---------------------------------------------------------------- signal test
 
     <Fact>
     Public Sub SignalTestRatesTheFourTunersOfTheActiveSlot()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 11 and 12: the NIT table (NITForm) and the LCN list (LCNForm), against the stand-in.</summary>
+''' <summary>The NIT table (NITForm) and the LCN list (LCNForm), against the stand-in.</summary>
 Public Class NitLcnTests
     Private Const S21 As String = "S21   -   306 MHz"
 

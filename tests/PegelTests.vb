@@ -1,4 +1,4 @@
-''' <summary>Job 10: output levels (PegelForm, opened by the main window's PegelBut), against the stand-in.</summary>
+''' <summary>Output levels (PegelForm, opened by the main window's PegelBut), against the stand-in.</summary>
 Public Class PegelTests
 
     Private Shared Mark As Integer

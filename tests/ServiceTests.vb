@@ -1,4 +1,4 @@
-''' <summary>Jobs 13, 17, 18, 19: offsets and service tests, protocol window, Wifi adapter, About.</summary>
+''' <summary>Offsets and service tests, protocol window, Wifi adapter, About.</summary>
 Public Class ServiceTests
 
     ''' <summary>
@@ -33,7 +33,7 @@ Public Class ServiceTests
         Return New MouseEventArgs(b, 1, 5, 5, 0)
     End Function
 
-    ' ------------------------------------------------------------------ job 13: OffSetForm
+    ' ------------------------------------------------------------------ OffSetForm
     <Fact>
     Public Sub OffsetsHdmiBatchAndResetTestReachTheCards()
         Harness.Run(Sub()
@@ -119,7 +119,7 @@ Public Class ServiceTests
                     End Sub)
     End Sub
 
-    ' ------------------------------------------------------------------ job 17: DeBugform
+    ' ------------------------------------------------------------------ DeBugform
     <Fact>
     Public Sub ProtocolWindowShowsTrafficTerminalAndDebugFile()
         Harness.Run(Sub()
@@ -154,7 +154,7 @@ Public Class ServiceTests
                     End Sub)
     End Sub
 
-    ' ------------------------------------------------------------------ job 18: WifiForm
+    ' ------------------------------------------------------------------ WifiForm
     <Fact>
     Public Sub WifiAdapterIsFoundScannedAndChanged()
         Harness.Run(Sub()
@@ -267,7 +267,7 @@ Public Class ServiceTests
                     End Sub)
     End Sub
 
-    ' ------------------------------------------------------------------ job 19: About
+    ' ------------------------------------------------------------------ About
     <Fact>
     Public Sub AboutOpensTheBoxOfTheBrandWithItsLogo()
         Harness.Run(Sub()

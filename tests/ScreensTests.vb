@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic.PowerPacks
 
-''' <summary>The screens that needed missing parts (shapes, InfoProgForm, PegelForm's designer, resources, data files).</summary>
+''' <summary>The screens and what they rest on (shapes, InfoProgForm, PegelForm's designer, resources, data files).</summary>
 Public Class ScreensTests
     <Fact>
     Public Sub EachScreenOpensFromTheMainWindow()

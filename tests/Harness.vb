@@ -174,7 +174,7 @@ Public Module Harness
         End SyncLock
     End Function
 
-    ''' <summary>The stand-in's first headend.</summary>
+    ''' <summary>Headend n of the stand-in, the first by default.</summary>
     Public Function Head(Optional ByVal n As Integer = 1) As Headend.HeadendState
         Return Server.Headends(n)
     End Function

@@ -22,7 +22,7 @@ Public Class ServiceTests
                End Function
     End Function
 
-    ''' <summary>Picks File in a Mono file dialog and presses its Open button.</summary>
+    ''' <summary>Picks FileName in a Mono file dialog and presses its Open button.</summary>
     Private Shared Sub PickFile(ByVal Dialog As FileDialog, ByVal FileName As String)
         Dim fld = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
         CType(fld("fileNameComboBox"), ComboBox).Text = FileName

@@ -4,7 +4,6 @@
 ''' MainTech cards; slot 2 tuner B sits on a transponder of C/N 6.5; slot 3 tuner D is not tuned.
 ''' </summary>
 Public Class MonitorTests
-    Private Const Reg As String = "HKEY_CURRENT_USER\SOFTWARE\DH8TwinQAM"
 
     ''' <summary>How often the stand-in received exactly this command.</summary>
     Private Shared Function Sent(ByVal Cmd As String) As Integer
@@ -91,7 +90,7 @@ Public Class MonitorTests
                         Assert.Equal({"diag" & Now.ToString("M.d.yyyy") & ".txt", "diagErr" & Now.ToString("M.d.yyyy") & ".txt"}, logs.OrderBy(Function(n) n.Length))
                         Assert.Contains(row1, File.ReadAllText(Path.Combine(temp, logs.First(Function(n) Not n.StartsWith("diagErr")))))
                         Assert.Contains(row1, File.ReadAllText(Path.Combine(temp, logs.First(Function(n) n.StartsWith("diagErr")))))
-                        Assert.Equal("2A3D", My.Computer.Registry.GetValue(Reg, "Kartdiag", ""))
+                        Assert.Equal("2A3D", My.Computer.Registry.GetValue(hauptform.RegKey, "Kartdiag", ""))
                     End Sub)
     End Sub
 
@@ -178,8 +177,8 @@ Public Class MonitorTests
                         ' Show errors marks the slots with a logged fault
                         Assert.Equal(Color.DarkOrange, shown3)
                         Assert.Equal(Color.Green, shown1)
-                        Assert.Equal("4", CStr(My.Computer.Registry.GetValue(Reg, "CNValue", "")))
-                        Assert.Equal("12,5", My.Computer.Registry.GetValue(Reg, "CNMinValue", ""))
+                        Assert.Equal("4", CStr(My.Computer.Registry.GetValue(hauptform.RegKey, "CNValue", "")))
+                        Assert.Equal("12,5", My.Computer.Registry.GetValue(hauptform.RegKey, "CNMinValue", ""))
                     End Sub)
     End Sub
 

@@ -155,7 +155,7 @@ Public Class hauptform
         Return Val(CStr(Text).Replace(",", "."))
     End Function
 
-    ''' <summary>The text without its control characters.</summary>
+    ''' <summary>The text with each control character replaced by Replacement.</summary>
     Public Function TextOnly(ByVal Text As String, ByVal Replacement As String) As String
         If Text Is Nothing Then Return ""
         Dim sb As New System.Text.StringBuilder

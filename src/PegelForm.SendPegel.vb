@@ -256,10 +256,11 @@ Partial Public Class PegelForm
 
     ''' <summary>
     ''' Loaded stays False until the end, so SendPegel does nothing while the controls are being
-    ''' filled.
+    ''' filled. Canceld is cleared, so a Cancel in another window does not block the levels.
     ''' </summary>
     Private Sub PegelForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Loaded = False
+        hauptform.GVArr.Canceld = False
         InitLevels(a1, L1a)
         InitLevels(b1, L1b)
         InitLevels(c1, L1c)

@@ -123,6 +123,17 @@ Public Class PegelTests
     End Sub
 
     <Fact>
+    Public Sub ACancelLeftByAnotherWindowDoesNotBlockAPickedLevel()
+        Harness.Run(Sub()
+                        ' as the transponder list's Cancel and the end of surveillance leave it
+                        Main.GVArr.Canceld = True
+                        Sent()
+                        Drive(Of PegelForm)(Main.PegelBut, Sub(p) Pick(p.a1, -25))
+                        Assert.Equal({"HSLOT1", "0a30", "0A11", "1A6", "SSAVE", "HSLOT0"}, Sent())
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CommonLevelShiftsEachCardOrSetsTheHeadendAttenuator()
         Harness.Run(Sub()
                         ' headend 1 has no common attenuator: every card is shifted by the choice
